@@ -1,0 +1,418 @@
+Imports System.IO
+
+''' <summary>
+''' Hidden helper form. It is never visible (opacity 0, off-screen, no taskbar entry) and exists
+''' only to host the WebBrowser. The command line must be "address|flag".
+''' </summary>
+Public NotInheritable Class AboutBox1
+    ''' <summary>
+    ''' Off-screen text buffer holding the page source. Find and SelectedText are used on it to
+    ''' locate and cut out links.
+    ''' </summary>
+    Dim Richtextbox1 As New RichTextBox
+
+    Dim WithEvents Webbrowser1 As New WebBrowser
+
+    ''' <summary>
+    ''' Unique absolute links collected across all three extensions, in the order found.
+    ''' </summary>
+    Dim Listbox6 As New ListBox
+    ''' <summary>
+    ''' 0 scans only the downloaded source. 1 also scans the live DOM body.
+    ''' </summary>
+    Dim Isc As Integer = 0
+    Dim ru As String = ""
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Try
+            ' Deletes the previous result first, so a failed run leaves no stale list. The error
+            ' is ignored when the file does not exist yet.
+            Kill(My.Application.Info.DirectoryPath & "\FDTZ2.PXD")
+        Catch ex As Exception
+        End Try
+
+        ' Only the first non-empty argument is used. With none, the program ends at once.
+        For Each target As String In My.Application.CommandLineArgs
+            If Not target = "" Then
+                ru = target
+                GoTo mar
+            End If
+
+        Next
+
+        GoTo mar1
+
+mar:
+
+        Try
+            If ru.Contains("|") Then
+                Dim ls As New RichTextBox()
+                ls.Text = ru
+                ls.Find("|")
+                Dim i As Integer = ls.SelectionStart
+                ls.SelectedText = ""
+                ls.SelectionStart = 0
+                ls.SelectionLength = i
+                Dim ru1 As String = ls.SelectedText
+                ls.SelectedText = ""
+                ' Only an exact "0" selects source-only scanning. Anything else, including an
+                ' empty flag, gives 1.
+                If ls.Text = "0" Then
+                    Isc = 0
+                Else
+                    Isc = 1
+                End If
+
+                ' Reset so the first DocumentCompleted does the scan.
+                o = 0
+                Webbrowser1 = New WebBrowser()
+                Webbrowser1.ScriptErrorsSuppressed = True
+                Webbrowser1.IsWebBrowserContextMenuEnabled = False
+                Webbrowser1.WebBrowserShortcutsEnabled = False
+                Webbrowser1.AllowWebBrowserDrop = False
+
+
+                Webbrowser1.Navigate(ru1)
+            End If
+        Catch ex1 As Exception
+            MsgBox(ex1.Message)
+        End Try
+        Exit Sub
+mar1:
+        End
+
+
+    End Sub
+    Dim o As Integer = 0
+    Private Sub Webbrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Webbrowser1.DocumentCompleted
+
+        ' DocumentCompleted can fire again, for frames and for the about:blank navigations below.
+        ' The flag makes the scan run once.
+        If o = 0 Then
+            o = 1
+            Dim p As String = Webbrowser1.Document.Url.Host
+            If Isc = 0 Then
+                Richtextbox1.Text = Webbrowser1.DocumentText
+            Else
+                ' The DOM body can hold script-inserted markup that DocumentText lacks. Links
+                ' found in both copies are deduplicated later.
+                Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml & Webbrowser1.DocumentText
+            End If
+            Dim file As System.IO.StreamWriter
+            ' Creates or overwrites the result file before parsing.
+            file = New System.IO.StreamWriter(My.Application.Info.DirectoryPath & "\FDTZ2.PXD")
+            Webbrowser1.Navigate("about:blank")
+            Webbrowser1.Navigate("about:blank")
+            Webbrowser1.Navigate("about:blank")
+
+
+            If Listbox6.Items.Count > 0 Then
+                Listbox6.Items.Clear()
+            End If
+
+            ' Each entry is ".swf" followed by a character that ends a link. The extension is 4
+            ' characters long, so si is the index just past it, and the terminator is excluded.
+            For Each parentUrl As String In ListBox3.Items
+                Do While Richtextbox1.Text.Contains(parentUrl)
+
+                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    Dim lem As New RichTextBox
+                    Dim si As Integer = Richtextbox1.SelectionStart + 4
+                    ' Walks back one character at a time to the opening quote. Label2 holds a
+                    ' double quote.
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    ' Skips the quote itself. For example, src="/m/a.swf?x=1" selects "/m/a.swf".
+                    Richtextbox1.SelectionStart += 1
+                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
+                    lem.Text = Richtextbox1.SelectedText
+                    ' ListBox1 and ListBox2 are parallel lists: escape i becomes character i. They
+                    ' must keep the same length and order. %25 sits near the end so that a decoded
+                    ' "%" is not decoded again by the earlier entries.
+                    For i As Integer = 0 To ListBox1.Items.Count - 1
+                        Dim s As String = ListBox1.Items.Item(i)
+                        Do Until Not lem.Text.Contains(s)
+                            lem.Find(s, RichTextBoxFinds.None)
+                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Loop
+                    Next
+                    Do
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = 1
+                        If lem.SelectedText = "/" Then
+                            lem.SelectedText = ""
+                            lem.Text = "http://" & p & "/" & lem.Text
+                            Exit Do
+                        End If
+
+                        lem.SelectionLength = 7
+                        If Not lem.SelectedText = "http://" Then
+                            If lem.Text.Contains("=") Then
+                                lem.Find("=")
+                                lem.SelectionStart += 1
+                                lem.SelectionLength = lem.TextLength
+                                lem.Text = lem.SelectedText
+                            Else
+                                lem.SelectionLength = 3
+                                If lem.SelectedText = "../" Then
+                                    lem.SelectedText = ""
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                Else
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                End If
+                                Exit Do
+                            End If
+                        Else
+                            Exit Do
+                        End If
+
+                    Loop
+
+                    lem.Text &= "http://"
+                    lem.SelectionStart = 0
+                    ' Label4 holds a double quote, which replaces the HTML entity.
+                    Do Until lem.Text.Contains("&quot;") = False
+                        lem.Find("&quot;")
+                        lem.SelectedText = Label4.Text
+                    Loop
+                    Do Until lem.Text.Contains("&amp;") = False
+                        lem.Find("&amp;")
+                        lem.SelectedText = "&"
+                    Loop
+                    Do Until lem.Text.Contains(",") = False
+                        lem.Find(",")
+                        lem.SelectedText = ""
+                    Loop
+                    ' Removes backslashes, so script-escaped "\/" becomes "/".
+                    Do Until lem.Text.Contains("\") = False
+                        lem.Find("\")
+                        lem.SelectedText = ""
+                    Loop
+
+                    Do Until lem.Text.Contains("http://") = False
+                        lem.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim a As Integer = lem.SelectionStart
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = a
+                        If lem.Text.Length = 7 Then
+                            lem.Text = ""
+                        Else
+                            ' Keeps only new entries that still contain the extension. This drops
+                            ' text pieces between addresses.
+                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".swf") Then
+                                Listbox6.Items.Add(lem.SelectedText)
+
+                            End If
+
+                            lem.SelectedText = ""
+                        End If
+
+                    Loop
+                    ' Deletes the extracted link, including its extension, from the buffer. That
+                    ' occurrence then no longer matches and the outer loop moves on.
+                    Richtextbox1.SelectedText = ""
+                Loop
+            Next
+
+            ' Same extraction for ".flv" links.
+            For Each parentUrl As String In ListBox4.Items
+                Do While Richtextbox1.Text.Contains(parentUrl)
+
+                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    Dim lem As New RichTextBox
+                    Dim si As Integer = Richtextbox1.SelectionStart + 4
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    Richtextbox1.SelectionStart += 1
+                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
+                    lem.Text = Richtextbox1.SelectedText
+
+
+                    For i As Integer = 0 To ListBox1.Items.Count - 1
+                        Dim s As String = ListBox1.Items.Item(i)
+                        Do Until Not lem.Text.Contains(s)
+                            lem.Find(s, RichTextBoxFinds.None)
+                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Loop
+                    Next
+                    Do
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = 1
+                        If lem.SelectedText = "/" Then
+                            lem.SelectedText = ""
+                            lem.Text = "http://" & p & "/" & lem.Text
+                            Exit Do
+                        End If
+
+                        lem.SelectionLength = 7
+                        If Not lem.SelectedText = "http://" Then
+                            If lem.Text.Contains("=") Then
+                                lem.Find("=")
+                                lem.SelectionStart += 1
+                                lem.SelectionLength = lem.TextLength
+                                lem.Text = lem.SelectedText
+                            Else
+                                lem.SelectionLength = 3
+                                If lem.SelectedText = "../" Then
+                                    lem.SelectedText = ""
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                Else
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                End If
+                                Exit Do
+                            End If
+                        Else
+                            Exit Do
+                        End If
+
+                    Loop
+                    lem.Text &= "http://"
+                    lem.SelectionStart = 0
+                    Do Until lem.Text.Contains("&quot;") = False
+                        lem.Find("&quot;")
+                        lem.SelectedText = Label4.Text
+                    Loop
+                    Do Until lem.Text.Contains("&amp;") = False
+                        lem.Find("&amp;")
+                        lem.SelectedText = "&"
+                    Loop
+                    Do Until lem.Text.Contains(",") = False
+                        lem.Find(",")
+                        lem.SelectedText = ""
+                    Loop
+                    Do Until lem.Text.Contains("\") = False
+                        lem.Find("\")
+                        lem.SelectedText = ""
+                    Loop
+                    Do Until lem.Text.Contains("http://") = False
+                        lem.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim a As Integer = lem.SelectionStart
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = a
+                        If lem.Text.Length = 7 Then
+                            lem.Text = ""
+                        Else
+                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".flv") Then
+                                Listbox6.Items.Add(lem.SelectedText)
+                            End If
+                            lem.SelectedText = ""
+                        End If
+                    Loop
+                    Richtextbox1.SelectedText = ""
+                Loop
+
+            Next
+
+
+            ' Same extraction for ".f4v" links.
+            For Each parentUrl As String In ListBox5.Items
+                Do While Richtextbox1.Text.Contains(parentUrl)
+
+                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    Dim lem As New RichTextBox
+                    Dim si As Integer = Richtextbox1.SelectionStart + 4
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    Richtextbox1.SelectionStart += 1
+                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
+                    lem.Text = Richtextbox1.SelectedText
+
+
+                    For i As Integer = 0 To ListBox1.Items.Count - 1
+                        Dim s As String = ListBox1.Items.Item(i)
+                        Do Until Not lem.Text.Contains(s)
+                            lem.Find(s, RichTextBoxFinds.None)
+                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Loop
+                    Next
+                    Do
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = 1
+                        If lem.SelectedText = "/" Then
+                            lem.SelectedText = ""
+                            lem.Text = "http://" & p & "/" & lem.Text
+                            Exit Do
+                        End If
+
+                        lem.SelectionLength = 7
+                        If Not lem.SelectedText = "http://" Then
+                            If lem.Text.Contains("=") Then
+                                lem.Find("=")
+                                lem.SelectionStart += 1
+                                lem.SelectionLength = lem.TextLength
+                                lem.Text = lem.SelectedText
+                            Else
+                                lem.SelectionLength = 3
+                                If lem.SelectedText = "../" Then
+                                    lem.SelectedText = ""
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                Else
+                                    lem.Text = "http://" & p & "/" & lem.Text
+                                End If
+                                Exit Do
+                            End If
+                        Else
+                            Exit Do
+                        End If
+
+                    Loop
+                    lem.Text &= "http://"
+                    lem.SelectionStart = 0
+                    Do Until lem.Text.Contains("&quot;") = False
+                        lem.Find("&quot;")
+                        lem.SelectedText = Label4.Text
+                    Loop
+                    Do Until lem.Text.Contains("&amp;") = False
+                        lem.Find("&amp;")
+                        lem.SelectedText = "&"
+                    Loop
+                    Do Until lem.Text.Contains(",") = False
+                        lem.Find(",")
+                        lem.SelectedText = ""
+                    Loop
+                    Do Until lem.Text.Contains("\") = False
+                        lem.Find("\")
+                        lem.SelectedText = ""
+                    Loop
+                    Do Until lem.Text.Contains("http://") = False
+                        lem.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim a As Integer = lem.SelectionStart
+                        lem.SelectionStart = 0
+                        lem.SelectionLength = a
+                        If lem.Text.Length = 7 Then
+                            lem.Text = ""
+                        Else
+
+                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".f4v") Then
+                                Listbox6.Items.Add(lem.SelectedText)
+                            End If
+                            lem.SelectedText = ""
+                        End If
+                    Loop
+                    Richtextbox1.SelectedText = ""
+                Loop
+
+            Next
+
+            Richtextbox1.Text = ""
+            ' A failed write skips only that line. The rest of the list is still written.
+            For Each s As Object In Listbox6.Items
+                Try
+                    file.WriteLine(s)
+                Catch ex As Exception
+
+                End Try
+            Next
+            file.Close()
+            End
+        End If
+
+    End Sub
+
+End Class

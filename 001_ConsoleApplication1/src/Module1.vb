@@ -1,0 +1,564 @@
+Imports System
+Imports System.IO
+Imports System.Windows.Forms
+
+Module Module1
+
+    Dim Richtextbox1 As New RichTextBox
+    WithEvents Webbrowser1 As New WebBrowser
+    Dim Listbox6 As New System.Windows.Forms.ListBox
+    Dim AboutBoxz As New AboutBox1
+    ''' <summary>
+    ''' 0 = raw page source only; 1 = rendered body plus source.
+    ''' </summary>
+    Dim Isc As Integer = 0
+    Dim ru As String = ""
+
+
+    Sub Main()
+
+        Try
+            ' An old result file is removed first, so a failed run leaves no stale links behind;
+            ' the error raised when no file exists is ignored.
+            Kill(My.Application.Info.DirectoryPath + "\FDTZ2.PXD")
+        Catch ex As Exception
+        End Try
+
+        ' Empty arguments are skipped; only the first non-empty one is used.
+        For Each i In My.Application.CommandLineArgs
+
+            If i = "" Then
+            Else
+                ru = i
+                GoTo 2
+            End If
+
+
+        Next
+
+        GoTo 9
+2:
+
+
+        Try
+            ' An argument with no "|" is ignored and the program ends without output.
+            If ru.Contains("|") Then
+
+                Dim operations As New RichTextBox()
+
+                operations.Text = ru
+
+                operations.Find("|")
+
+                Dim index As Integer = operations.SelectionStart()
+
+                operations.SelectedText = ""
+
+                operations.SelectionStart = 0
+
+                operations.SelectionLength = index
+
+                Dim word As String = operations.SelectedText()
+
+                operations.SelectedText = ""
+
+                If operations.Text = "0" Then
+
+                    Isc = 0
+                Else
+                    Isc = 1
+                End If
+
+                o = 0
+
+                ' Assigning a WithEvents field moves the Handles binding to the new instance, so
+                ' DocumentCompleted follows it.
+                Webbrowser1 = New Windows.Forms.WebBrowser
+                Webbrowser1.ScriptErrorsSuppressed = True
+                Webbrowser1.IsWebBrowserContextMenuEnabled = False
+                Webbrowser1.WebBrowserShortcutsEnabled = False
+                Webbrowser1.AllowWebBrowserDrop = False
+
+
+                Webbrowser1.Navigate(word)
+
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+
+9:
+
+        End
+
+    End Sub
+
+    Dim o As Integer = 0
+
+
+    Private Sub Webbrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Webbrowser1.DocumentCompleted
+
+        ' Navigating to about:blank below raises DocumentCompleted again; this flag limits the
+        ' work to the first completion.
+        If o = 0 Then
+
+            o = 1
+
+
+            ' The host is read before the page is replaced by about:blank, since Document.Url
+            ' changes with the new page.
+            Dim hostname As String = Webbrowser1.Document.Url.Host()
+
+            ' Isc 0 scans the raw source only; otherwise the rendered body is scanned together
+            ' with the source.
+            If Isc = 0 Then
+                Richtextbox1.Text = Webbrowser1.DocumentText
+
+            Else
+                Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml() + Webbrowser1.DocumentText
+
+            End If
+            Webbrowser1.Navigate("about:blank")
+            Webbrowser1.Navigate("about:blank")
+            Webbrowser1.Navigate("about:blank")
+
+            ' Holds the unique links for this run only.
+            If Listbox6.Items.Count > 0 Then
+                Listbox6.Items.Clear()
+
+            End If
+
+            MsgBox("ss")
+
+
+            For Each keyword As String In AboutBoxz.ListBox3.Items
+
+                Do While Richtextbox1.Text.Contains(keyword)
+
+                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    Dim operations1 As New RichTextBox()
+                    ' The segment ends four characters past the start of the match, so a
+                    ' four-character marker such as an extension ends the link exactly; longer
+                    ' markers are cut after their fourth character.
+                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
+                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
+            Or Richtextbox1.SelectedText = "'" _
+            Or Richtextbox1.SelectedText = "%22" _
+            Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    Richtextbox1.SelectionStart += 1
+
+                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
+                    operations1.Text = Richtextbox1.SelectedText
+
+
+                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+
+                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+
+                        ' ListBox1 and ListBox2 are parallel lists: item k of ListBox2 replaces
+                        ' item k of ListBox1, so ListBox2 needs at least as many items. A
+                        ' replacement that still contains its search text would make this loop
+                        ' endless.
+                        Do Until operations1.Text.Contains(a1) = False
+
+                            operations1.Find(a1, RichTextBoxFinds.None)
+
+                            operations1.SelectedText = AboutBoxz.ListBox2.Items(k)
+
+                        Loop
+
+
+                    Next
+                    Do While 4 > 3
+                        operations1.SelectionStart = 0
+                        operations1.SelectionLength = 1
+
+                        If operations1.SelectedText = "/" Then
+                            operations1.SelectedText = ""
+                            operations1.Text = "http://" + hostname + "/" + operations1.Text
+                            Exit Do
+
+                        Else
+
+                            operations1.SelectionLength = 7
+
+                            If operations1.SelectedText = "http://" Then
+                                Exit Do
+                            End If
+
+                            If operations1.Text.Contains("=") Then
+                                operations1.Find("=")
+                                operations1.SelectionStart += 1
+                                operations1.SelectionLength = operations1.TextLength
+                                operations1.Text = operations1.SelectedText
+                            Else
+
+                                operations1.SelectionLength = 3
+                                ' Only one leading "../" is stripped; the rest is joined to the
+                                ' host root.
+                                If operations1.SelectedText = "../" Then
+                                    operations1.SelectedText = ""
+                                    operations1.Text = "http://" + hostname + "/" + operations1.Text
+
+                                Else
+                                    operations1.Text = "http://" + hostname + "/" + operations1.Text
+                                End If
+
+                                Exit Do
+
+                            End If
+                        End If
+
+                    Loop
+
+
+                    operations1.Text = operations1.Text + "http://"
+
+
+                    operations1.SelectionStart = 0
+
+
+                    ' HTML entities in the attribute text are decoded; &quot; is replaced by
+                    ' Label4's text.
+                    Do While operations1.Text.Contains("&quot;")
+                        operations1.Find("&quot;")
+                        operations1.SelectedText = AboutBoxz.Label4.Text
+                    Loop
+
+                    Do While operations1.Text.Contains("&amp;")
+                        operations1.Find("&amp;")
+                        operations1.SelectedText = "&"
+                    Loop
+
+
+                    Do While operations1.Text.Contains(",")
+                        operations1.Find(",")
+                        operations1.SelectedText = ""
+                    Loop
+
+
+                    ' Backslashes are removed before the split, so an escaped "http:\/\/" inside
+                    ' the segment becomes a separator too.
+                    Do While operations1.Text.Contains("\")
+                        operations1.Find("\")
+                        operations1.SelectedText = ""
+                    Loop
+
+                    Do While operations1.Text.Contains("http://")
+
+                        operations1.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = operations1.SelectionStart()
+                        operations1.SelectionStart = 0
+                        operations1.SelectionLength = index
+
+                        ' Seven characters means only the sentinel is left.
+                        If operations1.Text.Length = 7 Then
+                            operations1.Text = ""
+                        Else
+                            If Listbox6.Items.Contains(operations1.SelectedText) = False And operations1.SelectedText.Contains(".swf") Then
+                                Listbox6.Items.Add(operations1.SelectedText)
+
+
+                            End If
+                            operations1.SelectedText = ""
+
+
+                        End If
+
+
+                    Loop
+                    ' Deleting the segment removes at least the first four characters of the
+                    ' match, which is what lets the enclosing Contains loop finish.
+                    Richtextbox1.SelectedText = ""
+                Loop
+            Next
+
+
+            ' Video markers use the same extraction as the .swf pass, but only links containing
+            ' ".flv" are kept.
+            For Each keyword As String In AboutBoxz.ListBox4.Items
+
+                Do While Richtextbox1.Text.Contains(keyword)
+
+                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    Dim operations2 As New RichTextBox()
+                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
+                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
+     Or Richtextbox1.SelectedText = "'" _
+     Or Richtextbox1.SelectedText = "%22" _
+     Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    Richtextbox1.SelectionStart += 1
+
+                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
+                    operations2.Text = Richtextbox1.SelectedText
+
+                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+
+                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+
+                        Do Until operations2.Text.Contains(a1) = False
+
+                            operations2.Find(a1, RichTextBoxFinds.None)
+
+                            operations2.SelectedText = AboutBoxz.ListBox2.Items(k)
+
+
+                        Loop
+
+                    Next
+                    Do While 4 > 3
+                        operations2.SelectionStart = 0
+                        operations2.SelectionLength = 1
+
+                        If operations2.SelectedText = "/" Then
+
+
+                            operations2.SelectedText = ""
+                            operations2.Text = "http://" + hostname + "/" + operations2.Text
+                            Exit Do
+
+                        Else
+
+                            operations2.SelectionLength = 7
+
+                            If operations2.SelectedText = "http://" Then
+                                Exit Do
+                            End If
+
+                            If operations2.Text.Contains("=") Then
+                                operations2.Find("=")
+                                operations2.SelectionStart += 1
+                                operations2.SelectionLength = operations2.TextLength
+                                operations2.Text = operations2.SelectedText
+                            Else
+
+                                operations2.SelectionLength = 3
+                                If operations2.SelectedText = "../" Then
+                                    operations2.SelectedText = ""
+                                    operations2.Text = "http://" + hostname + "/" + operations2.Text
+
+                                Else
+                                    operations2.Text = "http://" + hostname + "/" + operations2.Text
+                                End If
+
+                                Exit Do
+
+                            End If
+                        End If
+
+                    Loop
+
+
+                    operations2.Text = operations2.Text + "http://"
+
+
+                    operations2.SelectionStart = 0
+
+                    Do While operations2.Text.Contains("&quot;")
+                        operations2.Find("&quot;")
+                        operations2.SelectedText = AboutBoxz.Label4.Text
+                    Loop
+
+                    Do While operations2.Text.Contains("&amp;")
+                        operations2.Find("&amp;")
+                        operations2.SelectedText = "&"
+                    Loop
+
+
+                    Do While operations2.Text.Contains(",")
+                        operations2.Find(",")
+                        operations2.SelectedText = ""
+                    Loop
+
+
+                    Do While operations2.Text.Contains("\")
+                        operations2.Find("\")
+                        operations2.SelectedText = ""
+                    Loop
+
+                    Do While operations2.Text.Contains("http://")
+
+                        operations2.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = operations2.SelectionStart()
+                        operations2.SelectionStart = 0
+                        operations2.SelectionLength = index
+
+                        If operations2.Text.Length = 7 Then
+                            operations2.Text = ""
+                        Else
+                            If Listbox6.Items.Contains(operations2.SelectedText) = False And operations2.SelectedText.Contains(".flv") Then
+                                Listbox6.Items.Add(operations2.SelectedText)
+
+
+                            End If
+
+                            operations2.SelectedText = ""
+
+
+                        End If
+                    Loop
+                    Richtextbox1.SelectedText = ""
+                Loop
+            Next
+
+
+            For Each keyword As String In AboutBoxz.ListBox4.Items
+
+                Do While Richtextbox1.Text.Contains(keyword)
+
+                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    Dim operations3 As New RichTextBox()
+                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
+                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
+     Or Richtextbox1.SelectedText = "'" _
+     Or Richtextbox1.SelectedText = "%22" _
+     Or Richtextbox1.SelectedText = "%27"
+                        Richtextbox1.SelectionStart -= 1
+                        Richtextbox1.SelectionLength = 1
+                    Loop
+                    Richtextbox1.SelectionStart += 1
+
+                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
+                    operations3.Text = Richtextbox1.SelectedText
+
+                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+
+                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+
+                        Do Until operations3.Text.Contains(a1) = False
+
+                            operations3.Find(a1, RichTextBoxFinds.None)
+
+                            operations3.SelectedText = AboutBoxz.ListBox2.Items(k)
+
+
+                        Loop
+
+                    Next
+                    Do While 4 > 3
+                        operations3.SelectionStart = 0
+                        operations3.SelectionLength = 1
+
+                        If operations3.SelectedText = "/" Then
+
+
+                            operations3.SelectedText = ""
+                            operations3.Text = "http://" + hostname + "/" + operations3.Text
+                            Exit Do
+
+                        Else
+
+                            operations3.SelectionLength = 7
+
+                            If operations3.SelectedText = "http://" Then
+                                Exit Do
+                            End If
+
+                            If operations3.Text.Contains("=") Then
+                                operations3.Find("=")
+                                operations3.SelectionStart += 1
+                                operations3.SelectionLength = operations3.TextLength
+                                operations3.Text = operations3.SelectedText
+                            Else
+
+                                operations3.SelectionLength = 3
+                                If operations3.SelectedText = "../" Then
+                                    operations3.SelectedText = ""
+                                    operations3.Text = "http://" + hostname + "/" + operations3.Text
+
+                                Else
+                                    operations3.Text = "http://" + hostname + "/" + operations3.Text
+                                End If
+
+                                Exit Do
+
+                            End If
+                        End If
+
+                    Loop
+
+
+                    operations3.Text = operations3.Text + "http://"
+
+
+                    operations3.SelectionStart = 0
+
+                    Do While operations3.Text.Contains("&quot;")
+                        operations3.Find("&quot;")
+                        operations3.SelectedText = AboutBoxz.Label4.Text
+                    Loop
+
+                    Do While operations3.Text.Contains("&amp;")
+                        operations3.Find("&amp;")
+                        operations3.SelectedText = "&"
+                    Loop
+
+
+                    Do While operations3.Text.Contains(",")
+                        operations3.Find(",")
+                        operations3.SelectedText = ""
+                    Loop
+
+
+                    Do While operations3.Text.Contains("\")
+                        operations3.Find("\")
+                        operations3.SelectedText = ""
+                    Loop
+
+                    Do While operations3.Text.Contains("http://")
+
+                        operations3.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = operations3.SelectionStart()
+                        operations3.SelectionStart = 0
+                        operations3.SelectionLength = index
+
+                        If operations3.Text.Length = 7 Then
+                            operations3.Text = ""
+                        Else
+                            ' Only links containing ".f4v" are kept in this pass.
+                            If Listbox6.Items.Contains(operations3.SelectedText) = False And operations3.SelectedText.Contains(".f4v") Then
+                                Listbox6.Items.Add(operations3.SelectedText)
+
+
+                            End If
+
+                            operations3.SelectedText = ""
+
+
+                        End If
+                    Loop
+                    Richtextbox1.SelectedText = ""
+                Loop
+            Next
+
+            Richtextbox1.Text = ""
+
+
+            ' Creating the writer overwrites the result file; each link goes on its own line.
+            Dim sw As StreamWriter = New StreamWriter(My.Application.Info.DirectoryPath + "\FDTZ2.PXD")
+
+            For Each item As Object In Listbox6.Items
+                ' A failure on one item is ignored so the other links are still written.
+                Try
+                    sw.WriteLine(item)
+                Catch ex As Exception
+
+                End Try
+            Next
+
+            sw.Close()
+
+
+            End
+
+        End If
+    End Sub
+
+
+End Module

@@ -1,0 +1,325 @@
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using System;
+using System.Windows.Forms;
+
+namespace ConsoleApplication1
+{
+    
+    internal static class Module1
+    {
+        
+        private static long L = 0L;
+        
+        private static System.Windows.Forms.Panel Panel1 = new System.Windows.Forms.Panel();
+        
+        private static int Znams = 1;
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining | System.Runtime.CompilerServices.MethodImplOptions.NoOptimization), System.STAThread()]
+        public static void Main()
+        {
+            try
+            {
+                string d = "";
+                foreach (string k in new Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase().CommandLineArgs)
+                {
+                    if (k.Contains(">"))
+                    {
+                        d = k;
+                        break;
+                    }
+                }
+                if (d == "")
+                {
+                    return;
+                }
+                string Temp = "";
+                var Helper = new System.Windows.Forms.RichTextBox();
+                Helper.Text = d;
+                var fileList = new System.Windows.Forms.ListView();
+                while (Helper.Text.Contains("|"))
+                {
+                    Helper.Find(">");
+                    Helper.SelectedText = "";
+                    int pos = Helper.SelectionStart;
+                    Helper.SelectionStart = 0;
+                    Helper.SelectionLength = pos;
+                    string myname = Helper.SelectedText;
+                    Helper.SelectedText = "";
+                    Helper.Find("|");
+                    Helper.SelectedText = "";
+                    pos = Helper.SelectionStart;
+                    Helper.SelectionStart = 0;
+                    Helper.SelectionLength = pos;
+                    var RichTextBox1 = new System.Windows.Forms.RichTextBox();
+                    RichTextBox1.Text = Helper.SelectedText;
+                    Helper.SelectedText = "";
+                    var rec = new System.Windows.Forms.ListBox();
+                    rec.Name = "list" + Module1.Znams.ToString();
+                    rec.Visible = false;
+                    Module1.Znams = checked(Module1.Znams + 1);
+                    while (RichTextBox1.Text.Contains("?"))
+                    {
+                        RichTextBox1.Find("?");
+                        RichTextBox1.SelectedText = "";
+                        pos = RichTextBox1.SelectionStart;
+                        RichTextBox1.SelectionStart = 0;
+                        RichTextBox1.SelectionLength = pos;
+                        rec.Items.Add(RichTextBox1.SelectedText);
+                        RichTextBox1.SelectedText = "";
+                    }
+                    fileList.Items.Add(myname).Tag = rec.Name;
+                    Module1.Panel1.Controls.Add(rec);
+                }
+                string target = Helper.Text;
+                var nameBox = new System.Windows.Forms.RichTextBox();
+                nameBox.Text = target;
+                while (nameBox.Text.Contains("\\")) {
+                    nameBox.Find("\\");
+                    nameBox.SelectedText = "";
+                }
+                nameBox.SelectionLength = nameBox.TextLength;
+                Temp = nameBox.SelectedText;
+                string prg = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEE.exe";
+                string exp = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEP.exe";
+                string aina = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\ef3c.swf";
+                string nii = "";
+                checked
+                {
+                    int total = 0;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(exp);
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString().Length;
+                    total += Strings.Len(Temp) + 2;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(aina);
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina)) + 2;
+                    foreach (System.Windows.Forms.ListViewItem fuxa in fileList.Items)
+                    {
+                        total += (int)Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text);
+                        total += Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text).ToString().Length;
+                        total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(fuxa.Text)) + 4;
+                        System.Windows.Forms.ListBox.ObjectCollection argList = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(fuxa.Tag)]).Items;
+                        foreach (object luokka in argList)
+                        {
+                            total += (int)Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka));
+                            total += Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)).ToString().Length;
+                            total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(luokka))) + 4;
+                        }
+                    }
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll")) + 2;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll");
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll")) + 2;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf");
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf")) + 2;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf")) + 2;
+                    byte[] F1Bytes = new byte[total];
+                    {
+                        var expBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(exp);
+                        nii = Temp;
+                        foreach (char kirjain in nii)
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo = (int)(Microsoft.VisualBasic.FileSystem.FileLen(exp) - 1L); i <= loopTo; i++)
+                        {
+                            F1Bytes[(int)L] = expBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    {
+                        var ainaBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(aina);
+                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina))
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo1 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(aina) - 1L); i <= loopTo1; i++)
+                        {
+                            F1Bytes[(int)L] = ainaBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    {
+                        var axInteropBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
+                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll"))
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo2 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo2; i++)
+                        {
+                            F1Bytes[(int)L] = axInteropBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    {
+                        var interopBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll");
+                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll"))
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo3 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo3; i++)
+                        {
+                            F1Bytes[(int)L] = interopBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    {
+                        var skinOverBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf");
+                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf"))
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo4 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf") - 1L); i <= loopTo4; i++)
+                        {
+                            F1Bytes[(int)L] = skinOverBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    {
+                        var skinUnderBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
+                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf"))
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString())
+                        {
+                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                            L += 1L;
+                        }
+                        F1Bytes[(int)L] = 39;
+                        L += 1L;
+                        for (int i = 0, loopTo5 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf") - 1L); i <= loopTo5; i++)
+                        {
+                            F1Bytes[(int)L] = skinUnderBytes[i];
+                            L += 1L;
+                        }
+                    }
+                    foreach (System.Windows.Forms.ListViewItem fuxa in fileList.Items)
+                    {
+                        {
+                            var fileBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(fuxa.Text);
+                            foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(fuxa.Text) + "b|")
+                            {
+                                F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                                L += 1L;
+                            }
+                            F1Bytes[(int)L] = 39;
+                            L += 1L;
+                            foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text).ToString())
+                            {
+                                F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                                L += 1L;
+                            }
+                            F1Bytes[(int)L] = 39;
+                            L += 1L;
+                            for (int i = 0, loopTo6 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text) - 1L); i <= loopTo6; i++)
+                            {
+                                F1Bytes[(int)L] = fileBytes[i];
+                                L += 1L;
+                            }
+                        }
+                        System.Windows.Forms.ListBox.ObjectCollection argList1 = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(fuxa.Tag)]).Items;
+                        foreach (object luokka in argList1)
+                        {
+                            {
+                                var classBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Conversions.ToString(luokka));
+                                foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(luokka)) + "c|")
+                                {
+                                    F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                                    L += 1L;
+                                }
+                                F1Bytes[(int)L] = 39;
+                                L += 1L;
+                                foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)).ToString())
+                                {
+                                    F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
+                                    L += 1L;
+                                }
+                                F1Bytes[(int)L] = 39;
+                                L += 1L;
+                                for (int i = 0, loopTo7 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)) - 1L); i <= loopTo7; i++)
+                                {
+                                    F1Bytes[(int)L] = classBytes[i];
+                                    L += 1L;
+                                }
+                            }
+                        }
+                    }
+                    int ii = 0;
+                    byte[] _File1 = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(prg);
+                    byte[] _results = new byte[F1Bytes.Length + _File1.Length - 1 + 1];
+                    for (int loopTo8 = _File1.Length - 1, i = 0; i <= loopTo8; i++)
+                        _results[i] = _File1[i];
+                    ii = _File1.Length;
+                    for (int loopTo9 = F1Bytes.Length - 1, i = 0; i <= loopTo9; i++)
+                    {
+                        _results[ii] = F1Bytes[i];
+                        ii += 1;
+                    }
+                    Microsoft.VisualBasic.FileIO.FileSystem.WriteAllBytes(target, _results, false);
+                }
+            }
+            catch (Exception ex)
+            {
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.OkOnly, null);
+            }
+        }
+    }
+}

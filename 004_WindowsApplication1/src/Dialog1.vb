@@ -1,0 +1,651 @@
+Imports System.IO
+Imports System.Runtime.InteropServices
+Imports System.Diagnostics
+Public Class Dialog1
+
+
+    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Long) As Integer
+
+    Public Ch As Integer = 0
+    Dim o As New ListBox
+    Dim f As New Process()
+    Dim r As Integer = 0
+    Dim rt As StreamReader
+
+    ''' <summary>
+    ''' Kill throws when no helper was started or it has already exited, so the error is swallowed.
+    ''' </summary>
+    Private Sub Dialog1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+
+        Try
+            Timer1.Enabled = False
+
+            f.Kill()
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub Dialog1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            Timer1.Enabled = False
+
+            f.Kill()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+
+        Me.Icon = Form1.Icon
+        ListView1.ContextMenu = ContextMenu1
+
+        ListView1.ContextMenu = ContextMenu1
+
+
+        ' Every drive adds exactly one entry, even one whose label can't be read, so the entries
+        ' stay aligned with the drive indices used in Button1_Click.
+        For Each driv As DriveInfo In My.Computer.FileSystem.Drives
+
+            Try
+                If driv.VolumeLabel = "" Then
+                    ComboBox1.Items.Add("Local Disk" & " " & "(" & driv.Name & ")")
+                Else
+                    ComboBox1.Items.Add(driv.VolumeLabel & " " & "(" & driv.Name & ")")
+                End If
+            Catch ex As Exception
+                ComboBox1.Items.Add("'Not Ready.'" & " " & "(" & driv.Name & ")")
+            End Try
+
+
+
+        Next
+        ' In a DropDownList combo, setting Text to an item's text selects that item, here index 0.
+        ComboBox1.Text = "All drives"
+
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim w As Integer
+        ' Results from one drive are sorted by file name. The all-drives list keeps the order the
+        ' helper wrote.
+        If ComboBox1.SelectedIndex <> 0 Then
+            ListView1.Sorting = Windows.Forms.SortOrder.Ascending
+        Else
+            ListView1.Sorting = Windows.Forms.SortOrder.None
+
+        End If
+
+
+        Button10.Enabled = False
+        ' This stops a helper still running from an earlier search. Kill throws when nothing was
+        ' started or the process has already exited, hence the Try.
+        Try
+            f.Kill()
+        Catch ex As Exception
+
+        End Try
+        Panel3.Visible = False
+        Button10.Visible = True
+
+        AxShockwaveFlash1.CtlScale = "ShowAll"
+        AxShockwaveFlash1.Movie = "d"
+
+        Label9.Visible = True
+        Label9.BringToFront()
+
+        ListView1.Items.Clear()
+        o.Items.Clear()
+
+        ' The same Process object is reused and the all-drives branch appends with &=, so the old
+        ' arguments must be cleared first.
+        f.StartInfo.Arguments = ""
+
+        'hide all windows.
+        f.StartInfo.CreateNoWindow = True
+        f.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+        ' The helper must be in the application folder. It writes its results to CLZA2.PXD there.
+        f.StartInfo.FileName = My.Application.Info.DirectoryPath & "\CLZA2.exe"
+
+        If RadioButton1.Checked = True Then
+            If ComboBox1.SelectedIndex = 0 Then
+                Dim d As DriveInfo
+                For Each d In My.Computer.FileSystem.Drives
+                    If d.IsReady = True Then
+
+                        ' Each ready root is followed by "|", which gives an argument such as
+                        ' "C:\|D:\|".
+                        f.StartInfo.Arguments &= d.Name & "|"
+
+                    End If
+
+                Next
+                f.Start()
+                Timer1.Enabled = True
+            Else
+
+                ' The drive root is cut from the entry text, which ends in "(X:\)". For "Local
+                ' Disk (C:\)" the last four characters are "C:\)", and the first three of them
+                ' give "C:\".
+                Dim l As String = ComboBox1.SelectedItem.ToString.Substring(ComboBox1.SelectedItem.ToString.Length - 4, 3)
+
+                ' Index 0 is "All drives", so entry i maps to drive i - 1. This only holds while
+                ' the drive list matches the one read at load.
+                If My.Computer.FileSystem.Drives(ComboBox1.SelectedIndex - 1).IsReady = True Then
+                    f.StartInfo.Arguments = l
+                    f.Start()
+                    Timer1.Enabled = True
+
+                Else
+                    MsgBox(ComboBox1.Items.Item(ComboBox1.SelectedIndex).ToString & " " & "Device is not ready, so we couldn't get data from it.", MsgBoxStyle.Information, "Flash Manager")
+                    GoTo zero
+
+
+                End If
+            End If
+        Else
+
+            ' The leading double quote keeps a path with spaces as one argument. With no closing
+            ' quote, the argument runs to the end of the command line.
+            f.StartInfo.Arguments = Chr(34) & TextBox1.Text
+
+            f.Start()
+            Timer1.Enabled = True
+
+        End If
+
+        GoTo last
+
+zero:
+        w = 3
+        Button10.Enabled = True
+        Label9.Visible = False
+
+
+last:
+        w = 4
+    End Sub
+
+    Private Sub MenuItem1_Click() Handles MenuItem1.Click
+        If ListView1.SelectedIndices.Count <> 0 Then
+
+            Panel1.Visible = True
+
+            ' The extension comparison is case-sensitive, so ".FLV" takes the other branch and
+            ' loads as a plain movie.
+            If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".f4v" Then
+                AxShockwaveFlash1.Movie = "A"
+                AxShockwaveFlash1.ScaleMode = 0
+                AxShockwaveFlash1.AlignMode = 0
+
+                Dim dsk As New RichTextBox
+                dsk.Text = ListView1.FocusedItem.SubItems.Item(4).Text
+
+                ' The path is rewritten for the VURL query value. For example, "C:\a\b.flv"
+                ' becomes "C%3A/a/b.flv".
+                Do While dsk.Text.Contains(":")
+
+                    dsk.Find(":")
+
+                    dsk.SelectedText = "%3A"
+
+                Loop
+                Do While dsk.Text.Contains("\")
+
+                    dsk.Find("\")
+
+                    dsk.SelectedText = "/"
+
+                Loop
+
+
+                AxShockwaveFlash1.BGColor = -1
+
+
+                AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & dsk.Text
+
+            Else
+                AxShockwaveFlash1.Movie = "X"
+                AxShockwaveFlash1.ScaleMode = 0
+                AxShockwaveFlash1.AlignMode = 0
+                AxShockwaveFlash1.Movie = ListView1.FocusedItem.SubItems.Item(4).Text
+                AxShockwaveFlash1.BGColor = -1
+
+            End If
+            Try
+                AxShockwaveFlash1.Play()
+            Catch ex As Exception
+
+            End Try
+        Else
+            MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
+        End If
+
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Panel1.Visible = False
+        AxShockwaveFlash1.Movie = "\\/xfdf"
+    End Sub
+
+    Private Sub MenuItem3_Click() Handles MenuItem3.Click
+
+        If ListView1.SelectedIndices.Count <> 0 Then
+            ' One folder window is opened per selected file, so files sharing a folder open it
+            ' more than once.
+            For Each i As Object In ListView1.SelectedIndices
+                Process.Start(My.Computer.FileSystem.GetFileInfo(ListView1.Items(i).SubItems(4).Text).Directory.FullName)
+            Next
+        Else
+            MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
+        End If
+
+
+    End Sub
+    Private Sub ListBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+
+    End Sub
+    Private Sub MenuItem6_Click() Handles MenuItem6.Click
+        If ListView1.SelectedIndices.Count <> 0 Then
+
+            Dim folb As New FolderBrowserDialog
+            folb.ShowNewFolderButton = True
+
+            Dim List As Integer = 0
+
+            If folb.ShowDialog = Windows.Forms.DialogResult.OK Then
+                For Each i As Object In ListView1.SelectedIndices
+                    Dim sss As String = ListView1.Items(i).subitems(4).text
+                    FileCopy(sss, folb.SelectedPath & "\" & My.Computer.FileSystem.GetName(sss))
+                    List += 1
+                    MsgBox(List, MsgBoxStyle.OkOnly, "Flash Manager")
+                Next
+                MsgBox(List.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
+            End If
+
+        Else
+            MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
+
+        End If
+    End Sub
+
+    Private Sub MenuItem7_Click() Handles MenuItem7.Click
+        If ListView1.SelectedIndices.Count <> 0 Then
+
+            ' Closing the default instance first means Show opens a new one that sees HH set
+            ' before it loads.
+            AboutBox8.Close()
+            AboutBox8.HH = 1
+            AboutBox8.Show()
+
+        Else
+            MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
+        End If
+    End Sub
+
+    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ListView1.Sorting = Windows.Forms.SortOrder.Descending
+
+    End Sub
+
+    Private Sub ListView1_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
+
+
+        ' The open preview follows the list only when exactly one item is selected.
+        If ListView1.SelectedIndices.Count = 1 Then
+            If Panel1.Visible = True Then
+                If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".f4v" Then
+                    AxShockwaveFlash1.Movie = "A"
+                    AxShockwaveFlash1.ScaleMode = 0
+                    AxShockwaveFlash1.AlignMode = 0
+
+                    Dim dsk As New RichTextBox
+                    dsk.Text = ListView1.FocusedItem.SubItems.Item(4).Text
+
+                    Do While dsk.Text.Contains(":")
+
+                        dsk.Find(":")
+
+                        dsk.SelectedText = "%3A"
+
+                    Loop
+                    Do While dsk.Text.Contains("\")
+
+                        dsk.Find("\")
+
+                        dsk.SelectedText = "/"
+
+                    Loop
+
+
+                    AxShockwaveFlash1.BGColor = -1
+
+
+                    AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & dsk.Text
+                    AxShockwaveFlash1.Menu = False
+
+                Else
+                    AxShockwaveFlash1.Movie = "X"
+                    AxShockwaveFlash1.ScaleMode = 0
+                    AxShockwaveFlash1.AlignMode = 0
+                    AxShockwaveFlash1.Movie = ListView1.FocusedItem.SubItems.Item(4).Text
+                    AxShockwaveFlash1.BGColor = -1
+                    AxShockwaveFlash1.Menu = True
+
+                End If
+                Try
+                    AxShockwaveFlash1.Play()
+                Catch ex As Exception
+
+                End Try
+            End If
+        End If
+
+    End Sub
+
+    Private Sub AxShockwaveFlash1_FSCommand(ByVal sender As Object, ByVal e As AxShockwaveFlashObjects._IShockwaveFlashEvents_FSCommandEvent) Handles AxShockwaveFlash1.FSCommand
+        ' r holds the display state, 0 for windowed and 1 for full screen. Each matching command
+        ' toggles it and writes the same 1 or 0 to SCH2.PXD.
+        If e.command = "lo20sk49" AndAlso e.args = "fullScreen" Then
+            If r = 0 Then
+
+                FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "1", False)
+
+                r = 1
+                Me.Focus()
+                Button5.Visible = False
+                Panel1.Dock = DockStyle.Fill
+                Panel1.BorderStyle = BorderStyle.None
+                AxShockwaveFlash1.Dock = DockStyle.Fill
+                Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+                ' Going back to Normal first means Maximized is applied again even if the form was
+                ' already maximized, so the borderless size takes effect.
+                Me.WindowState = FormWindowState.Normal
+                Me.WindowState = FormWindowState.Maximized
+                Button10.Visible = False
+                Button5.Visible = False
+
+            ElseIf r = 1 Then
+
+                FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "0", False)
+
+                r = 0
+                Me.Focus()
+                Button5.Visible = True
+
+                Panel1.Dock = DockStyle.None
+
+                Panel1.BorderStyle = BorderStyle.FixedSingle
+                AxShockwaveFlash1.Dock = DockStyle.None
+                AxShockwaveFlash1.Height = 302
+                Panel1.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+                ' This puts the panel 18 pixels in from the list's right edge. With the designer
+                ' sizes, 12 + 600 - 18 - 386 = 208.
+                Panel1.Left = ListView1.Left + ListView1.Width - 18 - Panel1.Width
+                Button10.Visible = True
+                Button5.Visible = True
+                Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+                Me.WindowState = FormWindowState.Normal
+                ' Timer2 waits 50 ms and then nudges the control's size after the form has
+                ' finished changing back.
+                Timer2.Enabled = True
+            End If
+
+        End If
+
+    End Sub
+
+
+    Private Sub AxShockwaveFlash1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxShockwaveFlash1.Enter
+
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Try
+            f.Kill()
+        Catch ex As Exception
+
+        End Try
+        Timer1.Enabled = False
+        Me.Close()
+
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        MenuItem3_Click()
+    End Sub
+
+    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        MenuItem7_Click()
+
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        MenuItem6_Click()
+
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        MenuItem1_Click()
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        ' Widening by one pixel and restoring it forces the ActiveX control to lay itself out
+        ' again at its restored size.
+        AxShockwaveFlash1.Width += 1
+        AxShockwaveFlash1.Width -= 1
+        Timer2.Enabled = False
+
+    End Sub
+
+    ''' <summary>
+    ''' Escape repeats the windowed branch of the command handler and also resets CtlScale to
+    ''' "NoScale".
+    ''' </summary>
+    Private Sub AxShockwaveFlash1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles AxShockwaveFlash1.PreviewKeyDown
+        If e.KeyCode = Keys.Escape Then
+
+            FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "0", False)
+
+            r = 0
+            Button10.Visible = True
+            Button5.Visible = True
+            Me.Focus()
+
+            Panel1.Dock = DockStyle.None
+
+            Panel1.BorderStyle = BorderStyle.FixedSingle
+            AxShockwaveFlash1.Dock = DockStyle.None
+            AxShockwaveFlash1.Height = 302
+            Panel1.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+            Panel1.Left = ListView1.Left + ListView1.Width - 18 - Panel1.Width
+            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+            Me.WindowState = FormWindowState.Normal
+            AxShockwaveFlash1.CtlScale = "NoScale"
+            Timer2.Enabled = True
+
+        End If
+    End Sub
+
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        ' The result file is read only after the helper has exited. Timer1 polls this every tick
+        ' until then.
+        If f.HasExited = True Then
+            Timer1.Enabled = False
+
+            rt = New StreamReader(My.Application.Info.DirectoryPath & "\CLZA2.PXD")
+
+
+            Do
+
+                Dim m As String = rt.ReadLine()
+
+                ' At end of file ReadLine returns Nothing, which equals "" in Visual Basic.
+                ' Reading therefore stops at the end or at the first empty line, and later lines
+                ' are ignored.
+                If m = "" Then
+
+
+                    GoTo here
+
+                Else
+
+                    Dim w As Integer = CInt(FileLen(m))
+                    Dim t As String = w.ToString
+                    Dim s As String = ""
+                    If w < 1024 Then
+
+
+                        s = w.ToString & " " & "Bytes"
+
+                    ElseIf w >= 1024 And w < 1048576 Then
+
+
+                        ' Dividing and then cutting the text after two decimals truncates rather
+                        ' than rounds. For example, 1500 / 1024 = 1.46484375 becomes "1.46 KB".
+                        t = Val(t) / 1024
+
+                        Dim kilot As New RichTextBox
+                        kilot.Text = t
+                        ' The text comes from the current culture. If the decimal separator is not
+                        ' ".", Find fails and all the digits are kept.
+                        If kilot.Find(".") >= 0 Then
+                            kilot.SelectionStart += 3
+                            kilot.SelectionLength = kilot.TextLength
+                            kilot.SelectedText = ""
+                        End If
+
+                        s = kilot.Text & " " & "KB"
+
+
+                    ElseIf w >= 1048576 And w < 1073741824 Then
+
+                        t = Val(t) / 1048576
+
+                        Dim megat As New RichTextBox
+                        megat.Text = t
+                        If megat.Find(".") >= 0 Then
+                            megat.SelectionStart += 3
+                            megat.SelectionLength = megat.TextLength
+                            megat.SelectedText = ""
+                        End If
+
+                        s = megat.Text & " " & "MB"
+
+                    End If
+
+
+                    ' Files of 1073741824 bytes or more match no branch, so their size text stays
+                    ' empty.
+                    Dim w2 As Integer = 2
+
+                    Dim itemx(3) As String
+
+                    itemx(0) = My.Computer.FileSystem.GetFileInfo(m).Extension
+
+                    itemx(1) = s
+
+                    itemx(2) = My.Computer.FileSystem.GetFileInfo(m).CreationTime
+
+                    itemx(3) = m
+
+                    ' The subitem order is extension, size, date, then full path. Other handlers
+                    ' read the path as SubItems(4), so this order must not change.
+                    Me.ListView1.Items.Add(My.Computer.FileSystem.GetName(m)).SubItems.AddRange(itemx)
+
+
+                End If
+            Loop
+
+here:
+            Dim w3 As Integer = 55
+
+            Try
+                ' Both helper files are removed so the next search starts with no old results. A
+                ' missing file is ignored.
+                Kill(My.Application.Info.DirectoryPath & "\CLZA2.PXD")
+
+            Catch exx As Exception
+
+            End Try
+            Try
+                Kill(My.Application.Info.DirectoryPath & "\CLZA.PXD")
+            Catch exxx As Exception
+
+            End Try
+            rt.Close()
+
+            Button10.Enabled = True
+            Label9.Visible = False
+            MsgBox("Search Completed.", MsgBoxStyle.Information, "Flash Manager")
+
+        End If
+
+
+    End Sub
+
+    Private Sub Dialog1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+
+    End Sub
+
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+
+        Dim folb2 As New FolderBrowserDialog
+        ' The browser starts from the previously chosen folder when there is one.
+        If TextBox1.Text <> "" Then
+            Try
+                folb2.SelectedPath = TextBox1.Text
+            Catch ex As Exception
+
+            End Try
+        End If
+
+
+        folb2.ShowNewFolderButton = True
+
+        If folb2.ShowDialog = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = folb2.SelectedPath
+        End If
+
+    End Sub
+
+    Private Sub Button10_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
+        Panel3.Visible = True
+        Button10.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Only the input for the chosen mode is enabled, and Button1_Click reads whichever radio
+    ''' button is checked.
+    ''' </summary>
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked = True Then
+
+
+            ComboBox1.Enabled = True
+
+            TextBox1.Enabled = False
+            Button9.Enabled = False
+
+        Else
+
+            ComboBox1.Enabled = False
+
+            TextBox1.Enabled = True
+            Button9.Enabled = True
+
+        End If
+    End Sub
+
+    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        MsgBox("Use this tool to search the drives of the computer for flash files (*.swf , *.flv , *.f4v).", MsgBoxStyle.Information, "Flash Manager")
+    End Sub
+End Class
