@@ -9,7 +9,7 @@ Partial Public Class Form1
 
     Private k As Boolean
     Public SC As Integer
-    Private AP As String
+    Private AP As String = My.Application.Info.DirectoryPath
     Private NPA As String
     Private IsFLV As Boolean
     Private OPx As String

@@ -41,6 +41,7 @@ Partial Public Class Form1
     Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
 #End Region
     Dim ComboBox1
+    Dim j As AxShockwaveFlashObjects.AxShockwaveFlash
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each player file is copied only when missing, so existing copies are never overwritten;
