@@ -17,8 +17,8 @@ Partial Public Class Form1
     Private r As Integer
     Private pa As Integer
     Private uoz As Integer
-    Private AM As Integer
-    Private SM As String
+    Private AM As Integer = -1
+    Private SM As String = "-1"
 
     Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem29 As System.Windows.Forms.MenuItem
@@ -41,7 +41,7 @@ Partial Public Class Form1
 #Region "Button2_Click, ListView1_KeyDown, ListBox1_SelectedIndexChanged, ARCO, TRYW, KL"
 
 
-    Private Sub Button2_Click()
+    Private Sub Button2_Click() Handles Button5.Click
         If ListView1.SelectedIndices.Count <> 0 Then
             If MsgBox("Are you sure you want to delete the selected item(s) ?", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Flash Manager") = MsgBoxResult.Ok Then
                 Dim i As Integer

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim IsSQ As Boolean
+    Dim IsSQ As Boolean = True
     Dim cvvv As Integer
 
     Friend WithEvents MenuItem28 As System.Windows.Forms.MenuItem
@@ -127,7 +127,7 @@ Partial Public Class Form1
     ''' Enters full screen only from the sizable window. It keeps r and SCH2.PXD in step with the
     ''' toggle in FLASHOCX_FSCommand.
     ''' </summary>
-    Private Sub MenuItem13_Click()
+    Private Sub MenuItem13_Click() Handles MenuItem13.Click
         If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable Then
             FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "1", False)
             r = 1
