@@ -108,6 +108,43 @@ Partial Public Class Form1
             End
         End If
         ' An argument that is exactly "|z" opens nothing, but the playlist menu is still built.
+        OpenArg(A3)
+        Dim PL1 As String
+        ' The Playlists folder sits in the parent of the application folder; GetFiles raises an
+        ' error if it does not exist.
+        For Each foundFile As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
+            PL1 = foundFile
+            ' Only files ending exactly in ".PLXD" are listed; ".plxd" files are skipped.
+            If FileIO.FileSystem.GetFileInfo(PL1).Extension = ".PLXD" Then
+                Dim SA3 As New ToolStripMenuItem
+                ' Replace removes every copy of the extension text, e.g. "My.PLXDlist.PLXD" is
+                ' shown as "Mylist".
+                SA3.Text = FileIO.FileSystem.GetName(PL1).Replace(FileIO.FileSystem.GetFileInfo(PL1).Extension, "")
+                SA3.Font = Me.Font
+                plbb.DropDownItems.Add(SA3)
+            End If
+        Next
+        ' The fixed entries always come after the playlists: separator, cced, separator, asd.
+        Dim SEPT1 As New ToolStripSeparator
+        plbb.DropDownItems.Add(SEPT1)
+        plbb.DropDownItems.Add(cced)
+        Dim SEPT2 As New ToolStripSeparator
+        plbb.DropDownItems.Add(SEPT2)
+        plbb.DropDownItems.Add(asd)
+
+        ListView1.ContextMenu = ContextMenu2
+        'END loading
+        j = FLASHOCX
+        ' Timer5 starts only after the movie and menus are set up.
+        Timer5.Enabled = True
+        ' Setting TopMost on and off brings the window to the front without keeping it above other
+        ' windows.
+        Me.TopMost = True
+        Me.Focus()
+        Me.TopMost = False
+    End Sub
+
+    Private Sub OpenArg(ByVal A3 As String)
         If A3.Length = 2 Then
         Else
             Dim A5 As String
@@ -157,39 +194,6 @@ Partial Public Class Form1
                 Label2.Text = FLASHOCX.CurrentFrame.ToString & " / " & FLASHOCX.TotalFrames.ToString
             End If
         End If
-        Dim PL1 As String
-        ' The Playlists folder sits in the parent of the application folder; GetFiles raises an
-        ' error if it does not exist.
-        For Each foundFile As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
-            PL1 = foundFile
-            ' Only files ending exactly in ".PLXD" are listed; ".plxd" files are skipped.
-            If FileIO.FileSystem.GetFileInfo(PL1).Extension = ".PLXD" Then
-                Dim SA3 As New ToolStripMenuItem
-                ' Replace removes every copy of the extension text, e.g. "My.PLXDlist.PLXD" is
-                ' shown as "Mylist".
-                SA3.Text = FileIO.FileSystem.GetName(PL1).Replace(FileIO.FileSystem.GetFileInfo(PL1).Extension, "")
-                SA3.Font = Me.Font
-                plbb.DropDownItems.Add(SA3)
-            End If
-        Next
-        ' The fixed entries always come after the playlists: separator, cced, separator, asd.
-        Dim SEPT1 As New ToolStripSeparator
-        plbb.DropDownItems.Add(SEPT1)
-        plbb.DropDownItems.Add(cced)
-        Dim SEPT2 As New ToolStripSeparator
-        plbb.DropDownItems.Add(SEPT2)
-        plbb.DropDownItems.Add(asd)
-
-        ListView1.ContextMenu = ContextMenu2
-        'END loading
-        j = FLASHOCX
-        ' Timer5 starts only after the movie and menus are set up.
-        Timer5.Enabled = True
-        ' Setting TopMost on and off brings the window to the front without keeping it above other
-        ' windows.
-        Me.TopMost = True
-        Me.Focus()
-        Me.TopMost = False
     End Sub
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
