@@ -74,6 +74,8 @@ Public NotInheritable Class AboutBox4
         If r > 1 Then
             MsgBox(r.ToString + " Items are copied.", MsgBoxStyle.Information, "Flash Manager")
         End If
+        ' Form1's Move waits for this OK before it takes the items out of the open playlist.
+        DialogResult = Windows.Forms.DialogResult.OK
         Close()
     End Sub
 End Class
