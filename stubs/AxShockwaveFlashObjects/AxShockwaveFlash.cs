@@ -40,7 +40,14 @@ namespace AxShockwaveFlashObjects
         }
 
         public AxHost.State OcxState { get; set; }
-        public int ScaleMode { get; set; }
+        private static readonly string[] scales = { "ShowAll", "NoBorder", "ExactFit", "NoScale" };
+
+        /// <summary>ScaleMode and CtlScale are one setting, as in the control: 0 ShowAll, 1 NoBorder, 2 ExactFit, 3 NoScale.</summary>
+        public int ScaleMode
+        {
+            get { return Math.Max(0, Array.IndexOf(scales, CtlScale)); }
+            set { if (value >= 0 && value < scales.Length) CtlScale = scales[value]; }
+        }
         public int AlignMode { get; set; }
         public string CtlScale { get; set; } = "ShowAll";
         public string Quality2 { get; set; } = "High";
