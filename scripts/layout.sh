@@ -15,7 +15,7 @@ for part in 001_ConsoleApplication1/src 002_ConsoleApplication1/src 004_WindowsA
   [ -d "$(out $part)" ] && cp -r "$(out $part)"/. "$data/"
 done
 stub="$(out stubs/AxShockwaveFlashObjects)/AxInterop.ShockwaveFlashObjects.dll"
-cp "$stub" "$data/" && cp "$stub" "$data/FPEP/"
+for d in "" FPEP FPEP2 FPEP3; do cp "$stub" "$data/$d/"; done
 # The gallery player that FGE packs, with what it needs beside it.
 if [ -d "$(out 005_WindowsApplication1/src)" ]; then
   cp -r "$(out 005_WindowsApplication1/src)"/. "$data/FPEP3/"
@@ -26,7 +26,7 @@ blank() { for f in "$@"; do [ -e "$data/$f" ] || : > "$data/$f"; done; }
 blank ef3.swf SkinOverPlayStopSeekFullVol.swf SkinUnderPlayStopSeekFullVol.swf \
   Interop.ShockwaveFlashObjects.dll PGE.exe SSE.exe \
   FPEP/ef3.swf FPEP/FPEE.PHXD FPEP/FPEE2.PHXD FPEP/FPEP.PHXD FPEP/FPEP2.PHXD FPEP/Interop.ShockwaveFlashObjects.dll \
-  FPEP2/ef3s.swf FPEP2/FPEE.PHXD FPEP2/FPEE2.PHXD FPEP2/FPEP.PHXD FPEP2/FPEP2.PHXD \
+  FPEP2/ef3s.swf FPEP2/Interop.ShockwaveFlashObjects.dll FPEP3/Interop.ShockwaveFlashObjects.dll FPEP2/FPEE.PHXD FPEP2/FPEE2.PHXD FPEP2/FPEP.PHXD FPEP2/FPEP2.PHXD \
   FPEP3/ef3c.swf FPEP3/FPEE.PHXD FPEP3/FPEP.PHXD FPEP3/FPEE.exe
 for v in VFILE VFILE2 VFILE3; do
   echo -n true > "$data/$v/SCH.PXD"; echo -n 0 > "$data/$v/SCH2.PXD"; echo -n 0 > "$data/$v/SCH3.PXD"

@@ -51,7 +51,7 @@ Public Class Form1
             If ARG = "" Then
                 ARG = "|z"
             Else
-                ARG = Chr(34) + "|z" + ARG
+                ARG = Chr(34) + "|z" + ARG + Chr(34)
             End If
             Dim pc As Process = New Process()
             pc.StartInfo.FileName = AP + "\Data\FM2.exe"

@@ -11,6 +11,12 @@ Public Module TestRunner
     Public Answer As DialogResult = DialogResult.OK
 
     Public Function Main(ByVal args() As String) As Integer
+        Dim probe As String = Environment.GetEnvironmentVariable("FM_PROBE")
+        If Not String.IsNullOrEmpty(probe) Then
+            ' Started in place of another program: tell the test what it was started with.
+            IO.File.WriteAllText(probe, String.Join(" ", args))
+            Return 0
+        End If
         Dim passed As Integer = 0, failed As Integer = 0
         Dim closer As New Timer With {.Interval = 200}
         AddHandler closer.Tick, Sub() CloseMessageBoxes()
