@@ -35,6 +35,9 @@ Public Class Dialog4
 
         ' The trailing backslash makes the root entry in mb a directory path, not a file name.
         Dim p2 As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\"
+        ' Mono has no Temporary Internet Files folder (it gives ""), which would search from the
+        ' drive root; the user's cache folder ($XDG_CACHE_HOME, else ~/.cache) stands for it.
+        If p2 = "\" Then p2 = If(Environment.GetEnvironmentVariable("XDG_CACHE_HOME"), Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\.cache") & "\"
 
         mb.Items.Add(p2)
         For Each path In IO.Directory.GetDirectories(p2)
