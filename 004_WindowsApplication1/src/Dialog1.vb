@@ -126,10 +126,8 @@ Public Class Dialog1
                 Timer1.Enabled = True
             Else
 
-                ' The drive root is cut from the entry text, which ends in "(X:\)". For "Local
-                ' Disk (C:\)" the last four characters are "C:\)", and the first three of them
-                ' give "C:\".
-                Dim l As String = ComboBox1.SelectedItem.ToString.Substring(ComboBox1.SelectedItem.ToString.Length - 4, 3)
+                ' The drive root is the name of the drive the entry was made from, such as "C:\".
+                Dim l As String = My.Computer.FileSystem.Drives(ComboBox1.SelectedIndex - 1).Name
 
                 ' Index 0 is "All drives", so entry i maps to drive i - 1. This only holds while
                 ' the drive list matches the one read at load.
@@ -147,9 +145,9 @@ Public Class Dialog1
             End If
         Else
 
-            ' The leading double quote keeps a path with spaces as one argument. With no closing
-            ' quote, the argument runs to the end of the command line.
-            f.StartInfo.Arguments = Chr(34) & TextBox1.Text
+            ' The quotes keep a path with spaces as one argument; a trailing backslash is doubled
+            ' so that it does not escape the closing quote, as in "C:\\".
+            f.StartInfo.Arguments = Chr(34) & TextBox1.Text & If(TextBox1.Text.EndsWith("\"), "\", "") & Chr(34)
 
             f.Start()
             Timer1.Enabled = True

@@ -3,12 +3,11 @@ Module Module1
     Dim o As StreamWriter
 
     ''' <summary>
-    ''' Searches the roots in the argument ("C:\|D:\|", "C:\" or a folder after a leading double
-    ''' quote) and writes the full path of every .swf, .flv and .f4v file, one a line, to CLZA2.PXD
-    ''' beside the program.
+    ''' Searches the roots in the argument ("C:\|D:\|", "C:\" or a quoted folder) and writes the
+    ''' full path of every .swf, .flv and .f4v file, one a line, to CLZA2.PXD beside the program.
     ''' </summary>
     Sub Main()
-        Dim a As String = String.Join(" ", My.Application.CommandLineArgs.ToArray()).TrimStart(Chr(34))
+        Dim a As String = String.Join(" ", My.Application.CommandLineArgs.ToArray())
         o = New StreamWriter(My.Application.Info.DirectoryPath & "\CLZA2.PXD", False)
         For Each root As String In a.Split("|"c)
             If root <> "" Then Search(root)
