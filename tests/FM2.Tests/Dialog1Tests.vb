@@ -1,5 +1,5 @@
 ' Computer Drives Searcher (Dialog1) as Form1's Tools menu opens it: CLZA2.exe searches, the list
-' shows what it found.
+' shows what it found, and View, Copy... and Add to a playlist... work on the list.
 Public Class Dialog1Tests
 
     Private Shared Function Tree() As String
@@ -19,7 +19,22 @@ Public Class Dialog1Tests
         Return d.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(2).Text & " " & i.SubItems(4).Text).ToArray()
     End Function
 
-    Public Sub TestFolderSearchListsFlashFiles()
+    ' Answers the next folder browser with a path, as a user choosing it and pressing OK.
+    Private Shared Sub AnswerFolderDialog(ByVal folder As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                Dim fm As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = "Browse For Folder")
+                If fm Is Nothing Then Exit Sub
+                t.Stop()
+                Dim box As Object = fm.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)
+                GetType(FolderBrowserDialog).GetField("selectedPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(box, folder)
+                fm.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+            End Sub
+        t.Start()
+    End Sub
+
+    Public Sub TestFolderSearchThenViewCopyAndAddToPlaylist()
         Dim f = WindowsApplication1.My.MyProject.Forms
         Dim root As String = Tree()
         f.Form1.MenuItem19.PerformClick()
@@ -30,6 +45,27 @@ Public Class Dialog1Tests
         Dim want As String() = {".SWF 13 Bytes " & root & "/a.SWF", ".flv 1.49 KB " & root & "/s/b.flv", ".F4v 1.90 MB " & root & "/s/t/c.F4v"}
         Check(rows.Length = 3 AndAlso want.All(Function(w) rows.Contains(w)), "rows: " & String.Join(" | ", rows))
         Check(Not File.Exists(Application.StartupPath & "/CLZA2.PXD"), "result file removed")
+        Dim a As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "a.SWF")
+        Dim b As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "b.flv")
+        b.Selected = True
+        d.ListView1.FocusedItem = b
+        d.Button7.PerformClick()
+        Check(d.AxShockwaveFlash1.Movie.EndsWith("EXLPA.swf?VURL=" & root & "/s/b.flv"), "View plays a video in the video player movie")
+        a.Selected = True
+        d.ListView1.FocusedItem = a
+        d.Button7.PerformClick()
+        Check(d.Panel1.Visible AndAlso d.AxShockwaveFlash1.Movie = root & "/a.SWF" AndAlso d.AxShockwaveFlash1.TotalFrames = 3, "View previews the movie")
+        Directory.CreateDirectory(root & "/to")
+        AnswerFolderDialog(root & "/to")
+        d.Button8.PerformClick()
+        Check(File.Exists(root & "/to/a.SWF") AndAlso File.Exists(root & "/to/b.flv") AndAlso Shown.Last() = "Flash Manager: 2 File(s) is copied.", "Copy copies the selected files")
+        Dim pl As String = Application.StartupPath & "/../Playlists/d1.PLXD"
+        File.WriteAllLines(pl, {"1", "old \ /x/old.swf"})
+        d.Button4.PerformClick()
+        f.AboutBox8.ListBox1.SelectedItem = "d1"
+        f.AboutBox8.Button2.PerformClick()
+        Check(File.ReadAllLines(pl).Length = 4 AndAlso File.ReadAllLines(pl)(3) = "old \ /x/old.swf", "two items added before the old one")
+        File.Delete(pl)
         d.Close()
         Directory.Delete(root, True)
     End Sub
