@@ -54,7 +54,7 @@ Public Class Form1
                 ARG = Chr(34) + "|z" + ARG + Chr(34)
             End If
             Dim pc As Process = New Process()
-            pc.StartInfo.FileName = AP + "\Data\FM2.exe"
+            pc.StartInfo.FileName = IO.Path.Combine(AP, "Data", "FM2.exe")
             pc.StartInfo.Arguments = ARG
             ' Clears any path left by an earlier handoff before starting.
             FileIO.FileSystem.WriteAllText(OP + "FKZL2ZVASRRQWX\pch.pxd", "", False)

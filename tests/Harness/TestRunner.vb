@@ -14,7 +14,7 @@ Public Module TestRunner
         Dim probe As String = Environment.GetEnvironmentVariable("FM_PROBE")
         If Not String.IsNullOrEmpty(probe) Then
             ' Started in place of another program: tell the test what it was started with.
-            IO.File.WriteAllText(probe, String.Join(" ", args))
+            IO.File.WriteAllText(probe, AppDomain.CurrentDomain.BaseDirectory & vbLf & String.Join(" ", args))
             Return 0
         End If
         Dim passed As Integer = 0, failed As Integer = 0

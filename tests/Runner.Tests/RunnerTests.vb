@@ -24,12 +24,12 @@ Public Class RunnerTests
         Dim runner As Process = StartRunner(root, probe, "/tmp/clip one.swf")
         Check(runner.WaitForExit(20000), "Runner ends after starting FM2")
         Check(WaitFor(Function() File.Exists(probe) AndAlso File.ReadAllText(probe) <> ""), "FM2 was started")
-        Check(File.ReadAllText(probe) = "|z/tmp/clip one.swf", "FM2 got " & File.ReadAllText(probe))
+        Check(File.ReadAllText(probe) = root & "/Data/" & vbLf & "|z/tmp/clip one.swf", "FM2 got " & File.ReadAllText(probe))
         Check(File.ReadAllText(handoff) = "", "the handoff file is cleared")
         File.Delete(probe)
         StartRunner(root, probe).WaitForExit(20000)
         Check(WaitFor(Function() File.Exists(probe) AndAlso File.ReadAllText(probe) <> ""), "FM2 was started without a path")
-        Check(File.ReadAllText(probe) = "|z", "FM2 got " & File.ReadAllText(probe))
+        Check(File.ReadAllText(probe).EndsWith("/Data/" & vbLf & "|z"), "FM2 got " & File.ReadAllText(probe))
     End Sub
 
     Public Sub TestRefusesWhenAFileIsMissing()
