@@ -227,7 +227,7 @@ Partial Public Class Form1
                 ' SC is increased before saving, so the first capture is 1.jpeg, and the new count
                 ' is stored in SCH4.PXD.
                 SC = SC + 1
-                screenshot.Save(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Screenshots\" & SC.ToString & ".jpeg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                screenshot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 FileIO.FileSystem.WriteAllText(AP + "\SCH4.PXD", SC.ToString, False)
             End If

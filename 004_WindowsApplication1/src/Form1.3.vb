@@ -382,7 +382,7 @@ Partial Public Class Form1
                     ' Screenshots folder under the parent of the application folder. The new count
                     ' is then written to SCH4.PXD.
                     SC = SC + 1
-                    LU.Save(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Screenshots\" & SC.ToString & ".jpeg", Imaging.ImageFormat.Jpeg)
+                    LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
                     FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
                 End If
             End If
@@ -422,7 +422,7 @@ Partial Public Class Form1
                         ' is handled only while the form is borderless.
                         GU.CopyFromScreen(0, 0, 0, 0, FLASHOCX.Size)
                         SC = SC + 1
-                        LU.Save(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Screenshots\" & SC.ToString & ".jpeg", Imaging.ImageFormat.Jpeg)
+                        LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
                         FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
                         Timer3.Enabled = True
                     End If

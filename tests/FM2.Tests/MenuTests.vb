@@ -83,11 +83,9 @@ Public Class MenuTests
         hwnd.GetField("cached_window_state", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(h, FormWindowState.Maximized)
     End Sub
 
-    ''' <summary>Names of the screenshots saved. Mono's GDI+ takes the code's path as it is, so the
-    ''' file is named "<root>\Screenshots\<n>.jpeg" beside the root (MONO_IOMAP does not reach it).</summary>
+    ''' <summary>Names of the screenshots saved in <root>\Screenshots.</summary>
     Private Shared Function Shots() As String()
-        Dim mark As String = IO.Path.GetFileName(Root) & "\Screenshots\"
-        Return IO.Directory.GetFiles(IO.Path.GetDirectoryName(Root)).Where(Function(p) p.Contains(mark)).Select(Function(p) p.Substring(p.IndexOf(mark) + mark.Length)).Concat(IO.Directory.GetFiles(Root & "/Screenshots").Select(Function(p) IO.Path.GetFileName(p))).ToArray()
+        Return IO.Directory.GetFiles(Root & "/Screenshots").Select(Function(p) IO.Path.GetFileName(p)).ToArray()
     End Function
 
     Public Sub TestFullScreenF1AndEscape()
