@@ -145,12 +145,13 @@ public class GalleryTests
         TestRunner.Check(windowed(), "command back");
         player.RaiseFSCommand("lo20sk49", "fullScreen");
         TestRunner.Check(full(), "command full screen");
-        // Escape asks WindowState, which Mono reads back from the window manager: bare Xvfb has none.
-        if (TestRunner.WaitFor(() => form.WindowState == FormWindowState.Maximized, 1))
-        {
-            On(player, "OnPreviewKeyDown", new PreviewKeyDownEventArgs(Keys.Escape));
-            TestRunner.Check(windowed(), "Escape back");
-        }
+        // Escape asks WindowState, which Mono reads back from the window manager: bare Xvfb has
+        // none, so the test reports Maximized as one would.
+        var hwnd = typeof(Form).Assembly.GetType("System.Windows.Forms.Hwnd");
+        var h = hwnd.GetMethod("ObjectFromHandle").Invoke(null, new object[] { form.Handle });
+        hwnd.GetField("cached_window_state", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).SetValue(h, FormWindowState.Maximized);
+        On(player, "OnPreviewKeyDown", new PreviewKeyDownEventArgs(Keys.Escape));
+        TestRunner.Check(form.FormBorderStyle == FormBorderStyle.Sizable && side.Visible && Read("SCH2.PXD") == "0", "Escape back");
         form.Close();
     }
 
