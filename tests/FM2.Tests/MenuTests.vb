@@ -97,6 +97,7 @@ Public Class MenuTests
         Key(f1.ListView1, Keys.Escape)
         Check(f1.FormBorderStyle = FormBorderStyle.Sizable AndAlso f1.MainMenu1.MenuItems(0).Visible AndAlso f1.Downp.Visible AndAlso f1.Panel2.Visible, "Escape restores them")
         Check(IO.File.ReadAllText(Data & "/SCH2.PXD") = "0", "SCH2.PXD is 0")
+        Check(WaitFor(Function() Not f1.Timer2.Enabled, 3), "the control is laid out again once")
     End Sub
 
     Public Sub TestPlayAsSequence()
