@@ -19,21 +19,6 @@ Public Class Dialog1Tests
         Return d.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(2).Text & " " & i.SubItems(4).Text).ToArray()
     End Function
 
-    ' Answers the next folder browser with a path, as a user choosing it and pressing OK.
-    Private Shared Sub AnswerFolderDialog(ByVal folder As String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                Dim fm As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = "Browse For Folder")
-                If fm Is Nothing Then Exit Sub
-                t.Stop()
-                Dim box As Object = fm.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fm)
-                GetType(FolderBrowserDialog).GetField("selectedPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(box, folder)
-                fm.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-            End Sub
-        t.Start()
-    End Sub
-
     Public Sub TestFolderSearchThenViewCopyAndAddToPlaylist()
         Dim f = WindowsApplication1.My.MyProject.Forms
         Dim root As String = Tree()
@@ -56,7 +41,7 @@ Public Class Dialog1Tests
         d.Button7.PerformClick()
         Check(d.Panel1.Visible AndAlso d.AxShockwaveFlash1.Movie = root & "/a.SWF" AndAlso d.AxShockwaveFlash1.TotalFrames = 3, "View previews the movie")
         Directory.CreateDirectory(root & "/to")
-        AnswerFolderDialog(root & "/to")
+        Pick(root & "/to")
         d.Button8.PerformClick()
         Check(File.Exists(root & "/to/a.SWF") AndAlso File.Exists(root & "/to/b.flv") AndAlso Shown.Last() = "Flash Manager: 2 File(s) is copied.", "Copy copies the selected files")
         Dim pl As String = Application.StartupPath & "/../Playlists/d1.PLXD"

@@ -51,24 +51,6 @@ Public Class Form1Tests
         target.GetType().GetMethod(method, Flags).Invoke(target, {e})
     End Sub
 
-    ''' <summary>Answers the next file dialog with the given file name text, as a user types it and presses Open.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal text As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    Dim owner = f.GetType().GetField("owner", Flags)
-                    If owner IsNot Nothing AndAlso TypeOf owner.GetValue(f) Is FileDialog Then
-                        t.Stop()
-                        Dim d As FileDialog = owner.GetValue(f)
-                        CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(d), ComboBox).Text = text
-                        GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Flags).Invoke(d, {Nothing, EventArgs.Empty})
-                    End If
-                Next
-            End Sub
-        t.Start()
-    End Sub
-
     Private Shared Sub SelectPlaylist(ByVal f As WindowsApplication1.Form1, ByVal name As String)
         Dim item As ToolStripItem = f.plbb.DropDownItems.Cast(Of ToolStripItem)().FirstOrDefault(Function(i) i.Text = name)
         Raise(f.plbb, "OnDropDownItemClicked", New ToolStripItemClickedEventArgs(If(item, New ToolStripMenuItem(name))))
@@ -88,7 +70,7 @@ Public Class Form1Tests
             f.TrackBar1.Value = 12
             Raise(f.TrackBar1, "OnScroll", EventArgs.Empty)
             Check(f.FLASHOCX.CurrentFrame = 12 AndAlso f.Label2.Text = "12 / 30", "the track bar moves the frame")
-            AnswerFileDialog(Swf(dir & "/n.swf", 7))
+            Pick(Swf(dir & "/n.swf", 7))
             f.MenuItem4.PerformClick()
             Check(f.FLASHOCX.Movie = dir & "/n.swf" AndAlso f.Label2.Text = "0 / 7" AndAlso f.TrackBar1.Maximum = 7, "File > Open loads the movie: 0 / 7")
         Finally
@@ -122,7 +104,7 @@ Public Class Form1Tests
         Check(IO.File.Exists(Pl(name)) AndAlso f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the new playlist is a file and a menu entry")
         SelectPlaylist(f, name)
         Check(f.plbb.Text = name AndAlso f.ListView1.Items.Count = 0, "the empty playlist is open")
-        AnswerFileDialog("""" & a & """ """ & b & """")
+        Pick("""" & a & """ """ & b & """")
         f.MenuItem24.PerformClick()
         Check(IO.File.ReadAllLines(Pl(name)).SequenceEqual({"2", "a \ " & a, "b \ " & b}), "Add files writes count and name \ path lines")
         f.ListView1.Items(0).Selected = True
@@ -141,7 +123,7 @@ Public Class Form1Tests
         Dim name As String = "imp" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim src As String = Folder() & "/" & name & ".PLXD"
         IO.File.WriteAllLines(src, {"1", "x \ /nowhere/x.swf"})
-        AnswerFileDialog(src)
+        Pick(src)
         f.MenuItem59.PerformClick()
         Check(IO.File.ReadAllText(Pl(name)) = IO.File.ReadAllText(src), "Import copies the playlist file")
         Check(Shown.Contains("Flash Manager: One playlist was imported.") AndAlso f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the imported playlist is in the menu")

@@ -54,28 +54,6 @@ Public Class MenuTests
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
-    ''' <summary>Answers the next file or folder picker with a path (the picker blocks otherwise).</summary>
-    Private Shared Sub Pick(ByVal path As String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If fm.GetType().Name <> "DialogForm" Then Continue For
-                    t.Stop()
-                    Dim field = Function(ty As Type, name As String) ty.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Dim d As Object = field(fm.GetType(), "owner").GetValue(fm)
-                    If TypeOf d Is FolderBrowserDialog Then
-                        CType(d, FolderBrowserDialog).SelectedPath = path
-                        fm.DialogResult = DialogResult.OK
-                    Else
-                        CType(field(GetType(FileDialog), "fileNameComboBox").GetValue(d), ComboBox).Text = path
-                        CType(field(GetType(FileDialog), "openSaveButton").GetValue(d), Button).PerformClick()
-                    End If
-                Next
-            End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>Xvfb runs no window manager to grant Maximized: say so as one would.</summary>
     Private Shared Sub Maximized(ByVal fm As Form)
         Dim hwnd As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")

@@ -137,7 +137,7 @@ Public Class ToolsTests
         f.AboutBox13.Button2.PerformClick()
         Check(d.ListView1.Items.Count = 1 AndAlso d.ListView1.Items(0).Tag.ToString() = "list0" AndAlso d.Znams = 1, "the file and its hidden list")
         d.ListView1.Items(0).Selected = True
-        AnswerFileDialog(dir & "/x.txt")
+        Pick(dir & "/x.txt")
         d.Button6.PerformClick()
         Check(CType(d.Controls("list0"), ListBox).Items.Count = 1, "the extra file is in the item's list")
         d.TextBox1.Text = dir & "/g.exe"
@@ -147,32 +147,5 @@ Public Class ToolsTests
         Check(s.IndexOf("a.swfb|'13'FWS") > 0 AndAlso s.IndexOf("x.txtc|'3'abc") > s.IndexOf("a.swfb|'13'"), "the file and then its extra are packed")
         d.Close()
         IO.File.Delete(pl)
-    End Sub
-
-    ' Answers the next file dialog with a path, as a user typing it and pressing Open.
-    Private Shared Sub AnswerFileDialog(ByVal path As String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    Dim box As ComboBox = Nothing, open As Button = Nothing
-                    Dim todo As New Stack(Of Control)(fm.Controls.Cast(Of Control)())
-                    Do While todo.Count > 0
-                        Dim c As Control = todo.Pop()
-                        If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then box = CType(c, ComboBox)
-                        If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Open" Then open = CType(c, Button)
-                        For Each k As Control In c.Controls
-                            todo.Push(k)
-                        Next
-                    Loop
-                    If box IsNot Nothing AndAlso open IsNot Nothing Then
-                        t.Stop()
-                        box.Text = path
-                        open.PerformClick()
-                        Exit For
-                    End If
-                Next
-            End Sub
-        t.Start()
     End Sub
 End Class

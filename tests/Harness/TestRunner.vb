@@ -56,6 +56,28 @@ Public Module TestRunner
         If Not condition Then Throw New Exception("check failed: " & what)
     End Sub
 
+    ''' <summary>Answers the next file or folder picker with a path (the picker blocks otherwise).</summary>
+    Public Sub Pick(ByVal path As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If fm.GetType().Name <> "DialogForm" Then Continue For
+                    t.Stop()
+                    Dim field = Function(ty As Type, name As String) ty.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim d As Object = field(fm.GetType(), "owner").GetValue(fm)
+                    If TypeOf d Is FolderBrowserDialog Then
+                        CType(d, FolderBrowserDialog).SelectedPath = path
+                        fm.DialogResult = DialogResult.OK
+                    Else
+                        CType(field(GetType(FileDialog), "fileNameComboBox").GetValue(d), ComboBox).Text = path
+                        CType(field(GetType(FileDialog), "openSaveButton").GetValue(d), Button).PerformClick()
+                    End If
+                Next
+            End Sub
+        t.Start()
+    End Sub
+
     Private Sub CloseMessageBoxes()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" Then
