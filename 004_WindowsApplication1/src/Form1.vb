@@ -125,6 +125,8 @@ Partial Public Class Form1
             End If
         Next
         ' The fixed entries always come after the playlists: separator, cced, separator, asd.
+        ' They leave the designer's menu first: Mono's Add, unlike .NET's, leaves them there too.
+        ToolStripDropDownButton1.DropDownItems.Clear()
         Dim SEPT1 As New ToolStripSeparator
         plbb.DropDownItems.Add(SEPT1)
         plbb.DropDownItems.Add(cced)

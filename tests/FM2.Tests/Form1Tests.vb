@@ -56,6 +56,16 @@ Public Class Form1Tests
         Raise(f.plbb, "OnDropDownItemClicked", New ToolStripItemClickedEventArgs(If(item, New ToolStripMenuItem(name))))
     End Sub
 
+    ''' <summary>Opens the playlist drop-down and clicks one of its rows, as the user does.</summary>
+    Private Shared Sub Choose(ByVal f As WindowsApplication1.Form1, ByVal text As String)
+        f.plbb.ShowDropDown()
+        Dim row As ToolStripItem = f.plbb.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = text)
+        Dim at As New MouseEventArgs(MouseButtons.Left, 1, row.Bounds.X + 5, row.Bounds.Y + 5, 0)
+        For Each m As String In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            Raise(f.plbb.DropDown, m, at)
+        Next
+    End Sub
+
     Public Sub TestOpenSwfFromCommandLineAndFileOpenThenPlayPauseStopSeek()
         Dim dir As String = Folder()
         Dim f = Started("|z" & Swf(dir & "/m.swf", 30))
@@ -97,7 +107,7 @@ Public Class Form1Tests
         Dim a As String = Swf(dir & "/a.swf", 5), b As String = dir & "/b.flv"
         IO.File.WriteAllText(b, "FLV")
         Dim name As String = "pl" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        f.cced.PerformClick()
+        Choose(f, "Create a new playlist...")
         Dim add = WindowsApplication1.My.MyProject.Forms.AboutBox2
         add.TextBox1.Text = name
         add.Button2.PerformClick()
@@ -128,7 +138,7 @@ Public Class Form1Tests
         Check(IO.File.ReadAllText(Pl(name)) = IO.File.ReadAllText(src), "Import copies the playlist file")
         Check(Shown.Contains("Flash Manager: One playlist was imported.") AndAlso f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the imported playlist is in the menu")
         SelectPlaylist(f, name)
-        f.asd.PerformClick()
+        Choose(f, "Delete a playlist...")
         Dim del = WindowsApplication1.My.MyProject.Forms.AboutBox15
         del.ListBox1.SelectedItem = name
         Answer = DialogResult.Yes
