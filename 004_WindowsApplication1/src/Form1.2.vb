@@ -235,10 +235,10 @@ Partial Public Class Form1
 
         Dim g As Integer
 
-        ' Escape only acts in maximized mode: it writes "0" to SCH2.PXD and brings back menus,
-        ' panels and the window border.
+        ' Escape only acts in full screen (borderless): it writes "0" to SCH2.PXD and brings back
+        ' menus, panels and the window border.
         If e.KeyCode = Keys.Escape Then
-            If Me.WindowState = FormWindowState.Maximized Then
+            If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                 FileIO.FileSystem.WriteAllText(AP + "\SCH2.PXD", "0", False)
                 r = 0
                 Me.Focus()

@@ -276,6 +276,7 @@ Partial Class Form1
         '
         'M0
         '
+        Me.M0.Checked = True
         Me.M0.Index = 0
         Me.M0.Text = "Auto"
         '

@@ -533,7 +533,11 @@ namespace WindowsApplication1
         private void Form1_Load(object sender, EventArgs e)
         {
             IEnumerator enumerator = null;
-            foreach (string directory in System.IO.Directory.GetDirectories(this.UZ))
+            // The six-character prefix of each folder name is the item's place; Mono does not
+            // return the names sorted, as Windows does.
+            string[] directories = System.IO.Directory.GetDirectories(this.UZ);
+            Array.Sort(directories, StringComparer.OrdinalIgnoreCase);
+            foreach (string directory in directories)
             {
                 this.Dlist.Items.Add(directory);
             }
@@ -737,7 +741,7 @@ namespace WindowsApplication1
             }
             if (e.KeyCode == Keys.Escape)
             {
-                if (base.WindowState == FormWindowState.Maximized)
+                if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
                     this.r = 0;
@@ -846,7 +850,7 @@ namespace WindowsApplication1
             }
             if (e.KeyCode == Keys.Escape)
             {
-                if (base.WindowState == FormWindowState.Maximized)
+                if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
                     this.r = 0;

@@ -54,13 +54,6 @@ Public Class MenuTests
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
-    ''' <summary>Xvfb runs no window manager to grant Maximized: say so as one would.</summary>
-    Private Shared Sub Maximized(ByVal fm As Form)
-        Dim hwnd As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
-        Dim h As Object = hwnd.GetMethod("ObjectFromHandle").Invoke(Nothing, {fm.Handle})
-        hwnd.GetField("cached_window_state", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(h, FormWindowState.Maximized)
-    End Sub
-
     ''' <summary>Names of the screenshots saved in <root>\Screenshots.</summary>
     Private Shared Function Shots() As String()
         Return IO.Directory.GetFiles(Root & "/Screenshots").Select(Function(p) IO.Path.GetFileName(p)).ToArray()
@@ -71,7 +64,6 @@ Public Class MenuTests
         GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f1, {New Message(), Keys.F1})
         Check(f1.FormBorderStyle = FormBorderStyle.None AndAlso Not f1.MainMenu1.MenuItems(0).Visible AndAlso Not f1.Downp.Visible AndAlso Not f1.Panel2.Visible, "F1 hides menus and panels")
         Check(IO.File.ReadAllText(Data & "/SCH2.PXD") = "1", "SCH2.PXD is 1")
-        Maximized(f1)
         Key(f1.ListView1, Keys.Escape)
         Check(f1.FormBorderStyle = FormBorderStyle.Sizable AndAlso f1.MainMenu1.MenuItems(0).Visible AndAlso f1.Downp.Visible AndAlso f1.Panel2.Visible, "Escape restores them")
         Check(IO.File.ReadAllText(Data & "/SCH2.PXD") = "0", "SCH2.PXD is 0")
@@ -95,6 +87,7 @@ Public Class MenuTests
 
     Public Sub TestScaleAndAlignNowAndNextMovie()
         Dim f1 = F()
+        Check(f1.M0.Checked, "Scale Mode shows Auto at start")
         OpenList("mt-scale", Movie("a.swf"), Movie("b.swf"))
         Sel(0)
         f1.M4.PerformClick()

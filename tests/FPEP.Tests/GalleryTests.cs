@@ -85,11 +85,10 @@ public class GalleryTests
     {
         var form = Open();
         var list = List(form);
-        var rows = list.Items.Cast<ListViewItem>().Select(i => i.Text + i.SubItems[1].Text).OrderBy(r => r);
-        TestRunner.Check(string.Join(",", rows) == "Clip.flv,Game.swf,Intro.swf", "items with types: " + string.Join(",", rows));
+        var rows = list.Items.Cast<ListViewItem>().Select(i => i.Text + i.SubItems[1].Text);
+        TestRunner.Check(string.Join(",", rows) == "Intro.swf,Clip.flv,Game.swf", "items with types, in folder order: " + string.Join(",", rows));
         TestRunner.Check(list.SelectedIndices.Count == 1 && list.SelectedIndices[0] == 0, "first selected");
-        string first = (string)list.Items[0].Tag;
-        TestRunner.Check(Player(form).Movie == (first.EndsWith(".flv") ? Dir + @"\ef3c.swf" : first) && Player(form).TotalFrames > 0, "first loaded");
+        TestRunner.Check(Player(form).Movie == Tag(list, "Intro") && Player(form).TotalFrames > 0, "first loaded");
         TestRunner.Check(form.Text == Path.GetFileNameWithoutExtension(Application.ExecutablePath), "title " + form.Text);
         form.Close();
     }
@@ -145,11 +144,6 @@ public class GalleryTests
         TestRunner.Check(windowed(), "command back");
         player.RaiseFSCommand("lo20sk49", "fullScreen");
         TestRunner.Check(full(), "command full screen");
-        // Escape asks WindowState, which Mono reads back from the window manager: bare Xvfb has
-        // none, so the test reports Maximized as one would.
-        var hwnd = typeof(Form).Assembly.GetType("System.Windows.Forms.Hwnd");
-        var h = hwnd.GetMethod("ObjectFromHandle").Invoke(null, new object[] { form.Handle });
-        hwnd.GetField("cached_window_state", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).SetValue(h, FormWindowState.Maximized);
         On(player, "OnPreviewKeyDown", new PreviewKeyDownEventArgs(Keys.Escape));
         TestRunner.Check(form.FormBorderStyle == FormBorderStyle.Sizable && side.Visible && Read("SCH2.PXD") == "0", "Escape back");
         form.Close();
