@@ -6,7 +6,7 @@
 #        scripts/start.sh Data/FM2.exe "|z[FILE]"      the main window itself
 #        scripts/start.sh Data/FDTZ.exe "ADDRESS|0"    the link detector (|1: rendered body too)
 #        scripts/start.sh Data/FGE.exe "FILE>EXTRA?|FILE>|TARGET.exe"   the gallery packer
-#        scripts/start.sh Data/CLZA2.exe '"FOLDER'     the drive/folder searcher
+#        scripts/start.sh Data/CLZA2.exe FOLDER        the drive/folder searcher ("A|B|": roots)
 #        scripts/start.sh gallery FOLDER               the gallery player (FPEP.exe) in FOLDER
 set -e
 root=$(cd "$(dirname "$0")/.." && pwd)

@@ -1,7 +1,8 @@
 ' Stand-in for System.Windows.Forms.WebBrowser, whose Mono engine never completes a navigation
 ' here. Compiled into the part that uses it under the same full name, so the given lines resolve
-' to it unchanged. Navigate downloads the page (http or file address; about:blank is an empty
-' page) and raises DocumentCompleted once Navigate has returned, as the real control does.
+' to it unchanged. Navigate downloads the page (http or file address; about:blank and a page
+' that can't be loaded are empty) and raises DocumentCompleted once Navigate has returned, as the
+' real control does.
 Namespace Global.System.Windows.Forms
 
     Public Class WebBrowser
@@ -19,9 +20,14 @@ Namespace Global.System.Windows.Forms
             If address.IsFile Then
                 page = IO.File.ReadAllText(address.LocalPath)
             ElseIf address.Scheme <> "about" Then
-                Using client As New Net.WebClient
-                    page = client.DownloadString(address)
-                End Using
+                ' A page that can't be loaded (connection, time-out, HTTP error) completes as an
+                ' empty page, as the real control completes with its error page.
+                Try
+                    Using client As New Net.WebClient
+                        page = client.DownloadString(address)
+                    End Using
+                Catch ex As Net.WebException
+                End Try
             End If
             DocumentText = page
             Document.Url = address

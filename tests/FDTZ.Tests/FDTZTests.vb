@@ -38,6 +38,16 @@ Public Class FDTZTests
         Check(links.SequenceEqual(expected), "links with the body: " & String.Join(" | ", links))
     End Sub
 
+    Public Sub TestPageThatCannotBeLoadedGivesAnEmptyList()
+        Dim closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        closed.Start()
+        Dim port As Integer = CType(closed.LocalEndpoint, Net.IPEndPoint).Port
+        closed.Stop()
+        Dim fdtz As Process = Process.Start("mono", "FDTZ.exe ""http://127.0.0.1:" & port & "/page.html|0""")
+        Check(fdtz.WaitForExit(30000), "FDTZ ends by itself on a refused address")
+        Check(File.ReadAllText("FDTZ2.PXD") = "", "and leaves an empty list")
+    End Sub
+
     Public Sub TestEndsAtOnceWithoutAnAddress()
         File.WriteAllText("FDTZ2.PXD", "old")
         Dim fdtz As Process = Process.Start("mono", "FDTZ.exe")
