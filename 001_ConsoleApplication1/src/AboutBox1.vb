@@ -90,7 +90,8 @@ mar1:
         ' The flag makes the scan run once.
         If o = 0 Then
             o = 1
-            Dim p As String = Webbrowser1.Document.Url.Host
+            Dim p As String = Webbrowser1.Document.Url.Authority
+            Dim page As Uri = Webbrowser1.Document.Url
             If Isc = 0 Then
                 Richtextbox1.Text = Webbrowser1.DocumentText
             Else
@@ -98,6 +99,8 @@ mar1:
                 ' found in both copies are deduplicated later.
                 Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml & Webbrowser1.DocumentText
             End If
+            ' A quote in front ends the walk back below at the start of the text.
+            Richtextbox1.Text = Label2.Text & Richtextbox1.Text
             Dim file As System.IO.StreamWriter
             ' Creates or overwrites the result file before parsing.
             file = New System.IO.StreamWriter(My.Application.Info.DirectoryPath & "\FDTZ2.PXD")
@@ -120,7 +123,7 @@ mar1:
                     Dim si As Integer = Richtextbox1.SelectionStart + 4
                     ' Walks back one character at a time to the opening quote. Label2 holds a
                     ' double quote.
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -143,12 +146,12 @@ mar1:
                         lem.SelectionLength = 1
                         If lem.SelectedText = "/" Then
                             lem.SelectedText = ""
-                            lem.Text = "http://" & p & "/" & lem.Text
+                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
                             Exit Do
                         End If
 
                         lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" Then
+                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
                             If lem.Text.Contains("=") Then
                                 lem.Find("=")
                                 lem.SelectionStart += 1
@@ -158,9 +161,9 @@ mar1:
                                 lem.SelectionLength = 3
                                 If lem.SelectedText = "../" Then
                                     lem.SelectedText = ""
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
                                 Else
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
                                 End If
                                 Exit Do
                             End If
@@ -223,7 +226,7 @@ mar1:
                     Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
                     Dim lem As New RichTextBox
                     Dim si As Integer = Richtextbox1.SelectionStart + 4
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -244,12 +247,12 @@ mar1:
                         lem.SelectionLength = 1
                         If lem.SelectedText = "/" Then
                             lem.SelectedText = ""
-                            lem.Text = "http://" & p & "/" & lem.Text
+                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
                             Exit Do
                         End If
 
                         lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" Then
+                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
                             If lem.Text.Contains("=") Then
                                 lem.Find("=")
                                 lem.SelectionStart += 1
@@ -259,9 +262,9 @@ mar1:
                                 lem.SelectionLength = 3
                                 If lem.SelectedText = "../" Then
                                     lem.SelectedText = ""
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
                                 Else
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
                                 End If
                                 Exit Do
                             End If
@@ -315,7 +318,7 @@ mar1:
                     Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
                     Dim lem As New RichTextBox
                     Dim si As Integer = Richtextbox1.SelectionStart + 4
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.SelectedText = "%22" Or Richtextbox1.SelectedText = "%27"
+                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -336,12 +339,12 @@ mar1:
                         lem.SelectionLength = 1
                         If lem.SelectedText = "/" Then
                             lem.SelectedText = ""
-                            lem.Text = "http://" & p & "/" & lem.Text
+                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
                             Exit Do
                         End If
 
                         lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" Then
+                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
                             If lem.Text.Contains("=") Then
                                 lem.Find("=")
                                 lem.SelectionStart += 1
@@ -351,9 +354,9 @@ mar1:
                                 lem.SelectionLength = 3
                                 If lem.SelectedText = "../" Then
                                     lem.SelectedText = ""
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
                                 Else
-                                    lem.Text = "http://" & p & "/" & lem.Text
+                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
                                 End If
                                 Exit Do
                             End If

@@ -81,6 +81,8 @@ Module Module1
 
 
                 Webbrowser1.Navigate(word)
+                ' DocumentCompleted comes through the message loop and ends the program.
+                Application.Run()
 
             End If
         Catch ex As Exception
@@ -107,7 +109,8 @@ Module Module1
 
             ' The host is read before the page is replaced by about:blank, since Document.Url
             ' changes with the new page.
-            Dim hostname As String = Webbrowser1.Document.Url.Host()
+            Dim hostname As String = Webbrowser1.Document.Url.Authority
+            Dim page As Uri = Webbrowser1.Document.Url
 
             ' Isc 0 scans the raw source only; otherwise the rendered body is scanned together
             ' with the source.
@@ -118,6 +121,8 @@ Module Module1
                 Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml() + Webbrowser1.DocumentText
 
             End If
+            ' A quote in front ends the walk back below at the start of the text.
+            Richtextbox1.Text = AboutBoxz.Label2.Text + Richtextbox1.Text
             Webbrowser1.Navigate("about:blank")
             Webbrowser1.Navigate("about:blank")
             Webbrowser1.Navigate("about:blank")
@@ -127,8 +132,6 @@ Module Module1
                 Listbox6.Items.Clear()
 
             End If
-
-            MsgBox("ss")
 
 
             For Each keyword As String In AboutBoxz.ListBox3.Items
@@ -143,8 +146,8 @@ Module Module1
                     Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
                     Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
             Or Richtextbox1.SelectedText = "'" _
-            Or Richtextbox1.SelectedText = "%22" _
-            Or Richtextbox1.SelectedText = "%27"
+            Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
+            Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -178,14 +181,14 @@ Module Module1
 
                         If operations1.SelectedText = "/" Then
                             operations1.SelectedText = ""
-                            operations1.Text = "http://" + hostname + "/" + operations1.Text
+                            operations1.Text = If(operations1.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations1.Text
                             Exit Do
 
                         Else
 
                             operations1.SelectionLength = 7
 
-                            If operations1.SelectedText = "http://" Then
+                            If operations1.SelectedText = "http://" Or operations1.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
@@ -197,14 +200,14 @@ Module Module1
                             Else
 
                                 operations1.SelectionLength = 3
-                                ' Only one leading "../" is stripped; the rest is joined to the
-                                ' host root.
+                                ' A leading "../" is joined to the page folder's parent, any
+                                ' other relative link to the page folder.
                                 If operations1.SelectedText = "../" Then
                                     operations1.SelectedText = ""
-                                    operations1.Text = "http://" + hostname + "/" + operations1.Text
+                                    operations1.Text = New Uri(page, "..").AbsoluteUri + operations1.Text
 
                                 Else
-                                    operations1.Text = "http://" + hostname + "/" + operations1.Text
+                                    operations1.Text = New Uri(page, ".").AbsoluteUri + operations1.Text
                                 End If
 
                                 Exit Do
@@ -288,8 +291,8 @@ Module Module1
                     Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
                     Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
      Or Richtextbox1.SelectedText = "'" _
-     Or Richtextbox1.SelectedText = "%22" _
-     Or Richtextbox1.SelectedText = "%27"
+     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
+     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -320,14 +323,14 @@ Module Module1
 
 
                             operations2.SelectedText = ""
-                            operations2.Text = "http://" + hostname + "/" + operations2.Text
+                            operations2.Text = If(operations2.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations2.Text
                             Exit Do
 
                         Else
 
                             operations2.SelectionLength = 7
 
-                            If operations2.SelectedText = "http://" Then
+                            If operations2.SelectedText = "http://" Or operations2.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
@@ -341,10 +344,10 @@ Module Module1
                                 operations2.SelectionLength = 3
                                 If operations2.SelectedText = "../" Then
                                     operations2.SelectedText = ""
-                                    operations2.Text = "http://" + hostname + "/" + operations2.Text
+                                    operations2.Text = New Uri(page, "..").AbsoluteUri + operations2.Text
 
                                 Else
-                                    operations2.Text = "http://" + hostname + "/" + operations2.Text
+                                    operations2.Text = New Uri(page, ".").AbsoluteUri + operations2.Text
                                 End If
 
                                 Exit Do
@@ -408,7 +411,7 @@ Module Module1
             Next
 
 
-            For Each keyword As String In AboutBoxz.ListBox4.Items
+            For Each keyword As String In AboutBoxz.ListBox5.Items
 
                 Do While Richtextbox1.Text.Contains(keyword)
 
@@ -417,8 +420,8 @@ Module Module1
                     Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
                     Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
      Or Richtextbox1.SelectedText = "'" _
-     Or Richtextbox1.SelectedText = "%22" _
-     Or Richtextbox1.SelectedText = "%27"
+     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
+     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
                         Richtextbox1.SelectionStart -= 1
                         Richtextbox1.SelectionLength = 1
                     Loop
@@ -449,14 +452,14 @@ Module Module1
 
 
                             operations3.SelectedText = ""
-                            operations3.Text = "http://" + hostname + "/" + operations3.Text
+                            operations3.Text = If(operations3.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations3.Text
                             Exit Do
 
                         Else
 
                             operations3.SelectionLength = 7
 
-                            If operations3.SelectedText = "http://" Then
+                            If operations3.SelectedText = "http://" Or operations3.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
@@ -470,10 +473,10 @@ Module Module1
                                 operations3.SelectionLength = 3
                                 If operations3.SelectedText = "../" Then
                                     operations3.SelectedText = ""
-                                    operations3.Text = "http://" + hostname + "/" + operations3.Text
+                                    operations3.Text = New Uri(page, "..").AbsoluteUri + operations3.Text
 
                                 Else
-                                    operations3.Text = "http://" + hostname + "/" + operations3.Text
+                                    operations3.Text = New Uri(page, ".").AbsoluteUri + operations3.Text
                                 End If
 
                                 Exit Do
