@@ -256,6 +256,7 @@ namespace WindowsApplication1
             // the next line would throw.
             webBrowser.DocumentText = " ";
             webBrowser.Document.Window.OpenNew("http://flashmanager.example/", "");
+            webBrowser.Dispose();
         }
     }
 }

@@ -549,7 +549,7 @@ namespace WindowsApplication1
                     object folder = RuntimeHelpers.GetObjectValue(enumerator.Current);
                     string mainFile = "";
                     // If several files contain the marker, the last one listed wins. If none does,
-                    // mainFile stays empty.
+                    // the folder is not an item and is skipped.
                     foreach (string file in System.IO.Directory.GetFiles(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(folder)))
                     {
                         if (file.Contains("o+0-z,vaq60mbb1_+"))
@@ -557,6 +557,7 @@ namespace WindowsApplication1
                             mainFile = file;
                         }
                     }
+                    if (mainFile == "") continue;
                     string name = WindowsApplication1.My.MyProject.Computer.FileSystem.GetDirectoryInfo(Microsoft.VisualBasic.FileIO.FileSystem.GetParentPath(mainFile)).Name;
                     // The display name is the folder name minus its first six characters. For
                     // example, a folder named "123456Intro" is listed as "Intro".

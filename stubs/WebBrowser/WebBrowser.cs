@@ -3,7 +3,7 @@
 // lines resolve to it unchanged. Document.Window.OpenNew hands the address to the system's browser.
 namespace System.Windows.Forms
 {
-    public class WebBrowser
+    public class WebBrowser : System.ComponentModel.Component
     {
         public string DocumentText { get; set; } = "";
         public HtmlDocument Document { get; } = new HtmlDocument();

@@ -83,6 +83,8 @@ public class GalleryTests
 
     public void TestLoadListsItemsAndPlaysFirst()
     {
+        // A folder without a main file is not an item.
+        Directory.CreateDirectory(Path.Combine(Dir, "Notes"));
         var form = Open();
         var list = List(form);
         var rows = list.Items.Cast<ListViewItem>().Select(i => i.Text + i.SubItems[1].Text);
