@@ -19,7 +19,7 @@ Public NotInheritable Class AboutBox11
             ' listed.
             If FileIO.FileSystem.GetFileInfo(Path).Extension = ".PLXD" Then
 
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(Path).Replace(FileIO.FileSystem.GetFileInfo(Path).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(Path))
 
             End If
 
@@ -33,7 +33,7 @@ Public NotInheritable Class AboutBox11
         Dim MFile As String
         Dim g() As String
         Dim ContentSize As String
-        Dim FileBytes As Integer
+        Dim FileBytes As Long
 
         Try
             If ListView1.SelectedIndices.Count = 0 Then
@@ -45,9 +45,7 @@ Public NotInheritable Class AboutBox11
 
             For Each o In ListView1.SelectedIndices
                 MFile = ListView1.Items.Item(o).tag
-                ' CInt throws for files over Integer.MaxValue bytes, which stops the loop and
-                ' shows the message.
-                FileBytes = CInt(FileSystem.FileLen(MFile))
+                FileBytes = FileSystem.FileLen(MFile)
                 ContentSize = CStr(FileBytes)
                 Dim ContUnit As String = ""
 
@@ -63,25 +61,27 @@ Public NotInheritable Class AboutBox11
                         b1.Text = ContentSize
                         ' Cuts the text two characters after the decimal point, without rounding:
                         ' 1500 bytes gives 1.46484375, shown as "1.46 KB".
-                        b1.Find(".")
-                        b1.SelectionStart += 3
-                        b1.SelectionLength = b1.TextLength
-                        b1.SelectedText = ""
+                        If b1.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            b1.SelectionStart += 3
+                            b1.SelectionLength = b1.TextLength
+                            b1.SelectedText = ""
+                        End If
                         ContUnit = b1.Text & " KB"
 
                     Else
-                        ' Files of 1 GB or more match no branch and keep an empty size text.
-                        If FileBytes >= 1048576 And FileBytes < 1073741824 Then  ' between 1 MB and 1 GB
+                        ' Files of 1 GB or more are shown in MB too.
+                        If FileBytes >= 1048576 Then  ' 1 MB and more
 
                             ContentSize = CDbl(Val(ContentSize) / 1048576)
 
                             Dim b2 As New RichTextBox
 
                             b2.Text = ContentSize
-                            b2.Find(".")
-                            b2.SelectionStart += 3
-                            b2.SelectionLength = b2.TextLength
-                            b2.SelectedText = ""
+                            If b2.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                                b2.SelectionStart += 3
+                                b2.SelectionLength = b2.TextLength
+                                b2.SelectedText = ""
+                            End If
                             ContUnit = b2.Text & " MB"
 
                         End If
@@ -153,6 +153,9 @@ Public NotInheritable Class AboutBox11
             SR.Close()
 
         Catch ex As Exception
+            ' The playlist file is released and the error shown with what was listed.
+            If SR IsNot Nothing Then SR.Close()
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -12,7 +12,7 @@ Public NotInheritable Class AboutBox13
         For Each filez In Directory.GetFiles(GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
             ' This match is case-sensitive, so only files ending in the exact ".PLXD" are listed.
             If GetFileInfo(filez).Extension = ".PLXD" Then
-                ListBox1.Items.Add(GetName(filez).Replace(GetFileInfo(filez).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(filez))
             End If
         Next
 
@@ -24,7 +24,7 @@ Public NotInheritable Class AboutBox13
                 Dim t As Object
                 For Each t In ListView1.SelectedIndices
                     Dim p As String = ListView1.Items.Item(t).Tag
-                    Dim CFSE As Integer = FileLen(p)
+                    Dim CFSE As Long = FileLen(p)
                     Dim SizeF As String = CFSE.ToString
                     Dim SizeParsed As String = ""
                     If CFSE < 1024 Then
@@ -35,20 +35,22 @@ Public NotInheritable Class AboutBox13
                         SizeF = Val(SizeF) / 1024
                         Dim SizeFbox As New RichTextBox
                         SizeFbox.Text = SizeF
-                        SizeFbox.Find(".")
-                        SizeFbox.SelectionStart = SizeFbox.SelectionStart + 3
-                        SizeFbox.SelectionLength = SizeFbox.TextLength
-                        SizeFbox.SelectedText = ""
+                        If SizeFbox.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            SizeFbox.SelectionStart = SizeFbox.SelectionStart + 3
+                            SizeFbox.SelectionLength = SizeFbox.TextLength
+                            SizeFbox.SelectedText = ""
+                        End If
                         SizeParsed = SizeFbox.Text & " KB"
 
-                    ElseIf CFSE >= 1048576 And CFSE < 1073741824 Then
+                    ElseIf CFSE >= 1048576 Then
                         SizeF = Val(SizeF) / 1048576
                         Dim SizeFbox As New RichTextBox
                         SizeFbox.Text = SizeF
-                        SizeFbox.Find(".")
-                        SizeFbox.SelectionStart = SizeFbox.SelectionStart + 3
-                        SizeFbox.SelectionLength = SizeFbox.TextLength
-                        SizeFbox.SelectedText = ""
+                        If SizeFbox.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            SizeFbox.SelectionStart = SizeFbox.SelectionStart + 3
+                            SizeFbox.SelectionLength = SizeFbox.TextLength
+                            SizeFbox.SelectedText = ""
+                        End If
                         SizeParsed = SizeFbox.Text & " MB"
                     End If
                     Dim selectedfileitem As New ListViewItem
@@ -81,7 +83,8 @@ Public NotInheritable Class AboutBox13
             ' with the previous one.
             ListView1.Items.Clear()
             If FileExists(GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & ListBox1.SelectedItem.ToString & ".PLXD") Then
-                Dim myfile As New StreamReader(GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & ListBox1.SelectedItem.ToString & ".PLXD")
+                ' Using closes the file also when a line can't be read.
+                Using myfile As New StreamReader(GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & ListBox1.SelectedItem.ToString & ".PLXD")
                 Dim tota1 As Double
                 ' The first line of a playlist holds the entry count, and each following line is
                 ' "name \ path". Val gives 0 for a non-numeric count, so no entries are read.
@@ -104,9 +107,10 @@ Public NotInheritable Class AboutBox13
                     ListView1.Items.Add(fltweener)
                 Next
                 myfile.Close()
+                End Using
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

@@ -28,7 +28,7 @@ Public NotInheritable Class AboutBox15
                     ' The comparison is case-sensitive, so files ending ".plxd" are not listed.
                     If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
                         Dim ddb As New ToolStripMenuItem()
-                        ddb.Text = FileIO.FileSystem.GetName(File).Replace(FileIO.FileSystem.GetFileInfo(File).Extension, "")
+                        ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
                         ddb.Font = Me.Font
                         Form1.plbb.DropDownItems.Add(ddb)
                     End If
@@ -49,7 +49,7 @@ Public NotInheritable Class AboutBox15
         Dim File As String
         For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(File).Replace(FileIO.FileSystem.GetFileInfo(File).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(File))
             End If
         Next
     End Sub

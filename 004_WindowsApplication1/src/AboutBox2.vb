@@ -36,7 +36,7 @@ Public NotInheritable Class AboutBox2
             For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
                 If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
                     Dim ddb As New ToolStripMenuItem()
-                    ddb.Text = FileIO.FileSystem.GetName(File).Replace(FileIO.FileSystem.GetFileInfo(File).Extension, "")
+                    ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
                     ddb.Font = Me.Font
                     Form1.plbb.DropDownItems.Add(ddb)
                 End If

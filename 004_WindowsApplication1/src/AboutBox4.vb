@@ -13,8 +13,8 @@ Public NotInheritable Class AboutBox4
         For Each t As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             ' The playlist named in Form1.plbb is left out, so the open playlist is not offered as
             ' a target.
-            If FileIO.FileSystem.GetName(t).Replace(FileIO.FileSystem.GetFileInfo(t).Extension, "") <> Form1.plbb.Text And FileIO.FileSystem.GetFileInfo(t).Extension = ".PLXD" Then
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(t).Replace(FileIO.FileSystem.GetFileInfo(t).Extension, ""))
+            If IO.Path.GetFileNameWithoutExtension(t) <> Form1.plbb.Text And FileIO.FileSystem.GetFileInfo(t).Extension = ".PLXD" Then
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(t))
             End If
         Next
     End Sub
@@ -57,6 +57,9 @@ Public NotInheritable Class AboutBox4
             Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + ListBox1.SelectedItem + ".PLXD")
         Catch ex As Exception
             MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Flash Manager")
+            ' The old file is kept as it was; nothing is copied.
+            Close()
+            Exit Sub
         End Try
         ' The count line is written first and the entries appended after it, keeping the layout
         ' read above.

@@ -20,7 +20,7 @@ Public NotInheritable Class AboutBox8
 
         For Each f In IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             If FileIO.FileSystem.GetFileInfo(f).Extension = ".PLXD" Then
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(f).Replace(FileIO.FileSystem.GetFileInfo(f).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(f))
             End If
         Next
 
@@ -38,7 +38,7 @@ Public NotInheritable Class AboutBox8
             For Each f As ListViewItem In Dialog1.ListView1.SelectedItems
                 r += 1
                 RI2.Items.Add(f.SubItems(4).Text)
-                RI.Items.Add(FileIO.FileSystem.GetFileInfo(f.SubItems(4).Text).Name.Replace(FileIO.FileSystem.GetFileInfo(f.SubItems(4).Text).Extension, ""))
+                RI.Items.Add(IO.Path.GetFileNameWithoutExtension(f.SubItems(4).Text))
             Next
         End If
 
@@ -46,7 +46,7 @@ Public NotInheritable Class AboutBox8
             For Each f As ListViewItem In Dialog4.ListView1.SelectedItems
                 r += 1
                 RI2.Items.Add(f.SubItems(4).Text)
-                RI.Items.Add(FileIO.FileSystem.GetFileInfo(f.SubItems(4).Text).Name.Replace(FileIO.FileSystem.GetFileInfo(f.SubItems(4).Text).Extension, ""))
+                RI.Items.Add(IO.Path.GetFileNameWithoutExtension(f.SubItems(4).Text))
             Next
         End If
 
@@ -89,6 +89,9 @@ Public NotInheritable Class AboutBox8
             Kill((FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
+            ' The old file is kept as it was; nothing is added.
+            Me.Close()
+            Exit Sub
         End Try
 
         FileOpen(1, (FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD", OpenMode.Append)

@@ -14,7 +14,7 @@ Public NotInheritable Class AboutBox9
         ' Only files whose extension is exactly ".PLXD" are listed, without the extension.
         For Each f In IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             If FileIO.FileSystem.GetFileInfo(f).Extension = ".PLXD" Then
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(f).Replace(FileIO.FileSystem.GetFileInfo(f).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(f))
             End If
         Next
 

@@ -171,9 +171,8 @@ last:
 
             Panel1.Visible = True
 
-            ' The extension comparison is case-sensitive, so ".FLV" takes the other branch and
-            ' loads as a plain movie.
-            If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".f4v" Then
+            ' The extension comparison ignores case, so ".FLV" plays through the video player too.
+            If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension.ToLower() = ".f4v" Then
                 AxShockwaveFlash1.Movie = "A"
                 AxShockwaveFlash1.ScaleMode = 0
                 AxShockwaveFlash1.AlignMode = 0
@@ -253,12 +252,16 @@ last:
             Dim List As Integer = 0
 
             If folb.ShowDialog = Windows.Forms.DialogResult.OK Then
-                For Each i As Object In ListView1.SelectedIndices
-                    Dim sss As String = ListView1.Items(i).subitems(4).text
-                    FileCopy(sss, folb.SelectedPath & "\" & My.Computer.FileSystem.GetName(sss))
-                    List += 1
-                    MsgBox(List, MsgBoxStyle.OkOnly, "Flash Manager")
-                Next
+                ' A failed copy ends the loop; its error is shown, then the files copied so far.
+                Try
+                    For Each i As Object In ListView1.SelectedIndices
+                        Dim sss As String = ListView1.Items(i).subitems(4).text
+                        FileCopy(sss, folb.SelectedPath & "\" & My.Computer.FileSystem.GetName(sss))
+                        List += 1
+                    Next
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
+                End Try
                 MsgBox(List.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
             End If
 
@@ -297,7 +300,7 @@ last:
         ' The open preview follows the list only when exactly one item is selected.
         If ListView1.SelectedIndices.Count = 1 Then
             If Panel1.Visible = True Then
-                If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension = ".f4v" Then
+                If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems.Item(4).Text).Extension.ToLower() = ".f4v" Then
                     AxShockwaveFlash1.Movie = "A"
                     AxShockwaveFlash1.ScaleMode = 0
                     AxShockwaveFlash1.AlignMode = 0
@@ -493,9 +496,11 @@ last:
 
                     GoTo here
 
+                ElseIf Not IO.File.Exists(m) Then
+                    ' A file deleted since the search is left out.
                 Else
 
-                    Dim w As Integer = CInt(FileLen(m))
+                    Dim w As Long = FileLen(m)
                     Dim t As String = w.ToString
                     Dim s As String = ""
                     If w < 1024 Then
@@ -512,9 +517,8 @@ last:
 
                         Dim kilot As New RichTextBox
                         kilot.Text = t
-                        ' The text comes from the current culture. If the decimal separator is not
-                        ' ".", Find fails and all the digits are kept.
-                        If kilot.Find(".") >= 0 Then
+                        ' The text comes from the current culture, so its decimal separator is found.
+                        If kilot.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
                             kilot.SelectionStart += 3
                             kilot.SelectionLength = kilot.TextLength
                             kilot.SelectedText = ""
@@ -523,13 +527,13 @@ last:
                         s = kilot.Text & " " & "KB"
 
 
-                    ElseIf w >= 1048576 And w < 1073741824 Then
+                    ElseIf w >= 1048576 Then
 
                         t = Val(t) / 1048576
 
                         Dim megat As New RichTextBox
                         megat.Text = t
-                        If megat.Find(".") >= 0 Then
+                        If megat.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
                             megat.SelectionStart += 3
                             megat.SelectionLength = megat.TextLength
                             megat.SelectedText = ""
@@ -540,8 +544,7 @@ last:
                     End If
 
 
-                    ' Files of 1073741824 bytes or more match no branch, so their size text stays
-                    ' empty.
+                    ' Files of 1073741824 bytes or more are shown in MB too.
                     Dim w2 As Integer = 2
 
                     Dim itemx(3) As String
@@ -564,6 +567,8 @@ last:
 
 here:
             Dim w3 As Integer = 55
+            ' The reader is closed first, so the result file can be deleted.
+            rt.Close()
 
             Try
                 ' Both helper files are removed so the next search starts with no old results. A
@@ -578,7 +583,6 @@ here:
             Catch exxx As Exception
 
             End Try
-            rt.Close()
 
             Button10.Enabled = True
             Label9.Visible = False

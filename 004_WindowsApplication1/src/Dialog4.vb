@@ -88,10 +88,10 @@ Public Class Dialog4
                 Q = file.Substring(file.Length - 4).ToLower
                 If Q = ".swf" Or Q = ".flv" Or Q = ".f4v" Then
 
-                    Dim n As Integer = FileLen(file)
+                    Dim n As Long = FileLen(file)
                     size = n.ToString
                     sb = ""
-                    ' Files of 1,073,741,824 bytes or more match no branch and get an empty size.
+                    ' Files of 1,073,741,824 bytes or more are shown in MB too.
                     If n < 1024 Then
                         sb = n.ToString & " Bytes"
                     ElseIf n >= 1024 And n < 1048576 Then
@@ -101,19 +101,21 @@ Public Class Dialog4
                         size = Val(size) / 1024
                         Dim rt As New RichTextBox
                         rt.Text = size
-                        rt.Find(".")
-                        rt.SelectionStart += 3
-                        rt.SelectionLength = rt.TextLength
-                        rt.SelectedText = ""
+                        If rt.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            rt.SelectionStart += 3
+                            rt.SelectionLength = rt.TextLength
+                            rt.SelectedText = ""
+                        End If
                         sb = rt.Text & " KB"
-                    ElseIf n >= 1048576 And n < 1073741824 Then
+                    ElseIf n >= 1048576 Then
                         size = Val(size) / 1048576
                         Dim rt As New RichTextBox
                         rt.Text = size
-                        rt.Find(".")
-                        rt.SelectionStart += 3
-                        rt.SelectionLength = rt.TextLength
-                        rt.SelectedText = ""
+                        If rt.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            rt.SelectionStart += 3
+                            rt.SelectionLength = rt.TextLength
+                            rt.SelectedText = ""
+                        End If
                         sb = rt.Text & " MB"
 
                     End If
@@ -139,7 +141,7 @@ Public Class Dialog4
             ' FLV and F4V files play inside the bundled EXLPA.swf, which gets the path in its VURL
             ' query. Colons become %3A and backslashes become slashes, so C:\a\b.flv is passed as
             ' C%3A/a/b.flv.
-            If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension = ".f4v" Then
+            If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension.ToLower() = ".f4v" Then
                 AxShockwaveFlash1.Movie = "A"
                 AxShockwaveFlash1.ScaleMode = 0
                 AxShockwaveFlash1.AlignMode = 0
@@ -206,15 +208,18 @@ Public Class Dialog4
             Dim n As Integer
             FBD.ShowNewFolderButton = True
             n = 0
-            ' n counts files copied so far. A failed FileCopy ends the loop before the summary
-            ' message.
+            ' n counts files copied so far. A failed FileCopy ends the loop; its error is shown,
+            ' then the summary message.
             If FBD.ShowDialog = Windows.Forms.DialogResult.OK Then
-                For Each p In ListView1.SelectedIndices
-                    Dim wl As String = ListView1.Items.Item(p).subitems(4).text
-                    FileCopy(wl, FBD.SelectedPath & "\" & My.Computer.FileSystem.GetName(wl))
-                    n += 1
-                    MsgBox(n, , "Flash Manager")
-                Next
+                Try
+                    For Each p In ListView1.SelectedIndices
+                        Dim wl As String = ListView1.Items.Item(p).subitems(4).text
+                        FileCopy(wl, FBD.SelectedPath & "\" & My.Computer.FileSystem.GetName(wl))
+                        n += 1
+                    Next
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
+                End Try
                 MsgBox(n.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
             End If
         Else
@@ -253,7 +258,7 @@ Public Class Dialog4
         If ListView1.SelectedIndices.Count = 1 Then
             If Panel1.Visible = True Then
 
-                If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension = ".f4v" Then
+                If FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.FocusedItem.SubItems(4).Text).Extension.ToLower() = ".f4v" Then
                     AxShockwaveFlash1.Movie = "A"
                     AxShockwaveFlash1.ScaleMode = 0
                     AxShockwaveFlash1.AlignMode = 0
@@ -381,6 +386,7 @@ Public Class Dialog4
             FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE2\SCH2.PXD", "0", False)
             r = 0
             Me.Focus()
+            Button5.Visible = True
             Panel1.Dock = DockStyle.None
             Panel1.BorderStyle = BorderStyle.FixedSingle
             AxShockwaveFlash1.Dock = DockStyle.None

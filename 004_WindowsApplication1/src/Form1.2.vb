@@ -43,7 +43,7 @@ Partial Public Class Form1
 
     Private Sub Button2_Click() Handles Button5.Click
         If ListView1.SelectedIndices.Count <> 0 Then
-            If MsgBox("Are you sure you want to delete the selected item(s) ?", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Flash Manager") = MsgBoxResult.Ok Then
+            If MsgBox("Are you sure you want to delete the selected item(s) ?", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "Flash Manager") = MsgBoxResult.Ok Then
                 Dim i As Integer
                 ' Walking from the last index down means each RemoveAt only shifts items that have
                 ' already been visited, so the lower selected indices still point at the right
@@ -121,7 +121,7 @@ Partial Public Class Form1
             For Each i In ofd.FileNames
                 Dim sss As New ListViewItem()
 
-                sss.Text = FileIO.FileSystem.GetFileInfo(i).Name.Replace(FileIO.FileSystem.GetFileInfo(i).Extension, "")
+                sss.Text = IO.Path.GetFileNameWithoutExtension(i)
                 sss.SubItems.Add(FileIO.FileSystem.GetFileInfo(i).Extension)
                 sss.Tag = i
                 ListView1.Items.Add(sss)
@@ -162,9 +162,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
-        If ListView1.Focused Then
+        If ListView1.Focused And ListView1.SelectedItems.Count > 0 Then
             If e.KeyCode = Keys.Down Then
-                ' This assumes one item is selected, and Down on the last item wraps to the first.
+                ' Only with an item selected; Down on the last item wraps to the first.
                 Dim index As Integer = ListView1.SelectedItems(0).Index + 1
 
                 If index < ListView1.Items.Count Then
@@ -228,6 +228,8 @@ Partial Public Class Form1
                 ' is stored in SCH4.PXD.
                 SC = SC + 1
                 screenshot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+                gr1.Dispose()
+                screenshot.Dispose()
 
                 FileIO.FileSystem.WriteAllText(AP + "\SCH4.PXD", SC.ToString, False)
             End If
@@ -317,7 +319,7 @@ Partial Public Class Form1
                     ' the control is reset.
                     If ListView1.SelectedItems(0).Text <> "" Then
                         If FileIO.FileSystem.FileExists(ListView1.SelectedItems(0).Tag) Then
-                            If FileIO.FileSystem.GetFileInfo(ListView1.SelectedItems(0).Tag).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.SelectedItems(0).Tag).Extension = ".f4v" Then
+                            If FileIO.FileSystem.GetFileInfo(ListView1.SelectedItems(0).Tag).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(ListView1.SelectedItems(0).Tag).Extension.ToLower() = ".f4v" Then
                                 FLASHOCX.AllowFullScreen = "true"
                                 IsFLV = True
                                 ' The FLV player movie is reloaded only when it is not already

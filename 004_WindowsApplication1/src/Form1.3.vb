@@ -19,16 +19,16 @@ Partial Public Class Form1
             Try
                 Dim px As New ListViewItem
                 If IsFLV = False Then
-                    ' Replace removes every occurrence of the extension text. For example,
-                    ' "intro.swf" becomes "intro", and ".swf" goes in the second column.
-                    px.Text = FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Name.Replace(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension, "")
+                    ' The name drops the extension. For example, "intro.swf" becomes "intro",
+                    ' and ".swf" goes in the second column.
+                    px.Text = IO.Path.GetFileNameWithoutExtension(FLASHOCX.Movie)
                     px.Tag = FLASHOCX.Movie
                     px.SubItems.Add(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension)
                 Else
                     ' For videos, FLASHOCX.Movie is the ef3.swf wrapper, so the real file path is
                     ' read from PCH.PXD, which was written when the video was opened.
                     Dim p As String = FileIO.FileSystem.ReadAllText(AP & "\PCH.PXD")
-                    px.Text = FileIO.FileSystem.GetFileInfo(p).Name.Replace(FileIO.FileSystem.GetFileInfo(p).Extension, "")
+                    px.Text = IO.Path.GetFileNameWithoutExtension(p)
                     px.Tag = p
                     px.SubItems.Add(FileIO.FileSystem.GetFileInfo(p).Extension)
                 End If
@@ -71,9 +71,9 @@ Partial Public Class Form1
             PO.Multiselect = False
             If PO.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ListView1.SelectedIndices.Clear()
-                ' The comparison is case-sensitive. Only lowercase ".flv" and ".f4v" take the
-                ' video branch, and any other file is loaded directly as a movie.
-                If FileIO.FileSystem.GetFileInfo(PO.FileName).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(PO.FileName).Extension = ".f4v" Then
+                ' The comparison ignores case. ".flv" and ".f4v" take the video branch, and any
+                ' other file is loaded directly as a movie.
+                If FileIO.FileSystem.GetFileInfo(PO.FileName).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(PO.FileName).Extension.ToLower() = ".f4v" Then
                     FLASHOCX.AllowFullScreen = "true"
                     IsFLV = True
                     ' The wrapper is loaded only if it is not already the current movie. The
@@ -383,6 +383,8 @@ Partial Public Class Form1
                     ' is then written to SCH4.PXD.
                     SC = SC + 1
                     LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                    GU.Dispose()
+                    LU.Dispose()
                     FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
                 End If
             End If
@@ -423,6 +425,8 @@ Partial Public Class Form1
                         GU.CopyFromScreen(0, 0, 0, 0, FLASHOCX.Size)
                         SC = SC + 1
                         LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                        GU.Dispose()
+                        LU.Dispose()
                         FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
                         Timer3.Enabled = True
                     End If

@@ -117,9 +117,9 @@ Partial Public Class Form1
             ' Only files ending exactly in ".PLXD" are listed; ".plxd" files are skipped.
             If FileIO.FileSystem.GetFileInfo(PL1).Extension = ".PLXD" Then
                 Dim SA3 As New ToolStripMenuItem
-                ' Replace removes every copy of the extension text, e.g. "My.PLXDlist.PLXD" is
-                ' shown as "Mylist".
-                SA3.Text = FileIO.FileSystem.GetName(PL1).Replace(FileIO.FileSystem.GetFileInfo(PL1).Extension, "")
+                ' Only the last extension is removed, e.g. "My.PLXDlist.PLXD" is shown as
+                ' "My.PLXDlist".
+                SA3.Text = IO.Path.GetFileNameWithoutExtension(PL1)
                 SA3.Font = Me.Font
                 plbb.DropDownItems.Add(SA3)
             End If
@@ -152,9 +152,8 @@ Partial Public Class Form1
             Dim A5 As String
             ' Drops the first two characters, e.g. "|zC:\clip.flv" gives "C:\clip.flv".
             A5 = A3.Substring(2, A3.Length - 2)
-            ' The extension test is case-sensitive, so ".FLV" or ".F4V" files go to the Flash
-            ' branch instead.
-            If FileIO.FileSystem.GetFileInfo(A5).Extension = ".flv" Or FileIO.FileSystem.GetFileInfo(A5).Extension = ".f4v" Then
+            ' The extension test ignores case, so ".FLV" or ".F4V" files are videos too.
+            If FileIO.FileSystem.GetFileInfo(A5).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(A5).Extension.ToLower() = ".f4v" Then
                 IsFLV = True
                 FLASHOCX.AllowFullScreen = "true"
                 ' The video player movie is only reloaded when a different movie is currently
@@ -200,7 +199,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         ' Only a Yes answer ends the program; End stops it at once.
-        If MsgBox("Close the program ?", vbQuestion + vbYesNo + vbCritical, "Flash Manager") = vbYes Then
+        If MsgBox("Close the program ?", vbQuestion + vbYesNo, "Flash Manager") = vbYes Then
             End
         End If
     End Sub

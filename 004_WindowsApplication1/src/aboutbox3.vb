@@ -16,14 +16,16 @@ Public NotInheritable Class aboutbox3
             F.ShowNewFolderButton = True
             If F.ShowDialog = Windows.Forms.DialogResult.OK Then
                 For Each a As Object In ListBox1.SelectedItems
-                    ' Counted before the overwrite prompt, so a declined replacement still adds to
-                    ' the total shown.
+                    ' Counted before the overwrite prompt and taken back when the replacement is
+                    ' declined.
                     p += 1
                     If FileIO.FileSystem.FileExists(F.SelectedPath + "\" + a + ".PLXD") = False Then
                         FileCopy(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + a + ".PLXD", F.SelectedPath + "\" + a + ".PLXD")
                     Else
-                        If MsgBox("Another playlist with the name ' " + a + ".PLXD" + " ' already exists." & vbNewLine & "Do you want to replace it with this one ? ", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, MsgBoxStyle), "Flash Manager") = MsgBoxResult.Yes Then
+                        If MsgBox("Another playlist with the name ' " + a + ".PLXD" + " ' already exists." & vbNewLine & "Do you want to replace it with this one ? ", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Flash Manager") = MsgBoxResult.Yes Then
                             FileCopy(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + a + ".PLXD", F.SelectedPath + "\" + a + ".PLXD")
+                        Else
+                            p -= 1
                         End If
                     End If
                 Next
@@ -46,7 +48,7 @@ Public NotInheritable Class aboutbox3
         For Each t As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             ' The match is case-sensitive, so a file ending in ".plxd" is not listed.
             If FileIO.FileSystem.GetFileInfo(t).Extension = ".PLXD" Then
-                ListBox1.Items.Add(FileIO.FileSystem.GetName(t).Replace(FileIO.FileSystem.GetFileInfo(t).Extension, ""))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(t))
             End If
         Next
     End Sub

@@ -22,13 +22,17 @@ Public Class Dialog1Tests
     Public Sub TestFolderSearchThenViewCopyAndAddToPlaylist()
         Dim f = WindowsApplication1.My.MyProject.Forms
         Dim root As String = Tree()
+        ' A file over 2 GB (sparse, no disk taken) is listed with its size in MB.
+        Using big As New FileStream(root & "/s/big.swf", FileMode.Create)
+            big.SetLength(3L * 1024 * 1024 * 1024)
+        End Using
         f.Form1.MenuItem19.PerformClick()
         Dim d = f.Dialog1
         d.RadioButton2.Checked = True
         d.TextBox1.Text = root
         Dim rows As String() = Search(d)
-        Dim want As String() = {".SWF 13 Bytes " & root & "/a.SWF", ".flv 1.49 KB " & root & "/s/b.flv", ".F4v 1.90 MB " & root & "/s/t/c.F4v"}
-        Check(rows.Length = 3 AndAlso want.All(Function(w) rows.Contains(w)), "rows: " & String.Join(" | ", rows))
+        Dim want As String() = {".SWF 13 Bytes " & root & "/a.SWF", ".flv 1.49 KB " & root & "/s/b.flv", ".F4v 1.90 MB " & root & "/s/t/c.F4v", ".swf 3072 MB " & root & "/s/big.swf"}
+        Check(rows.Length = 4 AndAlso want.All(Function(w) rows.Contains(w)), "rows: " & String.Join(" | ", rows))
         Check(Not File.Exists(Application.StartupPath & "/CLZA2.PXD"), "result file removed")
         Dim a As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "a.SWF")
         Dim b As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "b.flv")

@@ -89,13 +89,19 @@ Public Class Form1Tests
     End Sub
 
     Public Sub TestOpenVideoWritesPchAndHidesFrameBar()
-        Dim video As String = Folder() & "/clip.flv"
+        ' Extensions in capitals are videos too, from the start and from File > Open.
+        Dim video As String = Folder() & "/clip.FLV"
         IO.File.WriteAllText(video, "FLV")
         Dim f = Started("|z" & video)
         Try
             Dim ap As String = WindowsApplication1.My.MyProject.Application.Info.DirectoryPath
             Check(IO.File.ReadAllText(ap & "/PCH.PXD") = video, "PCH.PXD holds the video's path")
             Check(Not f.Downp.Visible AndAlso f.FLASHOCX.Movie = ap & "\ef3.swf" AndAlso Not f.MenuItem14.Enabled, "the video player movie plays, the frame bar is hidden")
+            Dim other As String = Path.GetDirectoryName(video) & "/other.F4V"
+            IO.File.WriteAllText(other, "FLV")
+            Pick(other)
+            f.MenuItem4.PerformClick()
+            Check(IO.File.ReadAllText(ap & "/PCH.PXD") = other AndAlso f.FLASHOCX.Movie = ap & "\ef3.swf", "File > Open plays it through the video player movie")
         Finally
             f.Dispose()
         End Try
@@ -192,6 +198,13 @@ Public Class Form1Tests
             box.ListBox1.SelectedItem = name
             box.Button2.PerformClick()
             Check(IO.File.ReadAllLines(Pl(name)).Select(Function(l) N(l)).SequenceEqual({"2", "a \ " & a, "old \ /x/old.swf"}), "Add to a playlist writes through AboutBox8")
+            ' Copy... of a file that is gone shows the error and the count of files copied.
+            IO.File.Delete(cache & "/b.FLV")
+            d.ListView1.SelectedIndices.Clear()
+            d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "b.FLV").Selected = True
+            Pick(Folder())
+            d.Button8.PerformClick()
+            Check(Shown.Where(Function(s) s.Contains("b.FLV")).Count() = 1 AndAlso Shown.Last() = "Flash Manager: 0 File(s) is copied.", "copy of a missing file: " & String.Join(" | ", Shown))
         Finally
             d.Close()
         End Try

@@ -210,6 +210,20 @@ Public Class MenuTests
         RemoveHandler F.ContextMenu1.Popup, stopAt
     End Sub
 
+    Public Sub TestArrowKeysWrapAndNeedASelection()
+        OpenList("mt-keys", Movie("a.swf"), Movie("b.swf"))
+        F.ListView1.Focus()
+        Sel(1)
+        Key(F.ListView1, Keys.Down)
+        Check(Selected() = 0, "Down on the last item wraps to the first")
+        Key(F.ListView1, Keys.Up)
+        Check(Selected() = 1, "Up on the first item wraps to the last")
+        F.ListView1.SelectedIndices.Clear()
+        Key(F.ListView1, Keys.Down)
+        Key(F.ListView1, Keys.Up)
+        Check(Selected() = -1, "with no item selected the arrows do nothing")
+    End Sub
+
     Public Sub TestSequenceGuardAndWrap()
         OpenList("mt-wrap", Movie("a.swf"), Movie("b.swf"), Movie("c.swf"))
         Sel(2)
