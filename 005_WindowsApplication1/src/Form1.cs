@@ -585,9 +585,9 @@ namespace WindowsApplication1
             // drops ".exe". For example, "Gallery.exe" becomes "Gallery".
             this.Text = Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.ExecutablePath).Substring(0, Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.ExecutablePath).Length - 4);
             // FLV and F4V files are not loaded directly. They play through the helper movie
-            // ef3c.swf, and the path of the video is written to PCH.PXD. The comparison is
-            // case-sensitive, so only lowercase extensions take this path.
-            if ((Operators.CompareString(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(this.OPath).Extension, ".flv", false) == 0) | (Operators.CompareString(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(this.OPath).Extension, ".f4v", false) == 0))
+            // ef3c.swf, and the path of the video is written to PCH.PXD. The comparison ignores
+            // case, so ".FLV" takes this path too.
+            if ((Operators.CompareString(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(this.OPath).Extension, ".flv", true) == 0) | (Operators.CompareString(Microsoft.VisualBasic.FileIO.FileSystem.GetFileInfo(this.OPath).Extension, ".f4v", true) == 0))
             {
                 this.AxShockwaveFlash1.AllowFullScreen = "true";
                 this.IsFLV = true;
@@ -919,7 +919,7 @@ namespace WindowsApplication1
                         {
                             if (WindowsApplication1.My.MyProject.Computer.FileSystem.FileExists(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag)))
                             {
-                                if ((Operators.CompareString(WindowsApplication1.My.MyProject.Computer.FileSystem.GetFileInfo(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag)).Extension, ".flv", false) == 0) | (Operators.CompareString(WindowsApplication1.My.MyProject.Computer.FileSystem.GetFileInfo(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag)).Extension, ".f4v", false) == 0))
+                                if ((Operators.CompareString(WindowsApplication1.My.MyProject.Computer.FileSystem.GetFileInfo(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag)).Extension, ".flv", true) == 0) | (Operators.CompareString(WindowsApplication1.My.MyProject.Computer.FileSystem.GetFileInfo(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag)).Extension, ".f4v", true) == 0))
                                 {
                                     this.AxShockwaveFlash1.AllowFullScreen = "true";
                                     this.IsFLV = true;

@@ -25,14 +25,14 @@ public class GalleryTests
         if (Directory.Exists(dir)) Directory.Delete(dir, true);
         Directory.CreateDirectory(dir);
         string main = Path.Combine(dir, folder.Substring(6) + Mark + ext);
-        if (ext == ".flv") File.WriteAllBytes(main, new byte[] { (byte)'F', (byte)'L', (byte)'V', 1 }); else Swf(main, 10);
+        if (ext == ".FLV") File.WriteAllBytes(main, new byte[] { (byte)'F', (byte)'L', (byte)'V', 1 }); else Swf(main, 10);
         foreach (string other in others) File.WriteAllText(Path.Combine(dir, other), other);
     }
 
     static Form1 Open()
     {
         Item("000001Intro", ".swf");
-        Item("000002Clip", ".flv", "notes.txt");
+        Item("000002Clip", ".FLV", "notes.txt");
         Item("000003Game", ".SWF");
         Swf(Path.Combine(Dir, "ef3c.swf"), 5);
         var form = new Form1();
