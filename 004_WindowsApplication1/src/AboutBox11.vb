@@ -67,6 +67,7 @@ Public NotInheritable Class AboutBox11
                             b1.SelectedText = ""
                         End If
                         ContUnit = b1.Text & " KB"
+                        b1.Dispose()
 
                     Else
                         ' Files of 1 GB or more are shown in MB too.
@@ -83,6 +84,7 @@ Public NotInheritable Class AboutBox11
                                 b2.SelectedText = ""
                             End If
                             ContUnit = b2.Text & " MB"
+                            b2.Dispose()
 
                         End If
                     End If

@@ -104,6 +104,7 @@ Public NotInheritable Class AboutBox13
                     status1.SelectionLength = status1.TextLength
                     fltweener.Tag = status1.SelectedText
                     fltweener.SubItems.Add(GetFileInfo(status1.SelectedText).Extension)
+                    status1.Dispose()
                     ListView1.Items.Add(fltweener)
                 Next
                 myfile.Close()

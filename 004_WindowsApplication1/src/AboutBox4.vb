@@ -49,6 +49,7 @@ Public NotInheritable Class AboutBox4
                 rtb.SelectionStart = y + 3
                 rtb.SelectionLength = rtb.TextLength
                 RI2.Items.Add(rtb.SelectedText)
+                rtb.Dispose()
             Next
         End If
         ' Closed before Kill so the file is not held open while it is deleted.

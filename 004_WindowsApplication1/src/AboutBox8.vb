@@ -76,6 +76,7 @@ Public NotInheritable Class AboutBox8
                 j.SelectionLength = j.TextLength
 
                 RI2.Items.Add(j.SelectedText)
+                j.Dispose()
 
 
 

@@ -525,6 +525,7 @@ last:
                         End If
 
                         s = kilot.Text & " " & "KB"
+                        kilot.Dispose()
 
 
                     ElseIf w >= 1048576 Then
@@ -540,6 +541,7 @@ last:
                         End If
 
                         s = megat.Text & " " & "MB"
+                        megat.Dispose()
 
                     End If
 

@@ -107,6 +107,7 @@ Public Class Dialog4
                             rt.SelectedText = ""
                         End If
                         sb = rt.Text & " KB"
+                        rt.Dispose()
                     ElseIf n >= 1048576 Then
                         size = Val(size) / 1048576
                         Dim rt As New RichTextBox
@@ -117,6 +118,7 @@ Public Class Dialog4
                             rt.SelectedText = ""
                         End If
                         sb = rt.Text & " MB"
+                        rt.Dispose()
 
                     End If
 5:                  ListView1.Items.Add(My.Computer.FileSystem.GetName(file)).SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file).Extension, sb, My.Computer.FileSystem.GetFileInfo(file).CreationTime, file})

@@ -49,7 +49,13 @@ Partial Public Class Form1
                 Next i
                 FileClose(1)
             Catch ex As Exception
-                MsgBox("There is no movie loaded.", MsgBoxStyle.Information, "Flash Manager")
+                ' A failed write closes the file and shows its own error.
+                FileClose(1)
+                If FLASHOCX.Movie <> "" Then
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
+                Else
+                    MsgBox("There is no movie loaded.", MsgBoxStyle.Information, "Flash Manager")
+                End If
             End Try
         Else
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")

@@ -1,10 +1,12 @@
 ' Stand-in for System.Windows.Forms.RichTextBox as the programs use it: an off-screen text buffer
 ' cut with Find and SelectedText. Mono's RichTextBox.Find returns the index but never selects
 ' the text it finds (seen), so the given lines resolve to this class, compiled into the part
-' under the same full name. Find selects what it finds, ignoring case unless MatchCase is set.
+' under the same full name. Find selects what it finds, ignoring case unless MatchCase is set;
+' as a Component it takes the callers' Dispose.
 Namespace Global.System.Windows.Forms
 
     Public Class RichTextBox
+        Inherits Global.System.ComponentModel.Component
         Private content As String = ""
         Private start, length As Integer
 
