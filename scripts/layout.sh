@@ -10,7 +10,7 @@ target=${1:?usage: layout.sh TARGET}
 data="$target/Data"
 mkdir -p "$data"/{VFILE,VFILE2,VFILE3,FPEP,FPEP2,FPEP3} "$target/Playlists" "$target/Screenshots"
 out() { echo "$root/$1/bin/Debug"; }
-cp -r "$(out 003_Runner/src)"/. "$target/"
+cp -r "$(out Runner/src)"/. "$target/"
 for part in FDTZ/src FGE/src 004_WindowsApplication1/src CLZA2/src; do
   [ -d "$(out $part)" ] && cp -r "$(out $part)"/. "$data/"
 done
