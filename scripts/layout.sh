@@ -11,7 +11,7 @@ data="$target/Data"
 mkdir -p "$data"/{VFILE,VFILE2,VFILE3,FPEP,FPEP2,FPEP3} "$target/Playlists" "$target/Screenshots"
 out() { echo "$root/$1/bin/Debug"; }
 cp -r "$(out Runner/src)"/. "$target/"
-for part in FDTZ/src FGE/src 004_WindowsApplication1/src CLZA2/src; do
+for part in FDTZ/src FGE/src FM2/src CLZA2/src; do
   [ -d "$(out $part)" ] && cp -r "$(out $part)"/. "$data/"
 done
 stub="$(out stubs/AxShockwaveFlashObjects)/AxInterop.ShockwaveFlashObjects.dll"
