@@ -17,8 +17,8 @@ done
 stub="$(out stubs/AxShockwaveFlashObjects)/AxInterop.ShockwaveFlashObjects.dll"
 for d in "" FPEP FPEP2 FPEP3; do cp "$stub" "$data/$d/"; done
 # The gallery player that FGE packs, with what it needs beside it.
-if [ -d "$(out 005_WindowsApplication1/src)" ]; then
-  cp -r "$(out 005_WindowsApplication1/src)"/. "$data/FPEP3/"
+if [ -d "$(out FPEP/src)" ]; then
+  cp -r "$(out FPEP/src)"/. "$data/FPEP3/"
 else
   : > "$data/FPEP3/FPEP.exe"
 fi
