@@ -1,41 +1,41 @@
 Public Class Form1
     Dim AP As String = My.Application.Info.DirectoryPath
-    Dim OP As String = System.IO.Path.GetTempPath
+    Dim TempPath As String = System.IO.Path.GetTempPath
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim TEMP As String = ""
+            Dim MissingFiles As String = ""
             For Each i In ListBox1.Items
                 Try
                     ' Each entry begins with "\" because the application folder path has no
                     ' trailing separator. A check that throws counts as missing.
                     If (My.Computer.FileSystem.FileExists(AP + i) = False) Then
-                        TEMP += i & vbNewLine
+                        MissingFiles += i & vbNewLine
                     End If
                 Catch ex As Exception
-                    TEMP += i & vbNewLine
+                    MissingFiles += i & vbNewLine
                 End Try
             Next
-            If Not TEMP = "" Then
-                MsgBox("The following files are missing : " + vbNewLine + TEMP + vbNewLine + "Please reinstall the program.", MsgBoxStyle.Critical, "Flash Manager")
+            If Not MissingFiles = "" Then
+                MsgBox("The following files are missing : " + vbNewLine + MissingFiles + vbNewLine + "Please reinstall the program.", MsgBoxStyle.Critical, "Flash Manager")
                 End
             End If
-            If Not FileIO.FileSystem.DirectoryExists(OP + "FKZL2ZVASRRQWX") Then
-                FileIO.FileSystem.CreateDirectory(OP + "FKZL2ZVASRRQWX")
+            If Not FileIO.FileSystem.DirectoryExists(TempPath + "FKZL2ZVASRRQWX") Then
+                FileIO.FileSystem.CreateDirectory(TempPath + "FKZL2ZVASRRQWX")
             End If
             For Each p In System.Diagnostics.Process.GetProcesses
                 Try
                     ' ProcessName has no extension, so ".exe" is added before comparing, and the
                     ' match is case-sensitive.
                     If p.ProcessName + ".exe" = "FM2.exe" Then
-                        Dim TEMP2 As String = ""
+                        Dim LastArg As String = ""
                         For Each s As String In My.Application.CommandLineArgs
                             If Not s = "" Then
-                                TEMP2 = s
+                                LastArg = s
                             End If
                         Next
                         ' The player is already running, so the last non-empty argument is written
                         ' over the handoff file instead of starting a second copy.
-                        FileIO.FileSystem.WriteAllText(OP + "FKZL2ZVASRRQWX\pch.pxd", TEMP2, False)
+                        FileIO.FileSystem.WriteAllText(TempPath + "FKZL2ZVASRRQWX\pch.pxd", LastArg, False)
                         GoTo 2
                     End If
                 Catch ex As Exception
@@ -51,13 +51,13 @@ Public Class Form1
             If ARG = "" Then
                 ARG = "|z"
             Else
-                ARG = Chr(34) + "|z" + ARG + Chr(34)
+                ARG = ControlChars.Quote + "|z" + ARG + ControlChars.Quote
             End If
             Dim pc As Process = New Process()
             pc.StartInfo.FileName = IO.Path.Combine(AP, "Data", "FM2.exe")
             pc.StartInfo.Arguments = ARG
             ' Clears any path left by an earlier handoff before starting.
-            FileIO.FileSystem.WriteAllText(OP + "FKZL2ZVASRRQWX\pch.pxd", "", False)
+            FileIO.FileSystem.WriteAllText(TempPath + "FKZL2ZVASRRQWX\pch.pxd", "", False)
             pc.Start()
 2:          End
         Catch ex As Exception

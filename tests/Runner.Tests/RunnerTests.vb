@@ -1,4 +1,4 @@
-' Runner (003) started as a user starts it, in a copy of the install. Data\FM2.exe is replaced by
+' Runner started as a user starts it, in a copy of the install. Data\FM2.exe is replaced by
 ' this test program, which, started with FM_PROBE set, writes the arguments it got there.
 Public Class RunnerTests
     Private Shared Function MakeInstall() As String
