@@ -1,5 +1,5 @@
-// Stand-in for System.Windows.Forms.WebBrowser in the gallery player (005), whose only use is
-// opening an address in a new window: compiled into 005 under the same full name, so the given
+// Stand-in for System.Windows.Forms.WebBrowser in the gallery player (FPEP), whose only use is
+// opening an address in a new window: compiled into FPEP under the same full name, so the given
 // lines resolve to it unchanged. Document.Window.OpenNew hands the address to the system's browser.
 namespace System.Windows.Forms
 {
