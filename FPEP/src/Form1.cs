@@ -43,10 +43,10 @@ namespace WindowsApplication1
         [AccessedThroughProperty("Timer4")]
         private System.Windows.Forms.Timer _Timer4;
         /// <summary>
-        /// UZ is the program folder. The gallery subfolders, the helper movie and the .PXD state
+        /// ProgramFolder is the program folder. The gallery subfolders, the helper movie and the .PXD state
         /// files are all resolved against it.
         /// </summary>
-        public string UZ;
+        public string ProgramFolder;
         public string OPath;
         /// <summary>
         /// True while a video is being played through the helper movie rather than as a movie of
@@ -58,12 +58,12 @@ namespace WindowsApplication1
         /// </summary>
         private ListBox Dlist;
         /// <summary>
-        /// AM of -1 and SM of "-1" mean "leave the default". Only other values are pushed to
+        /// An AlignOverride of -1 and a ScaleOverride of "-1" mean "leave the default". Only other values are pushed to
         /// AlignMode and CtlScale when a movie is loaded.
         /// </summary>
-        public int AM;
-        public string SM;
-        public bool IsSQ;
+        public int AlignOverride;
+        public string ScaleOverride;
+        public bool IsSequential;
         /// <summary>
         /// Fullscreen state as the movie command sees it: 0 is windowed and 1 is fullscreen. The
         /// key handlers write it too, so both paths stay in step.
@@ -91,13 +91,13 @@ namespace WindowsApplication1
             base.KeyDown += new KeyEventHandler(this.Form1_KeyDown);
             base.Load += new EventHandler(this.Form1_Load);
             __ENCAddToList(this);
-            this.UZ = WindowsApplication1.My.MyProject.Application.Info.DirectoryPath;
+            this.ProgramFolder = WindowsApplication1.My.MyProject.Application.Info.DirectoryPath;
             this.OPath = "";
             this.IsFLV = false;
             this.Dlist = new ListBox();
-            this.AM = -1;
-            this.SM = "-1";
-            this.IsSQ = true;
+            this.AlignOverride = -1;
+            this.ScaleOverride = "-1";
+            this.IsSequential = true;
             this.r = 0;
             this.Opx = "";
             this.Ic = -1;
@@ -535,7 +535,7 @@ namespace WindowsApplication1
             IEnumerator enumerator = null;
             // The six-character prefix of each folder name is the item's place; Mono does not
             // return the names sorted, as Windows does.
-            string[] directories = System.IO.Directory.GetDirectories(this.UZ);
+            string[] directories = System.IO.Directory.GetDirectories(this.ProgramFolder);
             Array.Sort(directories, StringComparer.OrdinalIgnoreCase);
             foreach (string directory in directories)
             {
@@ -594,17 +594,17 @@ namespace WindowsApplication1
                 // The helper movie is reloaded only when it is not already loaded. A placeholder
                 // movie is set first, so the background colour change takes effect before the
                 // helper loads.
-                if (Operators.CompareString(this.AxShockwaveFlash1.Movie, this.UZ + @"\ef3c.swf", false) != 0)
+                if (Operators.CompareString(this.AxShockwaveFlash1.Movie, this.ProgramFolder + @"\ef3c.swf", false) != 0)
                 {
                     this.AxShockwaveFlash1.Movie = "A";
                     this.AxShockwaveFlash1.BackgroundColor = 0;
-                    this.AxShockwaveFlash1.Movie = this.UZ + @"\ef3c.swf";
+                    this.AxShockwaveFlash1.Movie = this.ProgramFolder + @"\ef3c.swf";
                 }
                 if (this.AxShockwaveFlash1.Menu)
                 {
                     this.AxShockwaveFlash1.Menu = false;
                 }
-                Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(this.UZ + @"\PCH.PXD", Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag), false);
+                Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(this.ProgramFolder + @"\PCH.PXD", Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag), false);
             }
             else
             {
@@ -671,10 +671,10 @@ namespace WindowsApplication1
             }
             // This movie command advances to the next item and wraps to the first one. For
             // example, with 5 items, index 4 gives next = 5, which is not less than 5, so index 0
-            // is selected. It runs only when IsSQ is set and no advance is already pending.
+            // is selected. It runs only when IsSequential is set and no advance is already pending.
             if (Operators.CompareString(e.command, "lo20sk493", false) == 0)
             {
-                if (this.IsSQ && (this.cvvv == 0))
+                if (this.IsSequential && (this.cvvv == 0))
                 {
                     this.cvvv = 1;
                     try
@@ -923,17 +923,17 @@ namespace WindowsApplication1
                                 {
                                     this.AxShockwaveFlash1.AllowFullScreen = "true";
                                     this.IsFLV = true;
-                                    if (Operators.CompareString(this.AxShockwaveFlash1.Movie, this.UZ + @"\ef3c.swf", false) != 0)
+                                    if (Operators.CompareString(this.AxShockwaveFlash1.Movie, this.ProgramFolder + @"\ef3c.swf", false) != 0)
                                     {
                                         this.AxShockwaveFlash1.Movie = "A";
                                         this.AxShockwaveFlash1.BackgroundColor = 0;
-                                        this.AxShockwaveFlash1.Movie = this.UZ + @"\ef3c.swf";
+                                        this.AxShockwaveFlash1.Movie = this.ProgramFolder + @"\ef3c.swf";
                                     }
                                     if (this.AxShockwaveFlash1.Menu)
                                     {
                                         this.AxShockwaveFlash1.Menu = false;
                                     }
-                                    Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(this.UZ + @"\PCH.PXD", Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag), false);
+                                    Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(this.ProgramFolder + @"\PCH.PXD", Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag), false);
                                 }
                                 else
                                 {
@@ -950,13 +950,13 @@ namespace WindowsApplication1
                                     // The non-default align and scale overrides are applied after
                                     // Movie is set, so they are not overwritten when the new movie
                                     // loads.
-                                    if (this.AM != -1)
+                                    if (this.AlignOverride != -1)
                                     {
-                                        this.AxShockwaveFlash1.AlignMode = this.AM;
+                                        this.AxShockwaveFlash1.AlignMode = this.AlignOverride;
                                     }
-                                    if (Operators.CompareString(this.SM, "-1", false) != 0)
+                                    if (Operators.CompareString(this.ScaleOverride, "-1", false) != 0)
                                     {
-                                        this.AxShockwaveFlash1.CtlScale = this.SM;
+                                        this.AxShockwaveFlash1.CtlScale = this.ScaleOverride;
                                     }
                                 }
                             }
