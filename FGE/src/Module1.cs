@@ -9,11 +9,11 @@ namespace ConsoleApplication1
     internal static class Module1
     {
         
-        private static long L = 0L;
+        private static long Position = 0L;
         
         private static System.Windows.Forms.Panel Panel1 = new System.Windows.Forms.Panel();
         
-        private static int Znams = 1;
+        private static int ListNumber = 1;
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining | System.Runtime.CompilerServices.MethodImplOptions.NoOptimization), System.STAThread()]
         public static void Main()
         {
@@ -54,9 +54,9 @@ namespace ConsoleApplication1
                     RichTextBox1.Text = Helper.SelectedText;
                     Helper.SelectedText = "";
                     var rec = new System.Windows.Forms.ListBox();
-                    rec.Name = "list" + Module1.Znams.ToString();
+                    rec.Name = "list" + Module1.ListNumber.ToString();
                     rec.Visible = false;
-                    Module1.Znams = checked(Module1.Znams + 1);
+                    Module1.ListNumber = checked(Module1.ListNumber + 1);
                     while (RichTextBox1.Text.Contains("?"))
                     {
                         RichTextBox1.Find("?");
@@ -123,132 +123,132 @@ namespace ConsoleApplication1
                         nii = Temp;
                         foreach (char kirjain in nii)
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo = (int)(Microsoft.VisualBasic.FileSystem.FileLen(exp) - 1L); i <= loopTo; i++)
                         {
-                            F1Bytes[(int)L] = expBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = expBytes[i];
+                            Position += 1L;
                         }
                     }
                     {
                         var ainaBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(aina);
                         foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina))
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo1 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(aina) - 1L); i <= loopTo1; i++)
                         {
-                            F1Bytes[(int)L] = ainaBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = ainaBytes[i];
+                            Position += 1L;
                         }
                     }
                     {
                         var axInteropBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
                         foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo2 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo2; i++)
                         {
-                            F1Bytes[(int)L] = axInteropBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = axInteropBytes[i];
+                            Position += 1L;
                         }
                     }
                     {
                         var interopBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll");
                         foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo3 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo3; i++)
                         {
-                            F1Bytes[(int)L] = interopBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = interopBytes[i];
+                            Position += 1L;
                         }
                     }
                     {
                         var skinOverBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf");
                         foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo4 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf") - 1L); i <= loopTo4; i++)
                         {
-                            F1Bytes[(int)L] = skinOverBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = skinOverBytes[i];
+                            Position += 1L;
                         }
                     }
                     {
                         var skinUnderBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
                         foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                            L += 1L;
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            Position += 1L;
                         }
-                        F1Bytes[(int)L] = 39;
-                        L += 1L;
+                        F1Bytes[(int)Position] = 39;
+                        Position += 1L;
                         for (int i = 0, loopTo5 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf") - 1L); i <= loopTo5; i++)
                         {
-                            F1Bytes[(int)L] = skinUnderBytes[i];
-                            L += 1L;
+                            F1Bytes[(int)Position] = skinUnderBytes[i];
+                            Position += 1L;
                         }
                     }
                     foreach (System.Windows.Forms.ListViewItem fuxa in fileList.Items)
@@ -257,22 +257,22 @@ namespace ConsoleApplication1
                             var fileBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(fuxa.Text);
                             foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(fuxa.Text) + "b|")
                             {
-                                F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                                L += 1L;
+                                F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                Position += 1L;
                             }
-                            F1Bytes[(int)L] = 39;
-                            L += 1L;
+                            F1Bytes[(int)Position] = 39;
+                            Position += 1L;
                             foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text).ToString())
                             {
-                                F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                                L += 1L;
+                                F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                Position += 1L;
                             }
-                            F1Bytes[(int)L] = 39;
-                            L += 1L;
+                            F1Bytes[(int)Position] = 39;
+                            Position += 1L;
                             for (int i = 0, loopTo6 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text) - 1L); i <= loopTo6; i++)
                             {
-                                F1Bytes[(int)L] = fileBytes[i];
-                                L += 1L;
+                                F1Bytes[(int)Position] = fileBytes[i];
+                                Position += 1L;
                             }
                         }
                         System.Windows.Forms.ListBox.ObjectCollection argList1 = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(fuxa.Tag)]).Items;
@@ -282,22 +282,22 @@ namespace ConsoleApplication1
                                 var classBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Conversions.ToString(luokka));
                                 foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(luokka)) + "c|")
                                 {
-                                    F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                                    L += 1L;
+                                    F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                    Position += 1L;
                                 }
-                                F1Bytes[(int)L] = 39;
-                                L += 1L;
+                                F1Bytes[(int)Position] = 39;
+                                Position += 1L;
                                 foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)).ToString())
                                 {
-                                    F1Bytes[(int)L] = (byte)Strings.Asc(kirjain);
-                                    L += 1L;
+                                    F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                    Position += 1L;
                                 }
-                                F1Bytes[(int)L] = 39;
-                                L += 1L;
+                                F1Bytes[(int)Position] = 39;
+                                Position += 1L;
                                 for (int i = 0, loopTo7 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)) - 1L); i <= loopTo7; i++)
                                 {
-                                    F1Bytes[(int)L] = classBytes[i];
-                                    L += 1L;
+                                    F1Bytes[(int)Position] = classBytes[i];
+                                    Position += 1L;
                                 }
                             }
                         }
