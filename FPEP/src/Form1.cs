@@ -68,19 +68,19 @@ namespace WindowsApplication1
         /// Fullscreen state as the movie command sees it: 0 is windowed and 1 is fullscreen. The
         /// key handlers write it too, so both paths stay in step.
         /// </summary>
-        private int r;
-        private string Opx;
+        private int FullScreenState;
+        private string LoadedPath;
         /// <summary>
         /// Index of the last item that was played. A mouse-up that leaves nothing selected restores
         /// this index, so the playlist always keeps one item selected.
         /// </summary>
-        private int Ic;
+        private int PlayedIndex;
         /// <summary>
         /// Set to 1 when the movie asks to advance, and cleared by Timer4 after the selection has
         /// changed. Repeated advance commands that arrive in between are ignored, so one finished
         /// item moves the list forward only once.
         /// </summary>
-        private int cvvv;
+        private int AdvancePending;
         private static List<WeakReference> __ENCList = new List<WeakReference>();
 
         [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
@@ -98,10 +98,10 @@ namespace WindowsApplication1
             this.AlignOverride = -1;
             this.ScaleOverride = "-1";
             this.IsSequential = true;
-            this.r = 0;
-            this.Opx = "";
-            this.Ic = -1;
-            this.cvvv = 0;
+            this.FullScreenState = 0;
+            this.LoadedPath = "";
+            this.PlayedIndex = -1;
+            this.AdvancePending = 0;
             this.InitializeComponent();
         }
 
@@ -640,10 +640,10 @@ namespace WindowsApplication1
             {
                 if (Operators.CompareString(e.args, "fullScreen", false) == 0)
                 {
-                    if (this.r == 0)
+                    if (this.FullScreenState == 0)
                     {
                         Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                        this.r = 1;
+                        this.FullScreenState = 1;
                         base.Focus();
                         base.FormBorderStyle = FormBorderStyle.None;
                         // The state passes through Normal before Maximized, so a window that is
@@ -653,10 +653,10 @@ namespace WindowsApplication1
                         base.WindowState = FormWindowState.Maximized;
                         this.RightP.Visible = false;
                     }
-                    else if (this.r == 1)
+                    else if (this.FullScreenState == 1)
                     {
                         Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                        this.r = 0;
+                        this.FullScreenState = 0;
                         base.Focus();
                         base.FormBorderStyle = FormBorderStyle.Sizable;
                         base.WindowState = FormWindowState.Normal;
@@ -674,9 +674,9 @@ namespace WindowsApplication1
             // is selected. It runs only when IsSequential is set and no advance is already pending.
             if (Operators.CompareString(e.command, "lo20sk493", false) == 0)
             {
-                if (this.IsSequential && (this.cvvv == 0))
+                if (this.IsSequential && (this.AdvancePending == 0))
                 {
-                    this.cvvv = 1;
+                    this.AdvancePending = 1;
                     try
                     {
                         // With nothing selected, SelectedItems[0] throws. The catch turns that
@@ -727,12 +727,12 @@ namespace WindowsApplication1
             }
             if (e.KeyCode == Keys.F1)
             {
-                // The check is on the border style, not on r. Pressing F1 again while already
+                // The check is on the border style, not on FullScreenState. Pressing F1 again while already
                 // borderless does nothing.
                 if (base.FormBorderStyle == FormBorderStyle.Sizable)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                    this.r = 1;
+                    this.FullScreenState = 1;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.None;
                     base.WindowState = FormWindowState.Normal;
@@ -745,7 +745,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                    this.r = 0;
+                    this.FullScreenState = 0;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.Sizable;
                     base.WindowState = FormWindowState.Normal;
@@ -841,7 +841,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.Sizable)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                    this.r = 1;
+                    this.FullScreenState = 1;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.None;
                     base.WindowState = FormWindowState.Normal;
@@ -854,7 +854,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                    this.r = 0;
+                    this.FullScreenState = 0;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.Sizable;
                     base.WindowState = FormWindowState.Normal;
@@ -870,17 +870,17 @@ namespace WindowsApplication1
         }
 
         /// <summary>
-        /// A click on empty space clears the selection. Reselecting Ic keeps the current item
-        /// highlighted, and it does not reload the movie because Opx still matches.
+        /// A click on empty space clears the selection. Reselecting PlayedIndex keeps the current item
+        /// highlighted, and it does not reload the movie because LoadedPath still matches.
         /// </summary>
         private void ListView1_MouseUp(object sender, MouseEventArgs e)
         {
             try
             {
-                if ((this.ListView1.SelectedIndices.Count == 0) && (this.Ic != -1))
+                if ((this.ListView1.SelectedIndices.Count == 0) && (this.PlayedIndex != -1))
                 {
                     this.ListView1.SelectedIndices.Clear();
-                    this.ListView1.SelectedIndices.Add(this.Ic);
+                    this.ListView1.SelectedIndices.Add(this.PlayedIndex);
                 }
             }
             catch (Exception exception1)
@@ -900,7 +900,7 @@ namespace WindowsApplication1
         }
 
         /// <summary>
-        /// This loads the newly selected item. Opx holds the Tag of the last item loaded, so
+        /// This loads the newly selected item. LoadedPath holds the Tag of the last item loaded, so
         /// selecting the same item again only resumes play. Timer4 is always started afterwards to
         /// release the pending-advance flag.
         /// </summary>
@@ -910,10 +910,10 @@ namespace WindowsApplication1
             {
                 try
                 {
-                    if (Operators.ConditionalCompareObjectNotEqual(this.Opx, this.ListView1.SelectedItems[0].Tag, false))
+                    if (Operators.ConditionalCompareObjectNotEqual(this.LoadedPath, this.ListView1.SelectedItems[0].Tag, false))
                     {
-                        this.Opx = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag);
-                        // Items with empty text are not loaded, but Ic is still updated and Play
+                        this.LoadedPath = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(this.ListView1.SelectedItems[0].Tag);
+                        // Items with empty text are not loaded, but PlayedIndex is still updated and Play
                         // is still called.
                         if (Operators.CompareString(this.ListView1.SelectedItems[0].Text, "", false) != 0)
                         {
@@ -975,7 +975,7 @@ namespace WindowsApplication1
                     }
                     try
                     {
-                        this.Ic = this.ListView1.SelectedItems[0].Index;
+                        this.PlayedIndex = this.ListView1.SelectedItems[0].Index;
                         this.AxShockwaveFlash1.Play();
                     }
                     catch (Exception exception1)
@@ -1009,7 +1009,7 @@ namespace WindowsApplication1
         private void Timer4_Tick(object sender, EventArgs e)
         {
             this.Timer4.Enabled = false;
-            this.cvvv = 0;
+            this.AdvancePending = 0;
         }
 
         /// <summary>
