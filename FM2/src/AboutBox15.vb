@@ -15,14 +15,14 @@ Public NotInheritable Class AboutBox15
                 Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + ListBox1.SelectedItem + ".PLXD")
                 ' This reads SelectedItem, so it must run before RemoveAt. If the open playlist
                 ' was deleted, the menu shows its placeholder again and its tracks are cleared.
-                If Form1.plbb.Text = ListBox1.SelectedItem Then
-                    Form1.plbb.Text = "Select A Playlist"
+                If Form1.PlaylistsButton.Text = ListBox1.SelectedItem Then
+                    Form1.PlaylistsButton.Text = "Select A Playlist"
                     Form1.ListView1.Items.Clear()
                 End If
                 ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
                 ' The menu is rebuilt from disk: one entry per playlist, then a separator, cced,
                 ' another separator and asd.
-                Form1.plbb.DropDownItems.Clear()
+                Form1.PlaylistsButton.DropDownItems.Clear()
                 Dim File As String
                 For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
                     ' The comparison is case-sensitive, so files ending ".plxd" are not listed.
@@ -30,15 +30,15 @@ Public NotInheritable Class AboutBox15
                         Dim ddb As New ToolStripMenuItem()
                         ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
                         ddb.Font = Me.Font
-                        Form1.plbb.DropDownItems.Add(ddb)
+                        Form1.PlaylistsButton.DropDownItems.Add(ddb)
                     End If
                 Next
                 Dim playlistssep As New ToolStripSeparator()
-                Form1.plbb.DropDownItems.Add(playlistssep)
-                Form1.plbb.DropDownItems.Add(Form1.cced)
+                Form1.PlaylistsButton.DropDownItems.Add(playlistssep)
+                Form1.PlaylistsButton.DropDownItems.Add(Form1.CreatePlaylistItem)
                 Dim additionnalsep As New ToolStripSeparator()
-                Form1.plbb.DropDownItems.Add(additionnalsep)
-                Form1.plbb.DropDownItems.Add(Form1.asd)
+                Form1.PlaylistsButton.DropDownItems.Add(additionnalsep)
+                Form1.PlaylistsButton.DropDownItems.Add(Form1.DeletePlaylistItem)
             End If
         Else
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")

@@ -31,22 +31,22 @@ Public NotInheritable Class AboutBox2
             End If
             ' This is the same rebuild as in the delete dialog: playlists from disk, then a
             ' separator, cced, a separator and asd.
-            Form1.plbb.DropDownItems.Clear()
+            Form1.PlaylistsButton.DropDownItems.Clear()
             Dim File As String
             For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
                 If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
                     Dim ddb As New ToolStripMenuItem()
                     ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
                     ddb.Font = Me.Font
-                    Form1.plbb.DropDownItems.Add(ddb)
+                    Form1.PlaylistsButton.DropDownItems.Add(ddb)
                 End If
             Next
             Dim playlistssep As New ToolStripSeparator()
-            Form1.plbb.DropDownItems.Add(playlistssep)
-            Form1.plbb.DropDownItems.Add(Form1.cced)
+            Form1.PlaylistsButton.DropDownItems.Add(playlistssep)
+            Form1.PlaylistsButton.DropDownItems.Add(Form1.CreatePlaylistItem)
             Dim additionnalsep As New ToolStripSeparator()
-            Form1.plbb.DropDownItems.Add(additionnalsep)
-            Form1.plbb.DropDownItems.Add(Form1.asd)
+            Form1.PlaylistsButton.DropDownItems.Add(additionnalsep)
+            Form1.PlaylistsButton.DropDownItems.Add(Form1.DeletePlaylistItem)
             Me.Close()
         ElseIf TextBox1.Text = "" Then
             MsgBox("Please enter a name.", MsgBoxStyle.Information, "Flash Manager")

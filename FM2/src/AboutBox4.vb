@@ -11,9 +11,9 @@ Public NotInheritable Class AboutBox4
     End Sub
     Private Sub AboutBox4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each t As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
-            ' The playlist named in Form1.plbb is left out, so the open playlist is not offered as
+            ' The playlist named in Form1.PlaylistsButton is left out, so the open playlist is not offered as
             ' a target.
-            If IO.Path.GetFileNameWithoutExtension(t) <> Form1.plbb.Text And FileIO.FileSystem.GetFileInfo(t).Extension = ".PLXD" Then
+            If IO.Path.GetFileNameWithoutExtension(t) <> Form1.PlaylistsButton.Text And FileIO.FileSystem.GetFileInfo(t).Extension = ".PLXD" Then
                 ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(t))
             End If
         Next

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Arranges the open playlist: the selected item moves up or down, and OK puts the new order
-''' into Form1.ListView1 and rewrites the playlist file with Form1.ARCO.
+''' into Form1.ListView1 and rewrites the playlist file with Form1.SavePlaylist.
 ''' </summary>
 Public NotInheritable Class AboutBox5
 
@@ -31,7 +31,7 @@ Public NotInheritable Class AboutBox5
         ListBox1.Items.CopyTo(pxs, 0)
         Form1.ListView1.Items.Clear()
         Form1.ListView1.Items.AddRange(pxs)
-        Form1.ARCO()
+        Form1.SavePlaylist()
         Me.Close()
     End Sub
 End Class

@@ -106,7 +106,7 @@ Public NotInheritable Class AboutBox8
             PrintLine(1, RI.Items(k) + " \ " + RI2.Items(k))
         Next
         FileClose(1)
-        Form1.ZOA(ListBox1.SelectedItem)
+        Form1.ReloadPlaylist(ListBox1.SelectedItem)
 
         RI.Items.Clear()
         RI2.Items.Clear()

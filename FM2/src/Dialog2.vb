@@ -129,7 +129,7 @@ Public Class Dialog2
             SW.WriteLine(l)
         Next
         SW.Close()
-        Form1.ZOA(PN)
+        Form1.ReloadPlaylist(PN)
         MsgBox(dl.Items.Count.ToString & " Item(s) is added.", MsgBoxStyle.Information, "Flash Manager")
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private k As Boolean
-    Public SC As Integer
+    Public ScreenshotCount As Integer
     Private AP As String = My.Application.Info.DirectoryPath
     Private NPA As String
     Private IsFLV As Boolean
@@ -32,13 +32,13 @@ Partial Public Class Form1
     Friend WithEvents FLASHOCX As AxShockwaveFlashObjects.AxShockwaveFlash
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
-    Friend WithEvents plbb As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PlaylistsButton As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem34 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem35 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem37 As System.Windows.Forms.MenuItem
 
-#Region "Button2_Click, ListView1_KeyDown, ListBox1_SelectedIndexChanged, ARCO, TRYW, KL"
+#Region "Button2_Click, ListView1_KeyDown, ListBox1_SelectedIndexChanged, SavePlaylist, TRYW, KL"
 
 
     Private Sub Button2_Click() Handles Button5.Click
@@ -146,7 +146,7 @@ Partial Public Class Form1
         FileClose(1)
     End Sub
 
-    Public Sub ARCO()
+    Public Sub SavePlaylist()
         If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD") Then
             Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD")
         End If
@@ -224,14 +224,14 @@ Partial Public Class Form1
                 End If
 
 
-                ' SC is increased before saving, so the first capture is 1.jpeg, and the new count
+                ' ScreenshotCount is increased before saving, so the first capture is 1.jpeg, and the new count
                 ' is stored in SCH4.PXD.
-                SC = SC + 1
-                screenshot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+                ScreenshotCount = ScreenshotCount + 1
+                screenshot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                 gr1.Dispose()
                 screenshot.Dispose()
 
-                FileIO.FileSystem.WriteAllText(AP + "\SCH4.PXD", SC.ToString, False)
+                FileIO.FileSystem.WriteAllText(AP + "\SCH4.PXD", ScreenshotCount.ToString, False)
             End If
         End If
 
@@ -468,7 +468,7 @@ Partial Public Class Form1
     Private Sub ToolBar2_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs)
         ' Both placeholder captions mean that no playlist has been chosen, and adding or removing
         ' needs one for the file name in NPA.
-        If plbb.Text = "Select A Playlist" Or plbb.Text = "Delete a playlist..." Then
+        If PlaylistsButton.Text = "Select A Playlist" Or PlaylistsButton.Text = "Delete a playlist..." Then
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")
         Else
             If e.Button.Name = "ToolBarButton4" Then Button2_Click() 'REMOVE

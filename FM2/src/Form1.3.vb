@@ -15,7 +15,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         ' "Select A Playlist" is the button's text while no playlist is chosen.
-        If plbb.Text <> "Select A Playlist" Then
+        If PlaylistsButton.Text <> "Select A Playlist" Then
             Try
                 Dim px As New ListViewItem
                 If IsFLV = False Then
@@ -63,7 +63,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
-        If plbb.Text <> "Select A Playlist" Then
+        If PlaylistsButton.Text <> "Select A Playlist" Then
             KL()
         Else
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")
@@ -384,14 +384,14 @@ Partial Public Class Form1
                     Dim LU As New Bitmap(TRX, [TRY])
                     Dim GU As Graphics = Graphics.FromImage(LU)
                     GU.CopyFromScreen(TLX, TLY, 0, 0, LU.Size)
-                    ' SC numbers the files, so each capture is saved as "<SC>.jpeg" in the
+                    ' ScreenshotCount numbers the files, so each capture is saved as "<count>.jpeg" in the
                     ' Screenshots folder under the parent of the application folder. The new count
                     ' is then written to SCH4.PXD.
-                    SC = SC + 1
-                    LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                    ScreenshotCount = ScreenshotCount + 1
+                    LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
                     GU.Dispose()
                     LU.Dispose()
-                    FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
+                    FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", ScreenshotCount.ToString(), False)
                 End If
             End If
         End If
@@ -429,11 +429,11 @@ Partial Public Class Form1
                         ' Copies from the screen origin, sized to the Flash control. This command
                         ' is handled only while the form is borderless.
                         GU.CopyFromScreen(0, 0, 0, 0, FLASHOCX.Size)
-                        SC = SC + 1
-                        LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", SC.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                        ScreenshotCount = ScreenshotCount + 1
+                        LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
                         GU.Dispose()
                         LU.Dispose()
-                        FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", SC.ToString(), False)
+                        FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", ScreenshotCount.ToString(), False)
                         Timer3.Enabled = True
                     End If
                 End If
@@ -461,19 +461,19 @@ Partial Public Class Form1
         Button2_Click()
     End Sub
 
-    Private Sub cced_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cced.Click
+    Private Sub CreatePlaylistItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreatePlaylistItem.Click
         AboutBox2.Close()
         AboutBox2.Show()
     End Sub
 
-    Private Sub plbb_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles plbb.DropDownItemClicked
+    Private Sub PlaylistsButton_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles PlaylistsButton.DropDownItemClicked
         ' The empty entry and the two command entries are not playlists. Any other caption is a
         ' playlist name, which NPA keeps for building the file path. A missing file leaves the
         ' list empty.
         If e.ClickedItem.Text <> "" And e.ClickedItem.Text <> "Create a new playlist..." And e.ClickedItem.Text <> "Delete a playlist..." Then
             ListView1.Items.Clear()
             NPA = e.ClickedItem.Text
-            plbb.Text = NPA
+            PlaylistsButton.Text = NPA
             If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & e.ClickedItem.Text & ".PLXD") = True Then
                 Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & e.ClickedItem.Text & ".PLXD")
                 Dim i As Double
@@ -502,9 +502,9 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Public Sub ZOA(ByVal NPN As String)
+    Public Sub ReloadPlaylist(ByVal NPN As String)
         ' Reloads only when NPN is the playlist currently shown.
-        If plbb.Text = NPN Then
+        If PlaylistsButton.Text = NPN Then
             ListView1.Items.Clear()
             Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPN & ".PLXD")
             Dim i As Double
@@ -530,8 +530,8 @@ Partial Public Class Form1
 
     Public Sub OCAS()
         ' This does not clear the list first, so items are added after any already present. The
-        ' file for plbb.Text must exist, or the StreamReader throws.
-        Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & plbb.Text & ".PLXD")
+        ' file for PlaylistsButton.Text must exist, or the StreamReader throws.
+        Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistsButton.Text & ".PLXD")
         Dim i As Double
         For i = 0 To Val(SR.ReadLine()) - 1 Step 1
             Dim RTB As New RichTextBox
@@ -552,7 +552,7 @@ Partial Public Class Form1
         SR.Close()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles asd.Click
+    Private Sub DeletePlaylistItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletePlaylistItem.Click
         AboutBox15.Close()
         AboutBox15.Show()
     End Sub

@@ -118,8 +118,8 @@ Partial Class Form1
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.ToolStrip2 = New System.Windows.Forms.ToolStrip
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton
-        Me.asd = New System.Windows.Forms.ToolStripMenuItem
-        Me.cced = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeletePlaylistItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CreatePlaylistItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer4 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer5 = New System.Windows.Forms.Timer(Me.components)
@@ -132,7 +132,7 @@ Partial Class Form1
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
-        Me.plbb = New System.Windows.Forms.ToolStripDropDownButton
+        Me.PlaylistsButton = New System.Windows.Forms.ToolStripDropDownButton
         Me.Button5 = New System.Windows.Forms.Button
         Me.Button4 = New System.Windows.Forms.Button
         Me.Downp.SuspendLayout()
@@ -734,26 +734,26 @@ Partial Class Form1
         '
         Me.ToolStripDropDownButton1.AutoSize = False
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.asd, Me.cced})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeletePlaylistItem, Me.CreatePlaylistItem})
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
         Me.ToolStripDropDownButton1.Size = New System.Drawing.Size(190, 28)
         Me.ToolStripDropDownButton1.Text = "Select Playlist"
         Me.ToolStripDropDownButton1.TextImageRelation = System.Windows.Forms.TextImageRelation.TextAboveImage
         '
-        'asd
+        'DeletePlaylistItem
         '
-        Me.asd.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.asd.Name = "asd"
-        Me.asd.Size = New System.Drawing.Size(183, 22)
-        Me.asd.Text = "Delete a playlist..."
+        Me.DeletePlaylistItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.DeletePlaylistItem.Name = "DeletePlaylistItem"
+        Me.DeletePlaylistItem.Size = New System.Drawing.Size(183, 22)
+        Me.DeletePlaylistItem.Text = "Delete a playlist..."
         '
-        'cced
+        'CreatePlaylistItem
         '
-        Me.cced.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.cced.Name = "cced"
-        Me.cced.Size = New System.Drawing.Size(183, 22)
-        Me.cced.Text = "Create a new playlist..."
+        Me.CreatePlaylistItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.CreatePlaylistItem.Name = "CreatePlaylistItem"
+        Me.CreatePlaylistItem.Size = New System.Drawing.Size(183, 22)
+        Me.CreatePlaylistItem.Text = "Create a new playlist..."
         '
         'Timer3
         '
@@ -860,7 +860,7 @@ Partial Class Form1
         Me.ToolStrip1.Font = New System.Drawing.Font("Segoe UI", 12.0!)
         Me.ToolStrip1.GripMargin = New System.Windows.Forms.Padding(0)
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.plbb})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlaylistsButton})
         Me.ToolStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.ToolStrip1.Location = New System.Drawing.Point(7, -1)
         Me.ToolStrip1.Name = "ToolStrip1"
@@ -869,15 +869,15 @@ Partial Class Form1
         Me.ToolStrip1.TabIndex = 10
         Me.ToolStrip1.Text = "ToolStrip1"
         '
-        'plbb
+        'PlaylistsButton
         '
-        Me.plbb.AutoSize = False
-        Me.plbb.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.plbb.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.plbb.Name = "plbb"
-        Me.plbb.Size = New System.Drawing.Size(185, 28)
-        Me.plbb.Text = "Select A Playlist"
-        Me.plbb.TextImageRelation = System.Windows.Forms.TextImageRelation.TextAboveImage
+        Me.PlaylistsButton.AutoSize = False
+        Me.PlaylistsButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.PlaylistsButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.PlaylistsButton.Name = "PlaylistsButton"
+        Me.PlaylistsButton.Size = New System.Drawing.Size(185, 28)
+        Me.PlaylistsButton.Text = "Select A Playlist"
+        Me.PlaylistsButton.TextImageRelation = System.Windows.Forms.TextImageRelation.TextAboveImage
         '
         'Button5
         '

@@ -90,7 +90,7 @@ Partial Public Class Form1
         ' SCH3.PXD and SCH2.PXD are reset to "0" on every start.
         FileIO.FileSystem.WriteAllText(AP & "\SCH3.PXD", "0", False)
         ' Val turns non-numeric text into 0; ReadAllText raises an error if SCH4.PXD is missing.
-        SC = CInt(Val(FileIO.FileSystem.ReadAllText(AP & "\SCH4.PXD")))
+        ScreenshotCount = CInt(Val(FileIO.FileSystem.ReadAllText(AP & "\SCH4.PXD")))
         FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "0", False)
         Me.Focus()
         'File opening
@@ -121,18 +121,18 @@ Partial Public Class Form1
                 ' "My.PLXDlist".
                 SA3.Text = IO.Path.GetFileNameWithoutExtension(PL1)
                 SA3.Font = Me.Font
-                plbb.DropDownItems.Add(SA3)
+                PlaylistsButton.DropDownItems.Add(SA3)
             End If
         Next
-        ' The fixed entries always come after the playlists: separator, cced, separator, asd.
+        ' The fixed entries always come after the playlists: separator, CreatePlaylistItem, separator, DeletePlaylistItem.
         ' They leave the designer's menu first: Mono's Add, unlike .NET's, leaves them there too.
         ToolStripDropDownButton1.DropDownItems.Clear()
         Dim SEPT1 As New ToolStripSeparator
-        plbb.DropDownItems.Add(SEPT1)
-        plbb.DropDownItems.Add(cced)
+        PlaylistsButton.DropDownItems.Add(SEPT1)
+        PlaylistsButton.DropDownItems.Add(CreatePlaylistItem)
         Dim SEPT2 As New ToolStripSeparator
-        plbb.DropDownItems.Add(SEPT2)
-        plbb.DropDownItems.Add(asd)
+        PlaylistsButton.DropDownItems.Add(SEPT2)
+        PlaylistsButton.DropDownItems.Add(DeletePlaylistItem)
 
         ListView1.ContextMenu = ContextMenu2
         'END loading

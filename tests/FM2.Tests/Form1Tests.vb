@@ -52,17 +52,17 @@ Public Class Form1Tests
     End Sub
 
     Private Shared Sub SelectPlaylist(ByVal f As WindowsApplication1.Form1, ByVal name As String)
-        Dim item As ToolStripItem = f.plbb.DropDownItems.Cast(Of ToolStripItem)().FirstOrDefault(Function(i) i.Text = name)
-        Raise(f.plbb, "OnDropDownItemClicked", New ToolStripItemClickedEventArgs(If(item, New ToolStripMenuItem(name))))
+        Dim item As ToolStripItem = f.PlaylistsButton.DropDownItems.Cast(Of ToolStripItem)().FirstOrDefault(Function(i) i.Text = name)
+        Raise(f.PlaylistsButton, "OnDropDownItemClicked", New ToolStripItemClickedEventArgs(If(item, New ToolStripMenuItem(name))))
     End Sub
 
     ''' <summary>Opens the playlist drop-down and clicks one of its rows, as the user does.</summary>
     Private Shared Sub Choose(ByVal f As WindowsApplication1.Form1, ByVal text As String)
-        f.plbb.ShowDropDown()
-        Dim row As ToolStripItem = f.plbb.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = text)
+        f.PlaylistsButton.ShowDropDown()
+        Dim row As ToolStripItem = f.PlaylistsButton.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = text)
         Dim at As New MouseEventArgs(MouseButtons.Left, 1, row.Bounds.X + 5, row.Bounds.Y + 5, 0)
         For Each m As String In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
-            Raise(f.plbb.DropDown, m, at)
+            Raise(f.PlaylistsButton.DropDown, m, at)
         Next
     End Sub
 
@@ -117,9 +117,9 @@ Public Class Form1Tests
         Dim add = WindowsApplication1.My.MyProject.Forms.AboutBox2
         add.TextBox1.Text = name
         add.Button2.PerformClick()
-        Check(IO.File.Exists(Pl(name)) AndAlso f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the new playlist is a file and a menu entry")
+        Check(IO.File.Exists(Pl(name)) AndAlso f.PlaylistsButton.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the new playlist is a file and a menu entry")
         SelectPlaylist(f, name)
-        Check(f.plbb.Text = name AndAlso f.ListView1.Items.Count = 0, "the empty playlist is open")
+        Check(f.PlaylistsButton.Text = name AndAlso f.ListView1.Items.Count = 0, "the empty playlist is open")
         Pick("""" & a & """ """ & b & """")
         f.MenuItem24.PerformClick()
         Check(IO.File.ReadAllLines(Pl(name)).SequenceEqual({"2", "a \ " & a, "b \ " & b}), "Add files writes count and name \ path lines")
@@ -142,7 +142,7 @@ Public Class Form1Tests
         Pick(src)
         f.MenuItem59.PerformClick()
         Check(IO.File.ReadAllText(Pl(name)) = IO.File.ReadAllText(src), "Import copies the playlist file")
-        Check(Shown.Contains("Flash Manager: One playlist was imported.") AndAlso f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the imported playlist is in the menu")
+        Check(Shown.Contains("Flash Manager: One playlist was imported.") AndAlso f.PlaylistsButton.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "the imported playlist is in the menu")
         SelectPlaylist(f, name)
         Choose(f, "Delete a playlist...")
         Dim del = WindowsApplication1.My.MyProject.Forms.AboutBox15
@@ -150,8 +150,8 @@ Public Class Form1Tests
         Answer = DialogResult.Yes
         del.Button2.PerformClick()
         del.Close()
-        Check(Not IO.File.Exists(Pl(name)) AndAlso f.plbb.Text = "Select A Playlist" AndAlso f.ListView1.Items.Count = 0, "the deleted open playlist is closed")
-        Check(Not f.plbb.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "and leaves the menu")
+        Check(Not IO.File.Exists(Pl(name)) AndAlso f.PlaylistsButton.Text = "Select A Playlist" AndAlso f.ListView1.Items.Count = 0, "the deleted open playlist is closed")
+        Check(Not f.PlaylistsButton.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text = name), "and leaves the menu")
     End Sub
 
     Public Sub TestPlaylistFileRules()
@@ -169,7 +169,7 @@ Public Class Form1Tests
         Check(f.FLASHOCX.Movie = "a", "and nothing is played")
         IO.File.Delete(Pl(name))
         SelectPlaylist(f, name)
-        Check(f.plbb.Text = name AndAlso f.ListView1.Items.Count = 0, "a missing playlist file opens empty")
+        Check(f.PlaylistsButton.Text = name AndAlso f.ListView1.Items.Count = 0, "a missing playlist file opens empty")
     End Sub
 
     Public Sub TestTemporaryInternetFilesSearcherViewAndAddToPlaylist()

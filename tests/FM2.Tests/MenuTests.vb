@@ -27,14 +27,14 @@ Public Class MenuTests
         Return New String() {paths.Length.ToString()}.Concat(paths.Select(Function(p) IO.Path.GetFileNameWithoutExtension(p) & " \ " & p)).ToArray()
     End Function
 
-    ''' <summary>Writes a playlist in the code's format and picks it from plbb, as the user does.</summary>
+    ''' <summary>Writes a playlist in the code's format and picks it from PlaylistsButton, as the user does.</summary>
     Private Shared Function OpenList(ByVal name As String, ByVal ParamArray paths() As String) As String
         Dim pl As String = Root & "/Playlists/" & name & ".PLXD"
         IO.File.WriteAllLines(pl, Lines(paths))
         Dim item As New ToolStripMenuItem(name)
-        F.plbb.DropDownItems.Insert(0, item)
+        F.PlaylistsButton.DropDownItems.Insert(0, item)
         item.PerformClick()
-        Check(F.plbb.Text = name AndAlso F.ListView1.Items.Count = paths.Length, "playlist " & name & " is open")
+        Check(F.PlaylistsButton.Text = name AndAlso F.ListView1.Items.Count = paths.Length, "playlist " & name & " is open")
         Return pl
     End Function
 
@@ -165,14 +165,14 @@ Public Class MenuTests
         Dim forms = WindowsApplication1.My.MyProject.Forms
         OpenList("mt-shot", Movie("a.swf"))
         Sel(0)
-        Dim n As Integer = F.SC + 1
+        Dim n As Integer = F.ScreenshotCount + 1
         Key(F.ListView1, Keys.F2)
         Check(Shots().Contains(n & ".jpeg") AndAlso IO.File.ReadAllText(Data & "/SCH4.PXD") = n.ToString(), "F2 saves <n>.jpeg and counts on")
         F.MenuItem39.PerformClick()
         Answer = DialogResult.Yes
         forms.AboutBox7.Button3.PerformClick()
         forms.AboutBox7.Close()
-        Check(F.SC = 0 AndAlso IO.File.ReadAllText(Data & "/SCH4.PXD") = "0", "AboutBox7 resets the counter")
+        Check(F.ScreenshotCount = 0 AndAlso IO.File.ReadAllText(Data & "/SCH4.PXD") = "0", "AboutBox7 resets the counter")
         Key(F.ListView1, Keys.F2)
         Check(Shots().Contains("1.jpeg") AndAlso IO.File.ReadAllText(Data & "/SCH4.PXD") = "1", "counting starts again")
     End Sub
@@ -242,15 +242,15 @@ Public Class MenuTests
         OpenList("mt-cap", video)
         Sel(0)
         Key(F.ListView1, Keys.F2)
-        Dim n As Integer = F.SC
+        Dim n As Integer = F.ScreenshotCount
         F.FLASHOCX.RaiseFSCommand("lo20sk55", "0,0,16,8")
         F.FLASHOCX.RaiseFSCommand("lo20sk55", "0,0,16,8")
-        Check(F.SC = n + 1 AndAlso Shots().Contains(n + 1 & ".jpeg"), "uoz: one capture until F2 again")
+        Check(F.ScreenshotCount = n + 1 AndAlso Shots().Contains(n + 1 & ".jpeg"), "uoz: one capture until F2 again")
         F.MenuItem13.PerformClick()
         Key(F.ListView1, Keys.F2)
         Check(IO.File.ReadAllText(Data & "/SCH3.PXD") = "1", "F2 on a full-screen video asks the movie to shoot")
         F.FLASHOCX.RaiseFSCommand("lo20sk497", "Shoot")
-        Check(F.SC = n + 2 AndAlso Shots().Contains(n + 2 & ".jpeg"), "Shoot captures")
+        Check(F.ScreenshotCount = n + 2 AndAlso Shots().Contains(n + 2 & ".jpeg"), "Shoot captures")
         Check(WaitFor(Function() IO.File.ReadAllText(Data & "/SCH3.PXD") = "0", 3), "Timer3 sets SCH3.PXD back")
         F.FLASHOCX.RaiseFSCommand("lo20sk49", "fullScreen")
         Check(F.FormBorderStyle = FormBorderStyle.Sizable AndAlso F.Timer3.Enabled, "the movie leaves full screen; Timer3 lays it out again")

@@ -51,7 +51,7 @@ Public Class ToolsTests
         Try
             Dim dir As String = Folder("dl")
             Dim pl As String = Playlist("tools-dl", "old \ " & dir & "\old.swf")
-            f.Form1.plbb.Text = "tools-dl"
+            f.Form1.PlaylistsButton.Text = "tools-dl"
             f.Form1.MenuItem18.PerformClick()
             Dim d = f.Dialog2
             d.TextBox1.Text = host & "page.html"
