@@ -20,8 +20,8 @@ Public NotInheritable Class AboutBox1
     ''' <summary>
     ''' 0 scans only the downloaded source. 1 also scans the live DOM body.
     ''' </summary>
-    Dim Isc As Integer = 0
-    Dim ru As String = ""
+    Dim ScanMode As Integer = 0
+    Dim argument As String = ""
     Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
@@ -34,7 +34,7 @@ Public NotInheritable Class AboutBox1
         ' Only the first non-empty argument is used. With none, the program ends at once.
         For Each target As String In My.Application.CommandLineArgs
             If Not target = "" Then
-                ru = target
+                argument = target
                 GoTo mar
             End If
 
@@ -45,9 +45,9 @@ Public NotInheritable Class AboutBox1
 mar:
 
         Try
-            If ru.Contains("|") Then
+            If argument.Contains("|") Then
                 Dim ls As New RichTextBox()
-                ls.Text = ru
+                ls.Text = argument
                 ls.Find("|")
                 Dim i As Integer = ls.SelectionStart
                 ls.SelectedText = ""
@@ -58,13 +58,13 @@ mar:
                 ' Only an exact "0" selects source-only scanning. Anything else, including an
                 ' empty flag, gives 1.
                 If ls.Text = "0" Then
-                    Isc = 0
+                    ScanMode = 0
                 Else
-                    Isc = 1
+                    ScanMode = 1
                 End If
 
                 ' Reset so the first DocumentCompleted does the scan.
-                o = 0
+                scanned = 0
                 Webbrowser1 = New WebBrowser()
                 Webbrowser1.ScriptErrorsSuppressed = True
                 Webbrowser1.IsWebBrowserContextMenuEnabled = False
@@ -83,16 +83,16 @@ mar1:
 
 
     End Sub
-    Dim o As Integer = 0
+    Dim scanned As Integer = 0
     Private Sub Webbrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Webbrowser1.DocumentCompleted
 
         ' DocumentCompleted can fire again, for frames and for the about:blank navigations below.
         ' The flag makes the scan run once.
-        If o = 0 Then
-            o = 1
+        If scanned = 0 Then
+            scanned = 1
             Dim p As String = Webbrowser1.Document.Url.Authority
             Dim page As Uri = Webbrowser1.Document.Url
-            If Isc = 0 Then
+            If ScanMode = 0 Then
                 Richtextbox1.Text = Webbrowser1.DocumentText
             Else
                 ' The DOM body can hold script-inserted markup that DocumentText lacks. Links

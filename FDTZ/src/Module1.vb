@@ -11,8 +11,8 @@ Module Module1
     ''' <summary>
     ''' 0 = raw page source only; 1 = rendered body plus source.
     ''' </summary>
-    Dim Isc As Integer = 0
-    Dim ru As String = ""
+    Dim ScanMode As Integer = 0
+    Dim argument As String = ""
 
 
     Sub Main()
@@ -29,7 +29,7 @@ Module Module1
 
             If i = "" Then
             Else
-                ru = i
+                argument = i
                 GoTo 2
             End If
 
@@ -42,11 +42,11 @@ Module Module1
 
         Try
             ' An argument with no "|" is ignored and the program ends without output.
-            If ru.Contains("|") Then
+            If argument.Contains("|") Then
 
                 Dim operations As New RichTextBox()
 
-                operations.Text = ru
+                operations.Text = argument
 
                 operations.Find("|")
 
@@ -64,12 +64,12 @@ Module Module1
 
                 If operations.Text = "0" Then
 
-                    Isc = 0
+                    ScanMode = 0
                 Else
-                    Isc = 1
+                    ScanMode = 1
                 End If
 
-                o = 0
+                scanned = 0
 
                 ' Assigning a WithEvents field moves the Handles binding to the new instance, so
                 ' DocumentCompleted follows it.
@@ -95,16 +95,16 @@ Module Module1
 
     End Sub
 
-    Dim o As Integer = 0
+    Dim scanned As Integer = 0
 
 
     Private Sub Webbrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Webbrowser1.DocumentCompleted
 
         ' Navigating to about:blank below raises DocumentCompleted again; this flag limits the
         ' work to the first completion.
-        If o = 0 Then
+        If scanned = 0 Then
 
-            o = 1
+            scanned = 1
 
 
             ' The host is read before the page is replaced by about:blank, since Document.Url
@@ -112,9 +112,9 @@ Module Module1
             Dim hostname As String = Webbrowser1.Document.Url.Authority
             Dim page As Uri = Webbrowser1.Document.Url
 
-            ' Isc 0 scans the raw source only; otherwise the rendered body is scanned together
+            ' ScanMode 0 scans the raw source only; otherwise the rendered body is scanned together
             ' with the source.
-            If Isc = 0 Then
+            If ScanMode = 0 Then
                 Richtextbox1.Text = Webbrowser1.DocumentText
 
             Else
