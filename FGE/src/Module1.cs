@@ -19,22 +19,22 @@ namespace ConsoleApplication1
         {
             try
             {
-                string d = "";
-                foreach (string k in new Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase().CommandLineArgs)
+                string argument = "";
+                foreach (string arg in new Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase().CommandLineArgs)
                 {
-                    if (k.Contains(">"))
+                    if (arg.Contains(">"))
                     {
-                        d = k;
+                        argument = arg;
                         break;
                     }
                 }
-                if (d == "")
+                if (argument == "")
                 {
                     return;
                 }
-                string Temp = "";
+                string targetName = "";
                 var Helper = new System.Windows.Forms.RichTextBox();
-                Helper.Text = d;
+                Helper.Text = argument;
                 var fileList = new System.Windows.Forms.ListView();
                 while (Helper.Text.Contains("|"))
                 {
@@ -43,7 +43,7 @@ namespace ConsoleApplication1
                     int pos = Helper.SelectionStart;
                     Helper.SelectionStart = 0;
                     Helper.SelectionLength = pos;
-                    string myname = Helper.SelectedText;
+                    string mainFile = Helper.SelectedText;
                     Helper.SelectedText = "";
                     Helper.Find("|");
                     Helper.SelectedText = "";
@@ -53,9 +53,9 @@ namespace ConsoleApplication1
                     var RichTextBox1 = new System.Windows.Forms.RichTextBox();
                     RichTextBox1.Text = Helper.SelectedText;
                     Helper.SelectedText = "";
-                    var rec = new System.Windows.Forms.ListBox();
-                    rec.Name = "list" + Module1.ListNumber.ToString();
-                    rec.Visible = false;
+                    var extraList = new System.Windows.Forms.ListBox();
+                    extraList.Name = "list" + Module1.ListNumber.ToString();
+                    extraList.Visible = false;
                     Module1.ListNumber = checked(Module1.ListNumber + 1);
                     while (RichTextBox1.Text.Contains("?"))
                     {
@@ -64,11 +64,11 @@ namespace ConsoleApplication1
                         pos = RichTextBox1.SelectionStart;
                         RichTextBox1.SelectionStart = 0;
                         RichTextBox1.SelectionLength = pos;
-                        rec.Items.Add(RichTextBox1.SelectedText);
+                        extraList.Items.Add(RichTextBox1.SelectedText);
                         RichTextBox1.SelectedText = "";
                     }
-                    fileList.Items.Add(myname).Tag = rec.Name;
-                    Module1.Panel1.Controls.Add(rec);
+                    fileList.Items.Add(mainFile).Tag = extraList.Name;
+                    Module1.Panel1.Controls.Add(extraList);
                 }
                 string target = Helper.Text;
                 var nameBox = new System.Windows.Forms.RichTextBox();
@@ -78,7 +78,7 @@ namespace ConsoleApplication1
                     nameBox.SelectedText = "";
                 }
                 nameBox.SelectionLength = nameBox.TextLength;
-                Temp = nameBox.SelectedText;
+                targetName = nameBox.SelectedText;
                 string prg = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEE.exe";
                 string exp = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEP.exe";
                 string aina = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\ef3c.swf";
@@ -88,21 +88,21 @@ namespace ConsoleApplication1
                     int total = 0;
                     total += (int)Microsoft.VisualBasic.FileSystem.FileLen(exp);
                     total += Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString().Length;
-                    total += Strings.Len(Temp) + 2;
+                    total += Strings.Len(targetName) + 2;
                     total += (int)Microsoft.VisualBasic.FileSystem.FileLen(aina);
                     total += Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString().Length;
                     total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina)) + 2;
-                    foreach (System.Windows.Forms.ListViewItem fuxa in fileList.Items)
+                    foreach (System.Windows.Forms.ListViewItem item in fileList.Items)
                     {
-                        total += (int)Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text);
-                        total += Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text).ToString().Length;
-                        total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(fuxa.Text)) + 4;
-                        System.Windows.Forms.ListBox.ObjectCollection argList = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(fuxa.Tag)]).Items;
-                        foreach (object luokka in argList)
+                        total += (int)Microsoft.VisualBasic.FileSystem.FileLen(item.Text);
+                        total += Microsoft.VisualBasic.FileSystem.FileLen(item.Text).ToString().Length;
+                        total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(item.Text)) + 4;
+                        System.Windows.Forms.ListBox.ObjectCollection extras = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(item.Tag)]).Items;
+                        foreach (object extra in extras)
                         {
-                            total += (int)Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka));
-                            total += Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)).ToString().Length;
-                            total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(luokka))) + 4;
+                            total += (int)Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra));
+                            total += Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra)).ToString().Length;
+                            total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(extra))) + 4;
                         }
                     }
                     total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
@@ -120,17 +120,17 @@ namespace ConsoleApplication1
                     byte[] F1Bytes = new byte[total];
                     {
                         var expBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(exp);
-                        nii = Temp;
-                        foreach (char kirjain in nii)
+                        nii = targetName;
+                        foreach (char letter in nii)
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -143,16 +143,16 @@ namespace ConsoleApplication1
                     }
                     {
                         var ainaBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(aina);
-                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina))
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -165,16 +165,16 @@ namespace ConsoleApplication1
                     }
                     {
                         var axInteropBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
-                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll"))
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -187,16 +187,16 @@ namespace ConsoleApplication1
                     }
                     {
                         var interopBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll");
-                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll"))
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -209,16 +209,16 @@ namespace ConsoleApplication1
                     }
                     {
                         var skinOverBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf");
-                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf"))
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -231,16 +231,16 @@ namespace ConsoleApplication1
                     }
                     {
                         var skinUnderBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
-                        foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf"))
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
                         F1Bytes[(int)Position] = 39;
@@ -251,52 +251,52 @@ namespace ConsoleApplication1
                             Position += 1L;
                         }
                     }
-                    foreach (System.Windows.Forms.ListViewItem fuxa in fileList.Items)
+                    foreach (System.Windows.Forms.ListViewItem item in fileList.Items)
                     {
                         {
-                            var fileBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(fuxa.Text);
-                            foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(fuxa.Text) + "b|")
+                            var fileBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(item.Text);
+                            foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(item.Text) + "b|")
                             {
-                                F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                                 Position += 1L;
                             }
                             F1Bytes[(int)Position] = 39;
                             Position += 1L;
-                            foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text).ToString())
+                            foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(item.Text).ToString())
                             {
-                                F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                                 Position += 1L;
                             }
                             F1Bytes[(int)Position] = 39;
                             Position += 1L;
-                            for (int i = 0, loopTo6 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(fuxa.Text) - 1L); i <= loopTo6; i++)
+                            for (int i = 0, loopTo6 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(item.Text) - 1L); i <= loopTo6; i++)
                             {
                                 F1Bytes[(int)Position] = fileBytes[i];
                                 Position += 1L;
                             }
                         }
-                        System.Windows.Forms.ListBox.ObjectCollection argList1 = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(fuxa.Tag)]).Items;
-                        foreach (object luokka in argList1)
+                        System.Windows.Forms.ListBox.ObjectCollection extras = ((System.Windows.Forms.ListBox)Panel1.Controls[Conversions.ToString(item.Tag)]).Items;
+                        foreach (object extra in extras)
                         {
                             {
-                                var classBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Conversions.ToString(luokka));
-                                foreach (char kirjain in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(luokka)) + "c|")
+                                var extraBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Conversions.ToString(extra));
+                                foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(extra)) + "c|")
                                 {
-                                    F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                    F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                                     Position += 1L;
                                 }
                                 F1Bytes[(int)Position] = 39;
                                 Position += 1L;
-                                foreach (char kirjain in Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)).ToString())
+                                foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra)).ToString())
                                 {
-                                    F1Bytes[(int)Position] = (byte)Strings.Asc(kirjain);
+                                    F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
                                     Position += 1L;
                                 }
                                 F1Bytes[(int)Position] = 39;
                                 Position += 1L;
-                                for (int i = 0, loopTo7 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(luokka)) - 1L); i <= loopTo7; i++)
+                                for (int i = 0, loopTo7 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra)) - 1L); i <= loopTo7; i++)
                                 {
-                                    F1Bytes[(int)Position] = classBytes[i];
+                                    F1Bytes[(int)Position] = extraBytes[i];
                                     Position += 1L;
                                 }
                             }
