@@ -46,18 +46,18 @@ mar:
 
         Try
             If argument.Contains("|") Then
-                Dim ls As New RichTextBox()
-                ls.Text = argument
-                ls.Find("|")
-                Dim i As Integer = ls.SelectionStart
-                ls.SelectedText = ""
-                ls.SelectionStart = 0
-                ls.SelectionLength = i
-                Dim ru1 As String = ls.SelectedText
-                ls.SelectedText = ""
+                Dim parts As New RichTextBox()
+                parts.Text = argument
+                parts.Find("|")
+                Dim i As Integer = parts.SelectionStart
+                parts.SelectedText = ""
+                parts.SelectionStart = 0
+                parts.SelectionLength = i
+                Dim address As String = parts.SelectedText
+                parts.SelectedText = ""
                 ' Only an exact "0" selects source-only scanning. Anything else, including an
                 ' empty flag, gives 1.
-                If ls.Text = "0" Then
+                If parts.Text = "0" Then
                     ScanMode = 0
                 Else
                     ScanMode = 1
@@ -72,7 +72,7 @@ mar:
                 Webbrowser1.AllowWebBrowserDrop = False
 
 
-                Webbrowser1.Navigate(ru1)
+                Webbrowser1.Navigate(address)
             End If
         Catch ex1 As Exception
             MsgBox(ex1.Message)

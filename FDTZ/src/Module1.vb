@@ -25,11 +25,11 @@ Module Module1
         End Try
 
         ' Empty arguments are skipped; only the first non-empty one is used.
-        For Each i In My.Application.CommandLineArgs
+        For Each target In My.Application.CommandLineArgs
 
-            If i = "" Then
+            If target = "" Then
             Else
-                argument = i
+                argument = target
                 GoTo 2
             End If
 
@@ -44,25 +44,25 @@ Module Module1
             ' An argument with no "|" is ignored and the program ends without output.
             If argument.Contains("|") Then
 
-                Dim operations As New RichTextBox()
+                Dim parts As New RichTextBox()
 
-                operations.Text = argument
+                parts.Text = argument
 
-                operations.Find("|")
+                parts.Find("|")
 
-                Dim index As Integer = operations.SelectionStart()
+                Dim index As Integer = parts.SelectionStart()
 
-                operations.SelectedText = ""
+                parts.SelectedText = ""
 
-                operations.SelectionStart = 0
+                parts.SelectionStart = 0
 
-                operations.SelectionLength = index
+                parts.SelectionLength = index
 
-                Dim word As String = operations.SelectedText()
+                Dim address As String = parts.SelectedText()
 
-                operations.SelectedText = ""
+                parts.SelectedText = ""
 
-                If operations.Text = "0" Then
+                If parts.Text = "0" Then
 
                     ScanMode = 0
                 Else
@@ -80,7 +80,7 @@ Module Module1
                 Webbrowser1.AllowWebBrowserDrop = False
 
 
-                Webbrowser1.Navigate(word)
+                Webbrowser1.Navigate(address)
                 ' DocumentCompleted comes through the message loop and ends the program.
                 Application.Run()
 
