@@ -79,19 +79,19 @@ namespace ConsoleApplication1
                 }
                 nameBox.SelectionLength = nameBox.TextLength;
                 targetName = nameBox.SelectedText;
-                string prg = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEE.exe";
-                string exp = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEP.exe";
-                string aina = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\ef3c.swf";
+                string stub = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEE.exe";
+                string player = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEP.exe";
+                string playerMovie = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\ef3c.swf";
                 string nii = "";
                 checked
                 {
                     int total = 0;
-                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(exp);
-                    total += Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString().Length;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(player);
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(player).ToString().Length;
                     total += Strings.Len(targetName) + 2;
-                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(aina);
-                    total += Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString().Length;
-                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina)) + 2;
+                    total += (int)Microsoft.VisualBasic.FileSystem.FileLen(playerMovie);
+                    total += Microsoft.VisualBasic.FileSystem.FileLen(playerMovie).ToString().Length;
+                    total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(playerMovie)) + 2;
                     foreach (System.Windows.Forms.ListViewItem item in fileList.Items)
                     {
                         total += (int)Microsoft.VisualBasic.FileSystem.FileLen(item.Text);
@@ -117,49 +117,49 @@ namespace ConsoleApplication1
                     total += (int)Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
                     total += Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString().Length;
                     total += Strings.Len(Microsoft.VisualBasic.FileIO.FileSystem.GetName(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf")) + 2;
-                    byte[] F1Bytes = new byte[total];
+                    byte[] payload = new byte[total];
                     {
-                        var expBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(exp);
+                        var playerBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(player);
                         nii = targetName;
                         foreach (char letter in nii)
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(exp).ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(player).ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
-                        for (int i = 0, loopTo = (int)(Microsoft.VisualBasic.FileSystem.FileLen(exp) - 1L); i <= loopTo; i++)
+                        for (int i = 0, loopTo = (int)(Microsoft.VisualBasic.FileSystem.FileLen(player) - 1L); i <= loopTo; i++)
                         {
-                            F1Bytes[(int)Position] = expBytes[i];
+                            payload[(int)Position] = playerBytes[i];
                             Position += 1L;
                         }
                     }
                     {
-                        var ainaBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(aina);
-                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(aina))
+                        var playerMovieBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(playerMovie);
+                        foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(playerMovie))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
-                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(aina).ToString())
+                        foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(playerMovie).ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
-                        for (int i = 0, loopTo1 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(aina) - 1L); i <= loopTo1; i++)
+                        for (int i = 0, loopTo1 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(playerMovie) - 1L); i <= loopTo1; i++)
                         {
-                            F1Bytes[(int)Position] = ainaBytes[i];
+                            payload[(int)Position] = playerMovieBytes[i];
                             Position += 1L;
                         }
                     }
@@ -167,21 +167,21 @@ namespace ConsoleApplication1
                         var axInteropBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll");
                         foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         for (int i = 0, loopTo2 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\AxInterop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo2; i++)
                         {
-                            F1Bytes[(int)Position] = axInteropBytes[i];
+                            payload[(int)Position] = axInteropBytes[i];
                             Position += 1L;
                         }
                     }
@@ -189,21 +189,21 @@ namespace ConsoleApplication1
                         var interopBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll");
                         foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         for (int i = 0, loopTo3 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\FPEP3\\Interop.ShockwaveFlashObjects.dll") - 1L); i <= loopTo3; i++)
                         {
-                            F1Bytes[(int)Position] = interopBytes[i];
+                            payload[(int)Position] = interopBytes[i];
                             Position += 1L;
                         }
                     }
@@ -211,21 +211,21 @@ namespace ConsoleApplication1
                         var skinOverBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf");
                         foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         for (int i = 0, loopTo4 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinOverPlayStopSeekFullVol.swf") - 1L); i <= loopTo4; i++)
                         {
-                            F1Bytes[(int)Position] = skinOverBytes[i];
+                            payload[(int)Position] = skinOverBytes[i];
                             Position += 1L;
                         }
                     }
@@ -233,21 +233,21 @@ namespace ConsoleApplication1
                         var skinUnderBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf");
                         foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf"))
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(System.Windows.Forms.Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf").ToString())
                         {
-                            F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                            payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
                         }
-                        F1Bytes[(int)Position] = 39;
+                        payload[(int)Position] = 39;
                         Position += 1L;
                         for (int i = 0, loopTo5 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Application.StartupPath + "\\SkinUnderPlayStopSeekFullVol.swf") - 1L); i <= loopTo5; i++)
                         {
-                            F1Bytes[(int)Position] = skinUnderBytes[i];
+                            payload[(int)Position] = skinUnderBytes[i];
                             Position += 1L;
                         }
                     }
@@ -257,21 +257,21 @@ namespace ConsoleApplication1
                             var fileBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(item.Text);
                             foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(item.Text) + "b|")
                             {
-                                F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                                payload[(int)Position] = (byte)Strings.Asc(letter);
                                 Position += 1L;
                             }
-                            F1Bytes[(int)Position] = 39;
+                            payload[(int)Position] = 39;
                             Position += 1L;
                             foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(item.Text).ToString())
                             {
-                                F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                                payload[(int)Position] = (byte)Strings.Asc(letter);
                                 Position += 1L;
                             }
-                            F1Bytes[(int)Position] = 39;
+                            payload[(int)Position] = 39;
                             Position += 1L;
                             for (int i = 0, loopTo6 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(item.Text) - 1L); i <= loopTo6; i++)
                             {
-                                F1Bytes[(int)Position] = fileBytes[i];
+                                payload[(int)Position] = fileBytes[i];
                                 Position += 1L;
                             }
                         }
@@ -282,38 +282,38 @@ namespace ConsoleApplication1
                                 var extraBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(Conversions.ToString(extra));
                                 foreach (char letter in Microsoft.VisualBasic.FileIO.FileSystem.GetName(Conversions.ToString(extra)) + "c|")
                                 {
-                                    F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                                    payload[(int)Position] = (byte)Strings.Asc(letter);
                                     Position += 1L;
                                 }
-                                F1Bytes[(int)Position] = 39;
+                                payload[(int)Position] = 39;
                                 Position += 1L;
                                 foreach (char letter in Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra)).ToString())
                                 {
-                                    F1Bytes[(int)Position] = (byte)Strings.Asc(letter);
+                                    payload[(int)Position] = (byte)Strings.Asc(letter);
                                     Position += 1L;
                                 }
-                                F1Bytes[(int)Position] = 39;
+                                payload[(int)Position] = 39;
                                 Position += 1L;
                                 for (int i = 0, loopTo7 = (int)(Microsoft.VisualBasic.FileSystem.FileLen(Conversions.ToString(extra)) - 1L); i <= loopTo7; i++)
                                 {
-                                    F1Bytes[(int)Position] = extraBytes[i];
+                                    payload[(int)Position] = extraBytes[i];
                                     Position += 1L;
                                 }
                             }
                         }
                     }
-                    int ii = 0;
-                    byte[] _File1 = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(prg);
-                    byte[] _results = new byte[F1Bytes.Length + _File1.Length - 1 + 1];
-                    for (int loopTo8 = _File1.Length - 1, i = 0; i <= loopTo8; i++)
-                        _results[i] = _File1[i];
-                    ii = _File1.Length;
-                    for (int loopTo9 = F1Bytes.Length - 1, i = 0; i <= loopTo9; i++)
+                    int galleryPosition = 0;
+                    byte[] stubBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(stub);
+                    byte[] gallery = new byte[payload.Length + stubBytes.Length - 1 + 1];
+                    for (int loopTo8 = stubBytes.Length - 1, i = 0; i <= loopTo8; i++)
+                        gallery[i] = stubBytes[i];
+                    galleryPosition = stubBytes.Length;
+                    for (int loopTo9 = payload.Length - 1, i = 0; i <= loopTo9; i++)
                     {
-                        _results[ii] = F1Bytes[i];
-                        ii += 1;
+                        gallery[galleryPosition] = payload[i];
+                        galleryPosition += 1;
                     }
-                    Microsoft.VisualBasic.FileIO.FileSystem.WriteAllBytes(target, _results, false);
+                    Microsoft.VisualBasic.FileIO.FileSystem.WriteAllBytes(target, gallery, false);
                 }
             }
             catch (Exception ex)
