@@ -9,14 +9,14 @@ Public NotInheritable Class AboutBox1
     ''' Off-screen text buffer holding the page source. Find and SelectedText are used on it to
     ''' locate and cut out links.
     ''' </summary>
-    Dim Richtextbox1 As New RichTextBox
+    Dim PageText As New RichTextBox
 
     Dim WithEvents Webbrowser1 As New WebBrowser
 
     ''' <summary>
     ''' Unique absolute links collected across all three extensions, in the order found.
     ''' </summary>
-    Dim Listbox6 As New ListBox
+    Dim FoundLinks As New ListBox
     ''' <summary>
     ''' 0 scans only the downloaded source. 1 also scans the live DOM body.
     ''' </summary>
@@ -93,14 +93,14 @@ mar1:
             Dim p As String = Webbrowser1.Document.Url.Authority
             Dim page As Uri = Webbrowser1.Document.Url
             If ScanMode = 0 Then
-                Richtextbox1.Text = Webbrowser1.DocumentText
+                PageText.Text = Webbrowser1.DocumentText
             Else
                 ' The DOM body can hold script-inserted markup that DocumentText lacks. Links
                 ' found in both copies are deduplicated later.
-                Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml & Webbrowser1.DocumentText
+                PageText.Text = Webbrowser1.Document.Body.InnerHtml & Webbrowser1.DocumentText
             End If
             ' A quote in front ends the walk back below at the start of the text.
-            Richtextbox1.Text = Label2.Text & Richtextbox1.Text
+            PageText.Text = Label2.Text & PageText.Text
             Dim file As System.IO.StreamWriter
             ' Creates or overwrites the result file before parsing.
             file = New System.IO.StreamWriter(My.Application.Info.DirectoryPath & "\FDTZ2.PXD")
@@ -109,28 +109,28 @@ mar1:
             Webbrowser1.Navigate("about:blank")
 
 
-            If Listbox6.Items.Count > 0 Then
-                Listbox6.Items.Clear()
+            If FoundLinks.Items.Count > 0 Then
+                FoundLinks.Items.Clear()
             End If
 
             ' Each entry is ".swf" followed by a character that ends a link. The extension is 4
             ' characters long, so si is the index just past it, and the terminator is excluded.
             For Each parentUrl As String In ListBox3.Items
-                Do While Richtextbox1.Text.Contains(parentUrl)
+                Do While PageText.Text.Contains(parentUrl)
 
-                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    PageText.Find(parentUrl, RichTextBoxFinds.None)
                     Dim lem As New RichTextBox
-                    Dim si As Integer = Richtextbox1.SelectionStart + 4
+                    Dim si As Integer = PageText.SelectionStart + 4
                     ' Walks back one character at a time to the opening quote. Label2 holds a
                     ' double quote.
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
                     ' Skips the quote itself. For example, src="/m/a.swf?x=1" selects "/m/a.swf".
-                    Richtextbox1.SelectionStart += 1
-                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
-                    lem.Text = Richtextbox1.SelectedText
+                    PageText.SelectionStart += 1
+                    PageText.SelectionLength = si - PageText.SelectionStart
+                    lem.Text = PageText.SelectedText
                     ' ListBox1 and ListBox2 are parallel lists: escape i becomes character i. They
                     ' must keep the same length and order. %25 sits near the end so that a decoded
                     ' "%" is not decoded again by the earlier entries.
@@ -204,8 +204,8 @@ mar1:
                         Else
                             ' Keeps only new entries that still contain the extension. This drops
                             ' text pieces between addresses.
-                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".swf") Then
-                                Listbox6.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".swf") Then
+                                FoundLinks.Items.Add(lem.SelectedText)
 
                             End If
 
@@ -215,24 +215,24 @@ mar1:
                     Loop
                     ' Deletes the extracted link, including its extension, from the buffer. That
                     ' occurrence then no longer matches and the outer loop moves on.
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
             Next
 
             ' Same extraction for ".flv" links.
             For Each parentUrl As String In ListBox4.Items
-                Do While Richtextbox1.Text.Contains(parentUrl)
+                Do While PageText.Text.Contains(parentUrl)
 
-                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    PageText.Find(parentUrl, RichTextBoxFinds.None)
                     Dim lem As New RichTextBox
-                    Dim si As Integer = Richtextbox1.SelectionStart + 4
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Dim si As Integer = PageText.SelectionStart + 4
+                    Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
-                    Richtextbox1.SelectionStart += 1
-                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
-                    lem.Text = Richtextbox1.SelectedText
+                    PageText.SelectionStart += 1
+                    PageText.SelectionLength = si - PageText.SelectionStart
+                    lem.Text = PageText.SelectedText
 
 
                     For i As Integer = 0 To ListBox1.Items.Count - 1
@@ -299,13 +299,13 @@ mar1:
                         If lem.Text.Length = 7 Then
                             lem.Text = ""
                         Else
-                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".flv") Then
-                                Listbox6.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".flv") Then
+                                FoundLinks.Items.Add(lem.SelectedText)
                             End If
                             lem.SelectedText = ""
                         End If
                     Loop
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
 
             Next
@@ -313,18 +313,18 @@ mar1:
 
             ' Same extraction for ".f4v" links.
             For Each parentUrl As String In ListBox5.Items
-                Do While Richtextbox1.Text.Contains(parentUrl)
+                Do While PageText.Text.Contains(parentUrl)
 
-                    Richtextbox1.Find(parentUrl, RichTextBoxFinds.None)
+                    PageText.Find(parentUrl, RichTextBoxFinds.None)
                     Dim lem As New RichTextBox
-                    Dim si As Integer = Richtextbox1.SelectionStart + 4
-                    Do Until Richtextbox1.SelectedText = Label2.Text Or Richtextbox1.SelectedText = "'" Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Dim si As Integer = PageText.SelectionStart + 4
+                    Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
-                    Richtextbox1.SelectionStart += 1
-                    Richtextbox1.SelectionLength = si - Richtextbox1.SelectionStart
-                    lem.Text = Richtextbox1.SelectedText
+                    PageText.SelectionStart += 1
+                    PageText.SelectionLength = si - PageText.SelectionStart
+                    lem.Text = PageText.SelectedText
 
 
                     For i As Integer = 0 To ListBox1.Items.Count - 1
@@ -392,20 +392,20 @@ mar1:
                             lem.Text = ""
                         Else
 
-                            If Not Listbox6.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".f4v") Then
-                                Listbox6.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".f4v") Then
+                                FoundLinks.Items.Add(lem.SelectedText)
                             End If
                             lem.SelectedText = ""
                         End If
                     Loop
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
 
             Next
 
-            Richtextbox1.Text = ""
+            PageText.Text = ""
             ' A failed write skips only that line. The rest of the list is still written.
-            For Each s As Object In Listbox6.Items
+            For Each s As Object In FoundLinks.Items
                 Try
                     file.WriteLine(s)
                 Catch ex As Exception

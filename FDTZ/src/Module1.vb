@@ -4,10 +4,10 @@ Imports System.Windows.Forms
 
 Module Module1
 
-    Dim Richtextbox1 As New RichTextBox
+    Dim PageText As New RichTextBox
     WithEvents Webbrowser1 As New WebBrowser
-    Dim Listbox6 As New System.Windows.Forms.ListBox
-    Dim AboutBoxz As New AboutBox1
+    Dim FoundLinks As New System.Windows.Forms.ListBox
+    Dim ScanData As New AboutBox1
     ''' <summary>
     ''' 0 = raw page source only; 1 = rendered body plus source.
     ''' </summary>
@@ -115,51 +115,51 @@ Module Module1
             ' ScanMode 0 scans the raw source only; otherwise the rendered body is scanned together
             ' with the source.
             If ScanMode = 0 Then
-                Richtextbox1.Text = Webbrowser1.DocumentText
+                PageText.Text = Webbrowser1.DocumentText
 
             Else
-                Richtextbox1.Text = Webbrowser1.Document.Body.InnerHtml() + Webbrowser1.DocumentText
+                PageText.Text = Webbrowser1.Document.Body.InnerHtml() + Webbrowser1.DocumentText
 
             End If
             ' A quote in front ends the walk back below at the start of the text.
-            Richtextbox1.Text = AboutBoxz.Label2.Text + Richtextbox1.Text
+            PageText.Text = ScanData.Label2.Text + PageText.Text
             Webbrowser1.Navigate("about:blank")
             Webbrowser1.Navigate("about:blank")
             Webbrowser1.Navigate("about:blank")
 
             ' Holds the unique links for this run only.
-            If Listbox6.Items.Count > 0 Then
-                Listbox6.Items.Clear()
+            If FoundLinks.Items.Count > 0 Then
+                FoundLinks.Items.Clear()
 
             End If
 
 
-            For Each keyword As String In AboutBoxz.ListBox3.Items
+            For Each keyword As String In ScanData.ListBox3.Items
 
-                Do While Richtextbox1.Text.Contains(keyword)
+                Do While PageText.Text.Contains(keyword)
 
-                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    PageText.Find(keyword, RichTextBoxFinds.None)
                     Dim operations1 As New RichTextBox()
                     ' The segment ends four characters past the start of the match, so a
                     ' four-character marker such as an extension ends the link exactly; longer
                     ' markers are cut after their fourth character.
-                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
-                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
-            Or Richtextbox1.SelectedText = "'" _
-            Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
-            Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Dim endIndex As Integer = PageText.SelectionStart() + 4
+                    Do Until PageText.SelectedText = ScanData.Label2.Text _
+            Or PageText.SelectedText = "'" _
+            Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") _
+            Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
-                    Richtextbox1.SelectionStart += 1
+                    PageText.SelectionStart += 1
 
-                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
-                    operations1.Text = Richtextbox1.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    operations1.Text = PageText.SelectedText
 
 
-                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+                    For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+                        Dim a1 As String = ScanData.ListBox1.Items(k)
 
                         ' ListBox1 and ListBox2 are parallel lists: item k of ListBox2 replaces
                         ' item k of ListBox1, so ListBox2 needs at least as many items. A
@@ -169,7 +169,7 @@ Module Module1
 
                             operations1.Find(a1, RichTextBoxFinds.None)
 
-                            operations1.SelectedText = AboutBoxz.ListBox2.Items(k)
+                            operations1.SelectedText = ScanData.ListBox2.Items(k)
 
                         Loop
 
@@ -228,7 +228,7 @@ Module Module1
                     ' Label4's text.
                     Do While operations1.Text.Contains("&quot;")
                         operations1.Find("&quot;")
-                        operations1.SelectedText = AboutBoxz.Label4.Text
+                        operations1.SelectedText = ScanData.Label4.Text
                     Loop
 
                     Do While operations1.Text.Contains("&amp;")
@@ -261,8 +261,8 @@ Module Module1
                         If operations1.Text.Length = 7 Then
                             operations1.Text = ""
                         Else
-                            If Listbox6.Items.Contains(operations1.SelectedText) = False And operations1.SelectedText.Contains(".swf") Then
-                                Listbox6.Items.Add(operations1.SelectedText)
+                            If FoundLinks.Items.Contains(operations1.SelectedText) = False And operations1.SelectedText.Contains(".swf") Then
+                                FoundLinks.Items.Add(operations1.SelectedText)
 
 
                             End If
@@ -275,41 +275,41 @@ Module Module1
                     Loop
                     ' Deleting the segment removes at least the first four characters of the
                     ' match, which is what lets the enclosing Contains loop finish.
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
             Next
 
 
             ' Video markers use the same extraction as the .swf pass, but only links containing
             ' ".flv" are kept.
-            For Each keyword As String In AboutBoxz.ListBox4.Items
+            For Each keyword As String In ScanData.ListBox4.Items
 
-                Do While Richtextbox1.Text.Contains(keyword)
+                Do While PageText.Text.Contains(keyword)
 
-                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    PageText.Find(keyword, RichTextBoxFinds.None)
                     Dim operations2 As New RichTextBox()
-                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
-                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
-     Or Richtextbox1.SelectedText = "'" _
-     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
-     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Dim endIndex As Integer = PageText.SelectionStart() + 4
+                    Do Until PageText.SelectedText = ScanData.Label2.Text _
+     Or PageText.SelectedText = "'" _
+     Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") _
+     Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
-                    Richtextbox1.SelectionStart += 1
+                    PageText.SelectionStart += 1
 
-                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
-                    operations2.Text = Richtextbox1.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    operations2.Text = PageText.SelectedText
 
-                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+                    For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+                        Dim a1 As String = ScanData.ListBox1.Items(k)
 
                         Do Until operations2.Text.Contains(a1) = False
 
                             operations2.Find(a1, RichTextBoxFinds.None)
 
-                            operations2.SelectedText = AboutBoxz.ListBox2.Items(k)
+                            operations2.SelectedText = ScanData.ListBox2.Items(k)
 
 
                         Loop
@@ -365,7 +365,7 @@ Module Module1
 
                     Do While operations2.Text.Contains("&quot;")
                         operations2.Find("&quot;")
-                        operations2.SelectedText = AboutBoxz.Label4.Text
+                        operations2.SelectedText = ScanData.Label4.Text
                     Loop
 
                     Do While operations2.Text.Contains("&amp;")
@@ -395,8 +395,8 @@ Module Module1
                         If operations2.Text.Length = 7 Then
                             operations2.Text = ""
                         Else
-                            If Listbox6.Items.Contains(operations2.SelectedText) = False And operations2.SelectedText.Contains(".flv") Then
-                                Listbox6.Items.Add(operations2.SelectedText)
+                            If FoundLinks.Items.Contains(operations2.SelectedText) = False And operations2.SelectedText.Contains(".flv") Then
+                                FoundLinks.Items.Add(operations2.SelectedText)
 
 
                             End If
@@ -406,39 +406,39 @@ Module Module1
 
                         End If
                     Loop
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
             Next
 
 
-            For Each keyword As String In AboutBoxz.ListBox5.Items
+            For Each keyword As String In ScanData.ListBox5.Items
 
-                Do While Richtextbox1.Text.Contains(keyword)
+                Do While PageText.Text.Contains(keyword)
 
-                    Richtextbox1.Find(keyword, RichTextBoxFinds.None)
+                    PageText.Find(keyword, RichTextBoxFinds.None)
                     Dim operations3 As New RichTextBox()
-                    Dim endIndex As Integer = Richtextbox1.SelectionStart() + 4
-                    Do Until Richtextbox1.SelectedText = AboutBoxz.Label2.Text _
-     Or Richtextbox1.SelectedText = "'" _
-     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%22") _
-     Or Richtextbox1.Text.Substring(0, Richtextbox1.SelectionStart + 1).EndsWith("%27")
-                        Richtextbox1.SelectionStart -= 1
-                        Richtextbox1.SelectionLength = 1
+                    Dim endIndex As Integer = PageText.SelectionStart() + 4
+                    Do Until PageText.SelectedText = ScanData.Label2.Text _
+     Or PageText.SelectedText = "'" _
+     Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") _
+     Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
+                        PageText.SelectionStart -= 1
+                        PageText.SelectionLength = 1
                     Loop
-                    Richtextbox1.SelectionStart += 1
+                    PageText.SelectionStart += 1
 
-                    Richtextbox1.SelectionLength = endIndex - Richtextbox1.SelectionStart
-                    operations3.Text = Richtextbox1.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    operations3.Text = PageText.SelectedText
 
-                    For k = 0 To AboutBoxz.ListBox1.Items.Count() - 1
+                    For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = AboutBoxz.ListBox1.Items(k)
+                        Dim a1 As String = ScanData.ListBox1.Items(k)
 
                         Do Until operations3.Text.Contains(a1) = False
 
                             operations3.Find(a1, RichTextBoxFinds.None)
 
-                            operations3.SelectedText = AboutBoxz.ListBox2.Items(k)
+                            operations3.SelectedText = ScanData.ListBox2.Items(k)
 
 
                         Loop
@@ -494,7 +494,7 @@ Module Module1
 
                     Do While operations3.Text.Contains("&quot;")
                         operations3.Find("&quot;")
-                        operations3.SelectedText = AboutBoxz.Label4.Text
+                        operations3.SelectedText = ScanData.Label4.Text
                     Loop
 
                     Do While operations3.Text.Contains("&amp;")
@@ -525,8 +525,8 @@ Module Module1
                             operations3.Text = ""
                         Else
                             ' Only links containing ".f4v" are kept in this pass.
-                            If Listbox6.Items.Contains(operations3.SelectedText) = False And operations3.SelectedText.Contains(".f4v") Then
-                                Listbox6.Items.Add(operations3.SelectedText)
+                            If FoundLinks.Items.Contains(operations3.SelectedText) = False And operations3.SelectedText.Contains(".f4v") Then
+                                FoundLinks.Items.Add(operations3.SelectedText)
 
 
                             End If
@@ -536,17 +536,17 @@ Module Module1
 
                         End If
                     Loop
-                    Richtextbox1.SelectedText = ""
+                    PageText.SelectedText = ""
                 Loop
             Next
 
-            Richtextbox1.Text = ""
+            PageText.Text = ""
 
 
             ' Creating the writer overwrites the result file; each link goes on its own line.
             Dim sw As StreamWriter = New StreamWriter(My.Application.Info.DirectoryPath + "\FDTZ2.PXD")
 
-            For Each item As Object In Listbox6.Items
+            For Each item As Object In FoundLinks.Items
                 ' A failure on one item is ignored so the other links are still written.
                 Try
                     sw.WriteLine(item)
