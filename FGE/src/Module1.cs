@@ -82,7 +82,6 @@ namespace ConsoleApplication1
                 string stub = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEE.exe";
                 string player = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\FPEP.exe";
                 string playerMovie = System.Windows.Forms.Application.StartupPath + "\\FPEP3\\ef3c.swf";
-                string nii = "";
                 checked
                 {
                     int total = 0;
@@ -120,8 +119,7 @@ namespace ConsoleApplication1
                     byte[] payload = new byte[total];
                     {
                         var playerBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(player);
-                        nii = targetName;
-                        foreach (char letter in nii)
+                        foreach (char letter in targetName)
                         {
                             payload[(int)Position] = (byte)Strings.Asc(letter);
                             Position += 1L;
@@ -304,7 +302,7 @@ namespace ConsoleApplication1
                     }
                     int galleryPosition = 0;
                     byte[] stubBytes = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllBytes(stub);
-                    byte[] gallery = new byte[payload.Length + stubBytes.Length - 1 + 1];
+                    byte[] gallery = new byte[payload.Length + stubBytes.Length];
                     for (int loopTo8 = stubBytes.Length - 1, i = 0; i <= loopTo8; i++)
                         gallery[i] = stubBytes[i];
                     galleryPosition = stubBytes.Length;
