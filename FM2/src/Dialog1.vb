@@ -8,9 +8,9 @@ Public Class Dialog1
 
     Public Ch As Integer = 0
     Dim o As New ListBox
-    Dim f As New Process()
-    Dim r As Integer = 0
-    Dim rt As StreamReader
+    Dim searcher As New Process()
+    Dim fullScreen As Integer = 0
+    Dim results As StreamReader
 
     ''' <summary>
     ''' Kill throws when no helper was started or it has already exited, so the error is swallowed.
@@ -20,7 +20,7 @@ Public Class Dialog1
         Try
             Timer1.Enabled = False
 
-            f.Kill()
+            searcher.Kill()
         Catch ex As Exception
 
         End Try
@@ -31,7 +31,7 @@ Public Class Dialog1
         Try
             Timer1.Enabled = False
 
-            f.Kill()
+            searcher.Kill()
         Catch ex As Exception
 
         End Try
@@ -47,16 +47,16 @@ Public Class Dialog1
 
         ' Every drive adds exactly one entry, even one whose label can't be read, so the entries
         ' stay aligned with the drive indices used in Button1_Click.
-        For Each driv As DriveInfo In My.Computer.FileSystem.Drives
+        For Each drive As DriveInfo In My.Computer.FileSystem.Drives
 
             Try
-                If driv.VolumeLabel = "" Then
-                    ComboBox1.Items.Add("Local Disk" & " " & "(" & driv.Name & ")")
+                If drive.VolumeLabel = "" Then
+                    ComboBox1.Items.Add("Local Disk" & " " & "(" & drive.Name & ")")
                 Else
-                    ComboBox1.Items.Add(driv.VolumeLabel & " " & "(" & driv.Name & ")")
+                    ComboBox1.Items.Add(drive.VolumeLabel & " " & "(" & drive.Name & ")")
                 End If
             Catch ex As Exception
-                ComboBox1.Items.Add("'Not Ready.'" & " " & "(" & driv.Name & ")")
+                ComboBox1.Items.Add("'Not Ready.'" & " " & "(" & drive.Name & ")")
             End Try
 
 
@@ -83,7 +83,7 @@ Public Class Dialog1
         ' This stops a helper still running from an earlier search. Kill throws when nothing was
         ' started or the process has already exited, hence the Try.
         Try
-            f.Kill()
+            searcher.Kill()
         Catch ex As Exception
 
         End Try
@@ -101,44 +101,44 @@ Public Class Dialog1
 
         ' The same Process object is reused and the all-drives branch appends with &=, so the old
         ' arguments must be cleared first.
-        f.StartInfo.Arguments = ""
+        searcher.StartInfo.Arguments = ""
 
         'hide all windows.
-        f.StartInfo.CreateNoWindow = True
-        f.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+        searcher.StartInfo.CreateNoWindow = True
+        searcher.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         ' The helper must be in the application folder. It writes its results to CLZA2.PXD there.
-        f.StartInfo.FileName = My.Application.Info.DirectoryPath & "\CLZA2.exe"
+        searcher.StartInfo.FileName = My.Application.Info.DirectoryPath & "\CLZA2.exe"
 
         If RadioButton1.Checked = True Then
             If ComboBox1.SelectedIndex = 0 Then
-                Dim d As DriveInfo
-                For Each d In My.Computer.FileSystem.Drives
-                    If d.IsReady = True Then
+                Dim drive As DriveInfo
+                For Each drive In My.Computer.FileSystem.Drives
+                    If drive.IsReady = True Then
 
                         ' Each ready root is followed by "|", which gives an argument such as
                         ' "C:\|D:\|".
-                        f.StartInfo.Arguments &= d.Name & "|"
+                        searcher.StartInfo.Arguments &= drive.Name & "|"
 
                     End If
 
                 Next
-                f.Start()
+                searcher.Start()
                 Timer1.Enabled = True
             Else
 
                 ' The drive root is the name of the drive the entry was made from, such as "C:\".
-                Dim l As String = My.Computer.FileSystem.Drives(ComboBox1.SelectedIndex - 1).Name
+                Dim root As String = My.Computer.FileSystem.Drives(ComboBox1.SelectedIndex - 1).Name
 
                 ' Index 0 is "All drives", so entry i maps to drive i - 1. This only holds while
                 ' the drive list matches the one read at load.
                 If My.Computer.FileSystem.Drives(ComboBox1.SelectedIndex - 1).IsReady = True Then
-                    f.StartInfo.Arguments = l
-                    f.Start()
+                    searcher.StartInfo.Arguments = root
+                    searcher.Start()
                     Timer1.Enabled = True
 
                 Else
                     MsgBox(ComboBox1.Items.Item(ComboBox1.SelectedIndex).ToString & " " & "Device is not ready, so we couldn't get data from it.", MsgBoxStyle.Information, "Flash Manager")
-                    GoTo zero
+                    GoTo notReady
 
 
                 End If
@@ -147,16 +147,16 @@ Public Class Dialog1
 
             ' The quotes keep a path with spaces as one argument; a trailing backslash is doubled
             ' so that it does not escape the closing quote, as in "C:\\".
-            f.StartInfo.Arguments = Chr(34) & TextBox1.Text & If(TextBox1.Text.EndsWith("\"), "\", "") & Chr(34)
+            searcher.StartInfo.Arguments = Chr(34) & TextBox1.Text & If(TextBox1.Text.EndsWith("\"), "\", "") & Chr(34)
 
-            f.Start()
+            searcher.Start()
             Timer1.Enabled = True
 
         End If
 
         GoTo last
 
-zero:
+notReady:
         w = 3
         Button10.Enabled = True
         Label9.Visible = False
@@ -177,23 +177,23 @@ last:
                 AxShockwaveFlash1.ScaleMode = 0
                 AxShockwaveFlash1.AlignMode = 0
 
-                Dim dsk As New RichTextBox
-                dsk.Text = ListView1.FocusedItem.SubItems.Item(4).Text
+                Dim urlPath As New RichTextBox
+                urlPath.Text = ListView1.FocusedItem.SubItems.Item(4).Text
 
                 ' The path is rewritten for the VURL query value. For example, "C:\a\b.flv"
                 ' becomes "C%3A/a/b.flv".
-                Do While dsk.Text.Contains(":")
+                Do While urlPath.Text.Contains(":")
 
-                    dsk.Find(":")
+                    urlPath.Find(":")
 
-                    dsk.SelectedText = "%3A"
+                    urlPath.SelectedText = "%3A"
 
                 Loop
-                Do While dsk.Text.Contains("\")
+                Do While urlPath.Text.Contains("\")
 
-                    dsk.Find("\")
+                    urlPath.Find("\")
 
-                    dsk.SelectedText = "/"
+                    urlPath.SelectedText = "/"
 
                 Loop
 
@@ -201,7 +201,7 @@ last:
                 AxShockwaveFlash1.BGColor = -1
 
 
-                AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & dsk.Text
+                AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & urlPath.Text
 
             Else
                 AxShockwaveFlash1.Movie = "X"
@@ -246,23 +246,23 @@ last:
     Private Sub MenuItem6_Click() Handles MenuItem6.Click
         If ListView1.SelectedIndices.Count <> 0 Then
 
-            Dim folb As New FolderBrowserDialog
-            folb.ShowNewFolderButton = True
+            Dim folderBrowser As New FolderBrowserDialog
+            folderBrowser.ShowNewFolderButton = True
 
-            Dim List As Integer = 0
+            Dim copied As Integer = 0
 
-            If folb.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If folderBrowser.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' A failed copy ends the loop; its error is shown, then the files copied so far.
                 Try
                     For Each i As Object In ListView1.SelectedIndices
-                        Dim sss As String = ListView1.Items(i).subitems(4).text
-                        FileCopy(sss, folb.SelectedPath & "\" & My.Computer.FileSystem.GetName(sss))
-                        List += 1
+                        Dim source As String = ListView1.Items(i).subitems(4).text
+                        FileCopy(source, folderBrowser.SelectedPath & "\" & My.Computer.FileSystem.GetName(source))
+                        copied += 1
                     Next
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
                 End Try
-                MsgBox(List.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
+                MsgBox(copied.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
             End If
 
         Else
@@ -305,21 +305,21 @@ last:
                     AxShockwaveFlash1.ScaleMode = 0
                     AxShockwaveFlash1.AlignMode = 0
 
-                    Dim dsk As New RichTextBox
-                    dsk.Text = ListView1.FocusedItem.SubItems.Item(4).Text
+                    Dim urlPath As New RichTextBox
+                    urlPath.Text = ListView1.FocusedItem.SubItems.Item(4).Text
 
-                    Do While dsk.Text.Contains(":")
+                    Do While urlPath.Text.Contains(":")
 
-                        dsk.Find(":")
+                        urlPath.Find(":")
 
-                        dsk.SelectedText = "%3A"
+                        urlPath.SelectedText = "%3A"
 
                     Loop
-                    Do While dsk.Text.Contains("\")
+                    Do While urlPath.Text.Contains("\")
 
-                        dsk.Find("\")
+                        urlPath.Find("\")
 
-                        dsk.SelectedText = "/"
+                        urlPath.SelectedText = "/"
 
                     Loop
 
@@ -327,7 +327,7 @@ last:
                     AxShockwaveFlash1.BGColor = -1
 
 
-                    AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & dsk.Text
+                    AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE\EXLPA.swf?VURL=" & urlPath.Text
                     AxShockwaveFlash1.Menu = False
 
                 Else
@@ -350,14 +350,14 @@ last:
     End Sub
 
     Private Sub AxShockwaveFlash1_FSCommand(ByVal sender As Object, ByVal e As AxShockwaveFlashObjects._IShockwaveFlashEvents_FSCommandEvent) Handles AxShockwaveFlash1.FSCommand
-        ' r holds the display state, 0 for windowed and 1 for full screen. Each matching command
+        ' fullScreen holds the display state, 0 for windowed and 1 for full screen. Each matching command
         ' toggles it and writes the same 1 or 0 to SCH2.PXD.
         If e.command = "lo20sk49" AndAlso e.args = "fullScreen" Then
-            If r = 0 Then
+            If fullScreen = 0 Then
 
                 FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "1", False)
 
-                r = 1
+                fullScreen = 1
                 Me.Focus()
                 Button5.Visible = False
                 Panel1.Dock = DockStyle.Fill
@@ -371,11 +371,11 @@ last:
                 Button10.Visible = False
                 Button5.Visible = False
 
-            ElseIf r = 1 Then
+            ElseIf fullScreen = 1 Then
 
                 FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "0", False)
 
-                r = 0
+                fullScreen = 0
                 Me.Focus()
                 Button5.Visible = True
 
@@ -408,7 +408,7 @@ last:
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Try
-            f.Kill()
+            searcher.Kill()
         Catch ex As Exception
 
         End Try
@@ -453,7 +453,7 @@ last:
 
             FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE\SCH2.PXD", "0", False)
 
-            r = 0
+            fullScreen = 0
             Button10.Visible = True
             Button5.Visible = True
             Me.Focus()
@@ -478,70 +478,70 @@ last:
 
         ' The result file is read only after the helper has exited. Timer1 polls this every tick
         ' until then.
-        If f.HasExited = True Then
+        If searcher.HasExited = True Then
             Timer1.Enabled = False
 
-            rt = New StreamReader(My.Application.Info.DirectoryPath & "\CLZA2.PXD")
+            results = New StreamReader(My.Application.Info.DirectoryPath & "\CLZA2.PXD")
 
 
             Do
 
-                Dim m As String = rt.ReadLine()
+                Dim found As String = results.ReadLine()
 
                 ' At end of file ReadLine returns Nothing, which equals "" in Visual Basic.
                 ' Reading therefore stops at the end or at the first empty line, and later lines
                 ' are ignored.
-                If m = "" Then
+                If found = "" Then
 
 
-                    GoTo here
+                    GoTo listRead
 
-                ElseIf Not IO.File.Exists(m) Then
+                ElseIf Not IO.File.Exists(found) Then
                     ' A file deleted since the search is left out.
                 Else
 
-                    Dim w As Long = FileLen(m)
-                    Dim t As String = w.ToString
-                    Dim s As String = ""
-                    If w < 1024 Then
+                    Dim length As Long = FileLen(found)
+                    Dim size As String = length.ToString
+                    Dim sizeText As String = ""
+                    If length < 1024 Then
 
 
-                        s = w.ToString & " " & "Bytes"
+                        sizeText = length.ToString & " " & "Bytes"
 
-                    ElseIf w >= 1024 And w < 1048576 Then
+                    ElseIf length >= 1024 And length < 1048576 Then
 
 
                         ' Dividing and then cutting the text after two decimals truncates rather
                         ' than rounds. For example, 1500 / 1024 = 1.46484375 becomes "1.46 KB".
-                        t = Val(t) / 1024
+                        size = Val(size) / 1024
 
-                        Dim kilot As New RichTextBox
-                        kilot.Text = t
+                        Dim kilobytes As New RichTextBox
+                        kilobytes.Text = size
                         ' The text comes from the current culture, so its decimal separator is found.
-                        If kilot.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                            kilot.SelectionStart += 3
-                            kilot.SelectionLength = kilot.TextLength
-                            kilot.SelectedText = ""
+                        If kilobytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            kilobytes.SelectionStart += 3
+                            kilobytes.SelectionLength = kilobytes.TextLength
+                            kilobytes.SelectedText = ""
                         End If
 
-                        s = kilot.Text & " " & "KB"
-                        kilot.Dispose()
+                        sizeText = kilobytes.Text & " " & "KB"
+                        kilobytes.Dispose()
 
 
-                    ElseIf w >= 1048576 Then
+                    ElseIf length >= 1048576 Then
 
-                        t = Val(t) / 1048576
+                        size = Val(size) / 1048576
 
-                        Dim megat As New RichTextBox
-                        megat.Text = t
-                        If megat.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                            megat.SelectionStart += 3
-                            megat.SelectionLength = megat.TextLength
-                            megat.SelectedText = ""
+                        Dim megabytes As New RichTextBox
+                        megabytes.Text = size
+                        If megabytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            megabytes.SelectionStart += 3
+                            megabytes.SelectionLength = megabytes.TextLength
+                            megabytes.SelectedText = ""
                         End If
 
-                        s = megat.Text & " " & "MB"
-                        megat.Dispose()
+                        sizeText = megabytes.Text & " " & "MB"
+                        megabytes.Dispose()
 
                     End If
 
@@ -549,28 +549,28 @@ last:
                     ' Files of 1073741824 bytes or more are shown in MB too.
                     Dim w2 As Integer = 2
 
-                    Dim itemx(3) As String
+                    Dim details(3) As String
 
-                    itemx(0) = My.Computer.FileSystem.GetFileInfo(m).Extension
+                    details(0) = My.Computer.FileSystem.GetFileInfo(found).Extension
 
-                    itemx(1) = s
+                    details(1) = sizeText
 
-                    itemx(2) = My.Computer.FileSystem.GetFileInfo(m).CreationTime
+                    details(2) = My.Computer.FileSystem.GetFileInfo(found).CreationTime
 
-                    itemx(3) = m
+                    details(3) = found
 
                     ' The subitem order is extension, size, date, then full path. Other handlers
                     ' read the path as SubItems(4), so this order must not change.
-                    Me.ListView1.Items.Add(My.Computer.FileSystem.GetName(m)).SubItems.AddRange(itemx)
+                    Me.ListView1.Items.Add(My.Computer.FileSystem.GetName(found)).SubItems.AddRange(details)
 
 
                 End If
             Loop
 
-here:
+listRead:
             Dim w3 As Integer = 55
             ' The reader is closed first, so the result file can be deleted.
-            rt.Close()
+            results.Close()
 
             Try
                 ' Both helper files are removed so the next search starts with no old results. A
@@ -602,21 +602,21 @@ here:
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
 
-        Dim folb2 As New FolderBrowserDialog
+        Dim folderBrowser As New FolderBrowserDialog
         ' The browser starts from the previously chosen folder when there is one.
         If TextBox1.Text <> "" Then
             Try
-                folb2.SelectedPath = TextBox1.Text
+                folderBrowser.SelectedPath = TextBox1.Text
             Catch ex As Exception
 
             End Try
         End If
 
 
-        folb2.ShowNewFolderButton = True
+        folderBrowser.ShowNewFolderButton = True
 
-        If folb2.ShowDialog = Windows.Forms.DialogResult.OK Then
-            TextBox1.Text = folb2.SelectedPath
+        If folderBrowser.ShowDialog = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = folderBrowser.SelectedPath
         End If
 
     End Sub
