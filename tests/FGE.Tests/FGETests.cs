@@ -1,4 +1,4 @@
-// FGE (002) started as FM2's packers start it, from the install's Data folder.
+// FGE started as FM2's packers start it, from the install's Data folder.
 using System;
 using System.Diagnostics;
 using System.IO;
