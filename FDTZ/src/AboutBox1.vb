@@ -90,7 +90,7 @@ mar1:
         ' The flag makes the scan run once.
         If scanned = 0 Then
             scanned = 1
-            Dim p As String = Webbrowser1.Document.Url.Authority
+            Dim authority As String = Webbrowser1.Document.Url.Authority
             Dim page As Uri = Webbrowser1.Document.Url
             If ScanMode = 0 Then
                 PageText.Text = Webbrowser1.DocumentText
@@ -114,13 +114,13 @@ mar1:
             End If
 
             ' Each entry is ".swf" followed by a character that ends a link. The extension is 4
-            ' characters long, so si is the index just past it, and the terminator is excluded.
-            For Each parentUrl As String In ListBox3.Items
-                Do While PageText.Text.Contains(parentUrl)
+            ' characters long, so endIndex is the index just past it, and the terminator is excluded.
+            For Each marker As String In ListBox3.Items
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(parentUrl, RichTextBoxFinds.None)
-                    Dim lem As New RichTextBox
-                    Dim si As Integer = PageText.SelectionStart + 4
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox
+                    Dim endIndex As Integer = PageText.SelectionStart + 4
                     ' Walks back one character at a time to the opening quote. Label2 holds a
                     ' double quote.
                     Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
@@ -129,41 +129,41 @@ mar1:
                     Loop
                     ' Skips the quote itself. For example, src="/m/a.swf?x=1" selects "/m/a.swf".
                     PageText.SelectionStart += 1
-                    PageText.SelectionLength = si - PageText.SelectionStart
-                    lem.Text = PageText.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    link.Text = PageText.SelectedText
                     ' ListBox1 and ListBox2 are parallel lists: escape i becomes character i. They
                     ' must keep the same length and order. %25 sits near the end so that a decoded
                     ' "%" is not decoded again by the earlier entries.
                     For i As Integer = 0 To ListBox1.Items.Count - 1
-                        Dim s As String = ListBox1.Items.Item(i)
-                        Do Until Not lem.Text.Contains(s)
-                            lem.Find(s, RichTextBoxFinds.None)
-                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Dim escape As String = ListBox1.Items.Item(i)
+                        Do Until Not link.Text.Contains(escape)
+                            link.Find(escape, RichTextBoxFinds.None)
+                            link.SelectedText = ListBox2.Items.Item(i)
                         Loop
                     Next
                     Do
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = 1
-                        If lem.SelectedText = "/" Then
-                            lem.SelectedText = ""
-                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
+                        If link.SelectedText = "/" Then
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" & authority & "/") & link.Text
                             Exit Do
                         End If
 
-                        lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
-                            If lem.Text.Contains("=") Then
-                                lem.Find("=")
-                                lem.SelectionStart += 1
-                                lem.SelectionLength = lem.TextLength
-                                lem.Text = lem.SelectedText
+                        link.SelectionLength = 7
+                        If Not link.SelectedText = "http://" And Not link.Text.StartsWith("https://") Then
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
-                                lem.SelectionLength = 3
-                                If lem.SelectedText = "../" Then
-                                    lem.SelectedText = ""
-                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
+                                link.SelectionLength = 3
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri & link.Text
                                 Else
-                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri & link.Text
                                 End If
                                 Exit Do
                             End If
@@ -173,43 +173,43 @@ mar1:
 
                     Loop
 
-                    lem.Text &= "http://"
-                    lem.SelectionStart = 0
+                    link.Text &= "http://"
+                    link.SelectionStart = 0
                     ' Label4 holds a double quote, which replaces the HTML entity.
-                    Do Until lem.Text.Contains("&quot;") = False
-                        lem.Find("&quot;")
-                        lem.SelectedText = Label4.Text
+                    Do Until link.Text.Contains("&quot;") = False
+                        link.Find("&quot;")
+                        link.SelectedText = Label4.Text
                     Loop
-                    Do Until lem.Text.Contains("&amp;") = False
-                        lem.Find("&amp;")
-                        lem.SelectedText = "&"
+                    Do Until link.Text.Contains("&amp;") = False
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
-                    Do Until lem.Text.Contains(",") = False
-                        lem.Find(",")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains(",") = False
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
                     ' Removes backslashes, so script-escaped "\/" becomes "/".
-                    Do Until lem.Text.Contains("\") = False
-                        lem.Find("\")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains("\") = False
+                        link.Find("\")
+                        link.SelectedText = ""
                     Loop
 
-                    Do Until lem.Text.Contains("http://") = False
-                        lem.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim a As Integer = lem.SelectionStart
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = a
-                        If lem.Text.Length = 7 Then
-                            lem.Text = ""
+                    Do Until link.Text.Contains("http://") = False
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
                             ' Keeps only new entries that still contain the extension. This drops
                             ' text pieces between addresses.
-                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".swf") Then
-                                FoundLinks.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(link.SelectedText) And link.SelectedText.Contains(".swf") Then
+                                FoundLinks.Items.Add(link.SelectedText)
 
                             End If
 
-                            lem.SelectedText = ""
+                            link.SelectedText = ""
                         End If
 
                     Loop
@@ -220,51 +220,51 @@ mar1:
             Next
 
             ' Same extraction for ".flv" links.
-            For Each parentUrl As String In ListBox4.Items
-                Do While PageText.Text.Contains(parentUrl)
+            For Each marker As String In ListBox4.Items
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(parentUrl, RichTextBoxFinds.None)
-                    Dim lem As New RichTextBox
-                    Dim si As Integer = PageText.SelectionStart + 4
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox
+                    Dim endIndex As Integer = PageText.SelectionStart + 4
                     Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
                         PageText.SelectionStart -= 1
                         PageText.SelectionLength = 1
                     Loop
                     PageText.SelectionStart += 1
-                    PageText.SelectionLength = si - PageText.SelectionStart
-                    lem.Text = PageText.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    link.Text = PageText.SelectedText
 
 
                     For i As Integer = 0 To ListBox1.Items.Count - 1
-                        Dim s As String = ListBox1.Items.Item(i)
-                        Do Until Not lem.Text.Contains(s)
-                            lem.Find(s, RichTextBoxFinds.None)
-                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Dim escape As String = ListBox1.Items.Item(i)
+                        Do Until Not link.Text.Contains(escape)
+                            link.Find(escape, RichTextBoxFinds.None)
+                            link.SelectedText = ListBox2.Items.Item(i)
                         Loop
                     Next
                     Do
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = 1
-                        If lem.SelectedText = "/" Then
-                            lem.SelectedText = ""
-                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
+                        If link.SelectedText = "/" Then
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" & authority & "/") & link.Text
                             Exit Do
                         End If
 
-                        lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
-                            If lem.Text.Contains("=") Then
-                                lem.Find("=")
-                                lem.SelectionStart += 1
-                                lem.SelectionLength = lem.TextLength
-                                lem.Text = lem.SelectedText
+                        link.SelectionLength = 7
+                        If Not link.SelectedText = "http://" And Not link.Text.StartsWith("https://") Then
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
-                                lem.SelectionLength = 3
-                                If lem.SelectedText = "../" Then
-                                    lem.SelectedText = ""
-                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
+                                link.SelectionLength = 3
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri & link.Text
                                 Else
-                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri & link.Text
                                 End If
                                 Exit Do
                             End If
@@ -273,36 +273,36 @@ mar1:
                         End If
 
                     Loop
-                    lem.Text &= "http://"
-                    lem.SelectionStart = 0
-                    Do Until lem.Text.Contains("&quot;") = False
-                        lem.Find("&quot;")
-                        lem.SelectedText = Label4.Text
+                    link.Text &= "http://"
+                    link.SelectionStart = 0
+                    Do Until link.Text.Contains("&quot;") = False
+                        link.Find("&quot;")
+                        link.SelectedText = Label4.Text
                     Loop
-                    Do Until lem.Text.Contains("&amp;") = False
-                        lem.Find("&amp;")
-                        lem.SelectedText = "&"
+                    Do Until link.Text.Contains("&amp;") = False
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
-                    Do Until lem.Text.Contains(",") = False
-                        lem.Find(",")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains(",") = False
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
-                    Do Until lem.Text.Contains("\") = False
-                        lem.Find("\")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains("\") = False
+                        link.Find("\")
+                        link.SelectedText = ""
                     Loop
-                    Do Until lem.Text.Contains("http://") = False
-                        lem.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim a As Integer = lem.SelectionStart
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = a
-                        If lem.Text.Length = 7 Then
-                            lem.Text = ""
+                    Do Until link.Text.Contains("http://") = False
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
-                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".flv") Then
-                                FoundLinks.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(link.SelectedText) And link.SelectedText.Contains(".flv") Then
+                                FoundLinks.Items.Add(link.SelectedText)
                             End If
-                            lem.SelectedText = ""
+                            link.SelectedText = ""
                         End If
                     Loop
                     PageText.SelectedText = ""
@@ -312,51 +312,51 @@ mar1:
 
 
             ' Same extraction for ".f4v" links.
-            For Each parentUrl As String In ListBox5.Items
-                Do While PageText.Text.Contains(parentUrl)
+            For Each marker As String In ListBox5.Items
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(parentUrl, RichTextBoxFinds.None)
-                    Dim lem As New RichTextBox
-                    Dim si As Integer = PageText.SelectionStart + 4
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox
+                    Dim endIndex As Integer = PageText.SelectionStart + 4
                     Do Until PageText.SelectedText = Label2.Text Or PageText.SelectedText = "'" Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%22") Or PageText.Text.Substring(0, PageText.SelectionStart + 1).EndsWith("%27")
                         PageText.SelectionStart -= 1
                         PageText.SelectionLength = 1
                     Loop
                     PageText.SelectionStart += 1
-                    PageText.SelectionLength = si - PageText.SelectionStart
-                    lem.Text = PageText.SelectedText
+                    PageText.SelectionLength = endIndex - PageText.SelectionStart
+                    link.Text = PageText.SelectedText
 
 
                     For i As Integer = 0 To ListBox1.Items.Count - 1
-                        Dim s As String = ListBox1.Items.Item(i)
-                        Do Until Not lem.Text.Contains(s)
-                            lem.Find(s, RichTextBoxFinds.None)
-                            lem.SelectedText = ListBox2.Items.Item(i)
+                        Dim escape As String = ListBox1.Items.Item(i)
+                        Do Until Not link.Text.Contains(escape)
+                            link.Find(escape, RichTextBoxFinds.None)
+                            link.SelectedText = ListBox2.Items.Item(i)
                         Loop
                     Next
                     Do
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = 1
-                        If lem.SelectedText = "/" Then
-                            lem.SelectedText = ""
-                            lem.Text = If(lem.Text.StartsWith("/"), "http:/", "http://" & p & "/") & lem.Text
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
+                        If link.SelectedText = "/" Then
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" & authority & "/") & link.Text
                             Exit Do
                         End If
 
-                        lem.SelectionLength = 7
-                        If Not lem.SelectedText = "http://" And Not lem.Text.StartsWith("https://") Then
-                            If lem.Text.Contains("=") Then
-                                lem.Find("=")
-                                lem.SelectionStart += 1
-                                lem.SelectionLength = lem.TextLength
-                                lem.Text = lem.SelectedText
+                        link.SelectionLength = 7
+                        If Not link.SelectedText = "http://" And Not link.Text.StartsWith("https://") Then
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
-                                lem.SelectionLength = 3
-                                If lem.SelectedText = "../" Then
-                                    lem.SelectedText = ""
-                                    lem.Text = New Uri(page, "..").AbsoluteUri & lem.Text
+                                link.SelectionLength = 3
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri & link.Text
                                 Else
-                                    lem.Text = New Uri(page, ".").AbsoluteUri & lem.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri & link.Text
                                 End If
                                 Exit Do
                             End If
@@ -365,37 +365,37 @@ mar1:
                         End If
 
                     Loop
-                    lem.Text &= "http://"
-                    lem.SelectionStart = 0
-                    Do Until lem.Text.Contains("&quot;") = False
-                        lem.Find("&quot;")
-                        lem.SelectedText = Label4.Text
+                    link.Text &= "http://"
+                    link.SelectionStart = 0
+                    Do Until link.Text.Contains("&quot;") = False
+                        link.Find("&quot;")
+                        link.SelectedText = Label4.Text
                     Loop
-                    Do Until lem.Text.Contains("&amp;") = False
-                        lem.Find("&amp;")
-                        lem.SelectedText = "&"
+                    Do Until link.Text.Contains("&amp;") = False
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
-                    Do Until lem.Text.Contains(",") = False
-                        lem.Find(",")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains(",") = False
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
-                    Do Until lem.Text.Contains("\") = False
-                        lem.Find("\")
-                        lem.SelectedText = ""
+                    Do Until link.Text.Contains("\") = False
+                        link.Find("\")
+                        link.SelectedText = ""
                     Loop
-                    Do Until lem.Text.Contains("http://") = False
-                        lem.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim a As Integer = lem.SelectionStart
-                        lem.SelectionStart = 0
-                        lem.SelectionLength = a
-                        If lem.Text.Length = 7 Then
-                            lem.Text = ""
+                    Do Until link.Text.Contains("http://") = False
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
 
-                            If Not FoundLinks.Items.Contains(lem.SelectedText) And lem.SelectedText.Contains(".f4v") Then
-                                FoundLinks.Items.Add(lem.SelectedText)
+                            If Not FoundLinks.Items.Contains(link.SelectedText) And link.SelectedText.Contains(".f4v") Then
+                                FoundLinks.Items.Add(link.SelectedText)
                             End If
-                            lem.SelectedText = ""
+                            link.SelectedText = ""
                         End If
                     Loop
                     PageText.SelectedText = ""
@@ -405,9 +405,9 @@ mar1:
 
             PageText.Text = ""
             ' A failed write skips only that line. The rest of the list is still written.
-            For Each s As Object In FoundLinks.Items
+            For Each item As Object In FoundLinks.Items
                 Try
-                    file.WriteLine(s)
+                    file.WriteLine(item)
                 Catch ex As Exception
 
                 End Try

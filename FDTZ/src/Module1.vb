@@ -109,7 +109,7 @@ Module Module1
 
             ' The host is read before the page is replaced by about:blank, since Document.Url
             ' changes with the new page.
-            Dim hostname As String = Webbrowser1.Document.Url.Authority
+            Dim authority As String = Webbrowser1.Document.Url.Authority
             Dim page As Uri = Webbrowser1.Document.Url
 
             ' ScanMode 0 scans the raw source only; otherwise the rendered body is scanned together
@@ -134,12 +134,12 @@ Module Module1
             End If
 
 
-            For Each keyword As String In ScanData.ListBox3.Items
+            For Each marker As String In ScanData.ListBox3.Items
 
-                Do While PageText.Text.Contains(keyword)
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(keyword, RichTextBoxFinds.None)
-                    Dim operations1 As New RichTextBox()
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox()
                     ' The segment ends four characters past the start of the match, so a
                     ' four-character marker such as an extension ends the link exactly; longer
                     ' markers are cut after their fourth character.
@@ -154,60 +154,60 @@ Module Module1
                     PageText.SelectionStart += 1
 
                     PageText.SelectionLength = endIndex - PageText.SelectionStart
-                    operations1.Text = PageText.SelectedText
+                    link.Text = PageText.SelectedText
 
 
                     For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = ScanData.ListBox1.Items(k)
+                        Dim escape As String = ScanData.ListBox1.Items(k)
 
                         ' ListBox1 and ListBox2 are parallel lists: item k of ListBox2 replaces
                         ' item k of ListBox1, so ListBox2 needs at least as many items. A
                         ' replacement that still contains its search text would make this loop
                         ' endless.
-                        Do Until operations1.Text.Contains(a1) = False
+                        Do Until link.Text.Contains(escape) = False
 
-                            operations1.Find(a1, RichTextBoxFinds.None)
+                            link.Find(escape, RichTextBoxFinds.None)
 
-                            operations1.SelectedText = ScanData.ListBox2.Items(k)
+                            link.SelectedText = ScanData.ListBox2.Items(k)
 
                         Loop
 
 
                     Next
                     Do While 4 > 3
-                        operations1.SelectionStart = 0
-                        operations1.SelectionLength = 1
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
 
-                        If operations1.SelectedText = "/" Then
-                            operations1.SelectedText = ""
-                            operations1.Text = If(operations1.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations1.Text
+                        If link.SelectedText = "/" Then
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" + authority + "/") + link.Text
                             Exit Do
 
                         Else
 
-                            operations1.SelectionLength = 7
+                            link.SelectionLength = 7
 
-                            If operations1.SelectedText = "http://" Or operations1.Text.StartsWith("https://") Then
+                            If link.SelectedText = "http://" Or link.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
-                            If operations1.Text.Contains("=") Then
-                                operations1.Find("=")
-                                operations1.SelectionStart += 1
-                                operations1.SelectionLength = operations1.TextLength
-                                operations1.Text = operations1.SelectedText
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
 
-                                operations1.SelectionLength = 3
+                                link.SelectionLength = 3
                                 ' A leading "../" is joined to the page folder's parent, any
                                 ' other relative link to the page folder.
-                                If operations1.SelectedText = "../" Then
-                                    operations1.SelectedText = ""
-                                    operations1.Text = New Uri(page, "..").AbsoluteUri + operations1.Text
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri + link.Text
 
                                 Else
-                                    operations1.Text = New Uri(page, ".").AbsoluteUri + operations1.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri + link.Text
                                 End If
 
                                 Exit Do
@@ -218,55 +218,55 @@ Module Module1
                     Loop
 
 
-                    operations1.Text = operations1.Text + "http://"
+                    link.Text = link.Text + "http://"
 
 
-                    operations1.SelectionStart = 0
+                    link.SelectionStart = 0
 
 
                     ' HTML entities in the attribute text are decoded; &quot; is replaced by
                     ' Label4's text.
-                    Do While operations1.Text.Contains("&quot;")
-                        operations1.Find("&quot;")
-                        operations1.SelectedText = ScanData.Label4.Text
+                    Do While link.Text.Contains("&quot;")
+                        link.Find("&quot;")
+                        link.SelectedText = ScanData.Label4.Text
                     Loop
 
-                    Do While operations1.Text.Contains("&amp;")
-                        operations1.Find("&amp;")
-                        operations1.SelectedText = "&"
+                    Do While link.Text.Contains("&amp;")
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
 
 
-                    Do While operations1.Text.Contains(",")
-                        operations1.Find(",")
-                        operations1.SelectedText = ""
+                    Do While link.Text.Contains(",")
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
 
 
                     ' Backslashes are removed before the split, so an escaped "http:\/\/" inside
                     ' the segment becomes a separator too.
-                    Do While operations1.Text.Contains("\")
-                        operations1.Find("\")
-                        operations1.SelectedText = ""
+                    Do While link.Text.Contains("\")
+                        link.Find("\")
+                        link.SelectedText = ""
                     Loop
 
-                    Do While operations1.Text.Contains("http://")
+                    Do While link.Text.Contains("http://")
 
-                        operations1.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim index As Integer = operations1.SelectionStart()
-                        operations1.SelectionStart = 0
-                        operations1.SelectionLength = index
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart()
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
 
                         ' Seven characters means only the sentinel is left.
-                        If operations1.Text.Length = 7 Then
-                            operations1.Text = ""
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
-                            If FoundLinks.Items.Contains(operations1.SelectedText) = False And operations1.SelectedText.Contains(".swf") Then
-                                FoundLinks.Items.Add(operations1.SelectedText)
+                            If FoundLinks.Items.Contains(link.SelectedText) = False And link.SelectedText.Contains(".swf") Then
+                                FoundLinks.Items.Add(link.SelectedText)
 
 
                             End If
-                            operations1.SelectedText = ""
+                            link.SelectedText = ""
 
 
                         End If
@@ -282,12 +282,12 @@ Module Module1
 
             ' Video markers use the same extraction as the .swf pass, but only links containing
             ' ".flv" are kept.
-            For Each keyword As String In ScanData.ListBox4.Items
+            For Each marker As String In ScanData.ListBox4.Items
 
-                Do While PageText.Text.Contains(keyword)
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(keyword, RichTextBoxFinds.None)
-                    Dim operations2 As New RichTextBox()
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox()
                     Dim endIndex As Integer = PageText.SelectionStart() + 4
                     Do Until PageText.SelectedText = ScanData.Label2.Text _
      Or PageText.SelectedText = "'" _
@@ -299,55 +299,55 @@ Module Module1
                     PageText.SelectionStart += 1
 
                     PageText.SelectionLength = endIndex - PageText.SelectionStart
-                    operations2.Text = PageText.SelectedText
+                    link.Text = PageText.SelectedText
 
                     For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = ScanData.ListBox1.Items(k)
+                        Dim escape As String = ScanData.ListBox1.Items(k)
 
-                        Do Until operations2.Text.Contains(a1) = False
+                        Do Until link.Text.Contains(escape) = False
 
-                            operations2.Find(a1, RichTextBoxFinds.None)
+                            link.Find(escape, RichTextBoxFinds.None)
 
-                            operations2.SelectedText = ScanData.ListBox2.Items(k)
+                            link.SelectedText = ScanData.ListBox2.Items(k)
 
 
                         Loop
 
                     Next
                     Do While 4 > 3
-                        operations2.SelectionStart = 0
-                        operations2.SelectionLength = 1
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
 
-                        If operations2.SelectedText = "/" Then
+                        If link.SelectedText = "/" Then
 
 
-                            operations2.SelectedText = ""
-                            operations2.Text = If(operations2.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations2.Text
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" + authority + "/") + link.Text
                             Exit Do
 
                         Else
 
-                            operations2.SelectionLength = 7
+                            link.SelectionLength = 7
 
-                            If operations2.SelectedText = "http://" Or operations2.Text.StartsWith("https://") Then
+                            If link.SelectedText = "http://" Or link.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
-                            If operations2.Text.Contains("=") Then
-                                operations2.Find("=")
-                                operations2.SelectionStart += 1
-                                operations2.SelectionLength = operations2.TextLength
-                                operations2.Text = operations2.SelectedText
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
 
-                                operations2.SelectionLength = 3
-                                If operations2.SelectedText = "../" Then
-                                    operations2.SelectedText = ""
-                                    operations2.Text = New Uri(page, "..").AbsoluteUri + operations2.Text
+                                link.SelectionLength = 3
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri + link.Text
 
                                 Else
-                                    operations2.Text = New Uri(page, ".").AbsoluteUri + operations2.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri + link.Text
                                 End If
 
                                 Exit Do
@@ -358,50 +358,50 @@ Module Module1
                     Loop
 
 
-                    operations2.Text = operations2.Text + "http://"
+                    link.Text = link.Text + "http://"
 
 
-                    operations2.SelectionStart = 0
+                    link.SelectionStart = 0
 
-                    Do While operations2.Text.Contains("&quot;")
-                        operations2.Find("&quot;")
-                        operations2.SelectedText = ScanData.Label4.Text
+                    Do While link.Text.Contains("&quot;")
+                        link.Find("&quot;")
+                        link.SelectedText = ScanData.Label4.Text
                     Loop
 
-                    Do While operations2.Text.Contains("&amp;")
-                        operations2.Find("&amp;")
-                        operations2.SelectedText = "&"
-                    Loop
-
-
-                    Do While operations2.Text.Contains(",")
-                        operations2.Find(",")
-                        operations2.SelectedText = ""
+                    Do While link.Text.Contains("&amp;")
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
 
 
-                    Do While operations2.Text.Contains("\")
-                        operations2.Find("\")
-                        operations2.SelectedText = ""
+                    Do While link.Text.Contains(",")
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
 
-                    Do While operations2.Text.Contains("http://")
 
-                        operations2.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim index As Integer = operations2.SelectionStart()
-                        operations2.SelectionStart = 0
-                        operations2.SelectionLength = index
+                    Do While link.Text.Contains("\")
+                        link.Find("\")
+                        link.SelectedText = ""
+                    Loop
 
-                        If operations2.Text.Length = 7 Then
-                            operations2.Text = ""
+                    Do While link.Text.Contains("http://")
+
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart()
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
+
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
-                            If FoundLinks.Items.Contains(operations2.SelectedText) = False And operations2.SelectedText.Contains(".flv") Then
-                                FoundLinks.Items.Add(operations2.SelectedText)
+                            If FoundLinks.Items.Contains(link.SelectedText) = False And link.SelectedText.Contains(".flv") Then
+                                FoundLinks.Items.Add(link.SelectedText)
 
 
                             End If
 
-                            operations2.SelectedText = ""
+                            link.SelectedText = ""
 
 
                         End If
@@ -411,12 +411,12 @@ Module Module1
             Next
 
 
-            For Each keyword As String In ScanData.ListBox5.Items
+            For Each marker As String In ScanData.ListBox5.Items
 
-                Do While PageText.Text.Contains(keyword)
+                Do While PageText.Text.Contains(marker)
 
-                    PageText.Find(keyword, RichTextBoxFinds.None)
-                    Dim operations3 As New RichTextBox()
+                    PageText.Find(marker, RichTextBoxFinds.None)
+                    Dim link As New RichTextBox()
                     Dim endIndex As Integer = PageText.SelectionStart() + 4
                     Do Until PageText.SelectedText = ScanData.Label2.Text _
      Or PageText.SelectedText = "'" _
@@ -428,55 +428,55 @@ Module Module1
                     PageText.SelectionStart += 1
 
                     PageText.SelectionLength = endIndex - PageText.SelectionStart
-                    operations3.Text = PageText.SelectedText
+                    link.Text = PageText.SelectedText
 
                     For k = 0 To ScanData.ListBox1.Items.Count() - 1
 
-                        Dim a1 As String = ScanData.ListBox1.Items(k)
+                        Dim escape As String = ScanData.ListBox1.Items(k)
 
-                        Do Until operations3.Text.Contains(a1) = False
+                        Do Until link.Text.Contains(escape) = False
 
-                            operations3.Find(a1, RichTextBoxFinds.None)
+                            link.Find(escape, RichTextBoxFinds.None)
 
-                            operations3.SelectedText = ScanData.ListBox2.Items(k)
+                            link.SelectedText = ScanData.ListBox2.Items(k)
 
 
                         Loop
 
                     Next
                     Do While 4 > 3
-                        operations3.SelectionStart = 0
-                        operations3.SelectionLength = 1
+                        link.SelectionStart = 0
+                        link.SelectionLength = 1
 
-                        If operations3.SelectedText = "/" Then
+                        If link.SelectedText = "/" Then
 
 
-                            operations3.SelectedText = ""
-                            operations3.Text = If(operations3.Text.StartsWith("/"), "http:/", "http://" + hostname + "/") + operations3.Text
+                            link.SelectedText = ""
+                            link.Text = If(link.Text.StartsWith("/"), "http:/", "http://" + authority + "/") + link.Text
                             Exit Do
 
                         Else
 
-                            operations3.SelectionLength = 7
+                            link.SelectionLength = 7
 
-                            If operations3.SelectedText = "http://" Or operations3.Text.StartsWith("https://") Then
+                            If link.SelectedText = "http://" Or link.Text.StartsWith("https://") Then
                                 Exit Do
                             End If
 
-                            If operations3.Text.Contains("=") Then
-                                operations3.Find("=")
-                                operations3.SelectionStart += 1
-                                operations3.SelectionLength = operations3.TextLength
-                                operations3.Text = operations3.SelectedText
+                            If link.Text.Contains("=") Then
+                                link.Find("=")
+                                link.SelectionStart += 1
+                                link.SelectionLength = link.TextLength
+                                link.Text = link.SelectedText
                             Else
 
-                                operations3.SelectionLength = 3
-                                If operations3.SelectedText = "../" Then
-                                    operations3.SelectedText = ""
-                                    operations3.Text = New Uri(page, "..").AbsoluteUri + operations3.Text
+                                link.SelectionLength = 3
+                                If link.SelectedText = "../" Then
+                                    link.SelectedText = ""
+                                    link.Text = New Uri(page, "..").AbsoluteUri + link.Text
 
                                 Else
-                                    operations3.Text = New Uri(page, ".").AbsoluteUri + operations3.Text
+                                    link.Text = New Uri(page, ".").AbsoluteUri + link.Text
                                 End If
 
                                 Exit Do
@@ -487,51 +487,51 @@ Module Module1
                     Loop
 
 
-                    operations3.Text = operations3.Text + "http://"
+                    link.Text = link.Text + "http://"
 
 
-                    operations3.SelectionStart = 0
+                    link.SelectionStart = 0
 
-                    Do While operations3.Text.Contains("&quot;")
-                        operations3.Find("&quot;")
-                        operations3.SelectedText = ScanData.Label4.Text
+                    Do While link.Text.Contains("&quot;")
+                        link.Find("&quot;")
+                        link.SelectedText = ScanData.Label4.Text
                     Loop
 
-                    Do While operations3.Text.Contains("&amp;")
-                        operations3.Find("&amp;")
-                        operations3.SelectedText = "&"
-                    Loop
-
-
-                    Do While operations3.Text.Contains(",")
-                        operations3.Find(",")
-                        operations3.SelectedText = ""
+                    Do While link.Text.Contains("&amp;")
+                        link.Find("&amp;")
+                        link.SelectedText = "&"
                     Loop
 
 
-                    Do While operations3.Text.Contains("\")
-                        operations3.Find("\")
-                        operations3.SelectedText = ""
+                    Do While link.Text.Contains(",")
+                        link.Find(",")
+                        link.SelectedText = ""
                     Loop
 
-                    Do While operations3.Text.Contains("http://")
 
-                        operations3.Find("http://", 4, RichTextBoxFinds.None)
-                        Dim index As Integer = operations3.SelectionStart()
-                        operations3.SelectionStart = 0
-                        operations3.SelectionLength = index
+                    Do While link.Text.Contains("\")
+                        link.Find("\")
+                        link.SelectedText = ""
+                    Loop
 
-                        If operations3.Text.Length = 7 Then
-                            operations3.Text = ""
+                    Do While link.Text.Contains("http://")
+
+                        link.Find("http://", 4, RichTextBoxFinds.None)
+                        Dim index As Integer = link.SelectionStart()
+                        link.SelectionStart = 0
+                        link.SelectionLength = index
+
+                        If link.Text.Length = 7 Then
+                            link.Text = ""
                         Else
                             ' Only links containing ".f4v" are kept in this pass.
-                            If FoundLinks.Items.Contains(operations3.SelectedText) = False And operations3.SelectedText.Contains(".f4v") Then
-                                FoundLinks.Items.Add(operations3.SelectedText)
+                            If FoundLinks.Items.Contains(link.SelectedText) = False And link.SelectedText.Contains(".f4v") Then
+                                FoundLinks.Items.Add(link.SelectedText)
 
 
                             End If
 
-                            operations3.SelectedText = ""
+                            link.SelectedText = ""
 
 
                         End If
