@@ -608,7 +608,6 @@ namespace WindowsApplication1
                 catch (Exception exception1)
                 {
                     ProjectData.SetProjectError(exception1);
-                    Exception exception = exception1;
                     ProjectData.ClearProjectError();
                 }
             }
@@ -679,7 +678,6 @@ namespace WindowsApplication1
                     catch (Exception exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        Exception exception = exception1;
                         ProjectData.ClearProjectError();
                     }
                 }
@@ -869,7 +867,6 @@ namespace WindowsApplication1
             catch (Exception exception1)
             {
                 ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
                 ProjectData.ClearProjectError();
             }
         }
@@ -964,17 +961,15 @@ namespace WindowsApplication1
                     catch (Exception exception1)
                     {
                         ProjectData.SetProjectError(exception1);
-                        Exception exception = exception1;
                         ProjectData.ClearProjectError();
                     }
                 }
                 catch (Exception exception2)
                 {
                     ProjectData.SetProjectError(exception2);
-                    Exception exception3 = exception2;
                     // Any other error while switching movies is shown to the user and the
                     // selection stays where it is.
-                    Interaction.MsgBox(exception3.Message, MsgBoxStyle.OkOnly, "Flash Manager");
+                    Interaction.MsgBox(exception2.Message, MsgBoxStyle.OkOnly, "Flash Manager");
                     ProjectData.ClearProjectError();
                 }
             }
@@ -1056,7 +1051,6 @@ namespace WindowsApplication1
                             catch (Exception exception1)
                             {
                                 ProjectData.SetProjectError(exception1);
-                                Exception exception = exception1;
                                 ProjectData.ClearProjectError();
                             }
                             WindowsApplication1.My.MyProject.Computer.FileSystem.CreateDirectory(dialog.SelectedPath + @"\" + item.Text);
@@ -1090,8 +1084,7 @@ namespace WindowsApplication1
             catch (Exception exception2)
             {
                 ProjectData.SetProjectError(exception2);
-                Exception exception3 = exception2;
-                Interaction.MsgBox(exception3.Message + "\r\nTry to run the gallery as Administrator .", MsgBoxStyle.Exclamation, null);
+                Interaction.MsgBox(exception2.Message + "\r\nTry to run the gallery as Administrator .", MsgBoxStyle.Exclamation, null);
                 ProjectData.ClearProjectError();
             }
         }
