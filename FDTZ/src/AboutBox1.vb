@@ -35,14 +35,14 @@ Public NotInheritable Class AboutBox1
         For Each target As String In My.Application.CommandLineArgs
             If Not target = "" Then
                 argument = target
-                GoTo mar
+                GoTo ArgumentFound
             End If
 
         Next
 
-        GoTo mar1
+        GoTo Finish
 
-mar:
+ArgumentFound:
 
         Try
             If argument.Contains("|") Then
@@ -78,7 +78,7 @@ mar:
             MsgBox(ex1.Message)
         End Try
         Exit Sub
-mar1:
+Finish:
         End
 
 

@@ -30,14 +30,14 @@ Module Module1
             If target = "" Then
             Else
                 argument = target
-                GoTo 2
+                GoTo ArgumentFound
             End If
 
 
         Next
 
-        GoTo 9
-2:
+        GoTo Finish
+ArgumentFound:
 
 
         Try
@@ -89,7 +89,7 @@ Module Module1
             MsgBox(ex.Message)
         End Try
 
-9:
+Finish:
 
         End
 
