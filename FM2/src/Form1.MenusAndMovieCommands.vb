@@ -3,8 +3,8 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim IsSQ As Boolean = True
-    Dim cvvv As Integer
+    Dim PlayAsSequence As Boolean = True
+    Dim Advanced As Integer
 
     Friend WithEvents MenuItem28 As System.Windows.Forms.MenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
@@ -33,16 +33,16 @@ Partial Public Class Form1
                     px.SubItems.Add(FileIO.FileSystem.GetFileInfo(p).Extension)
                 End If
                 ListView1.Items.Add(px)
-                If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD") = True Then
-                    Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD")
+                If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD") = True Then
+                    Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD")
                 End If
                 ' Playlist file layout: the first line is the item count, followed by one "name \
                 ' path" line per item. The old file is deleted above because Append would
                 ' otherwise add the whole list after its previous contents.
-                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append, , )
+                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append, , )
                 PrintLine(1, ListView1.Items.Count.ToString())
                 FileClose(1)
-                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append, , )
+                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append, , )
                 Dim i As Integer
                 For i = 0 To ListView1.Items.Count - 1 Step 1
                     PrintLine(1, ListView1.Items(i).Text + " \ " + ListView1.Items(i).Tag)
@@ -130,13 +130,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Enters full screen only from the sizable window. It keeps r and SCH2.PXD in step with the
+    ''' Enters full screen only from the sizable window. It keeps FullScreen and SCH2.PXD in step with the
     ''' toggle in FLASHOCX_FSCommand.
     ''' </summary>
     Private Sub MenuItem13_Click() Handles MenuItem13.Click
         If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable Then
             FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "1", False)
-            r = 1
+            FullScreen = 1
             Me.Focus()
             Dim i As Integer
             For i = 0 To MainMenu1.MenuItems.Count - 1 Step 1
@@ -155,9 +155,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem26_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Leaving full screen resets r and SCH2.PXD together.
+        ' Leaving full screen resets FullScreen and SCH2.PXD together.
         FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "0", False)
-        r = 0
+        FullScreen = 0
         Me.Focus()
         Dim i As Integer
         For i = 0 To MainMenu1.MenuItems.Count - 1 Step 1
@@ -224,7 +224,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TrackBar1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar1.MouseUp
-        k = False
+        Seeking = False
     End Sub
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
@@ -302,11 +302,11 @@ Partial Public Class Form1
     Private Sub FLASHOCX_FSCommand(ByVal sender As Object, ByVal e As AxShockwaveFlashObjects._IShockwaveFlashEvents_FSCommandEvent) Handles FLASHOCX.FSCommand
         If e.command = "lo20sk49" Then
             If e.args = "fullScreen" Then
-                ' r is 0 in windowed mode and 1 in full screen. SCH2.PXD is rewritten with the
+                ' FullScreen is 0 in windowed mode and 1 in full screen. SCH2.PXD is rewritten with the
                 ' same value on every switch.
-                If r = 0 Then
+                If FullScreen = 0 Then
                     FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "1", False)
-                    r = 1
+                    FullScreen = 1
                     Me.Focus()
                     Dim i As Integer
                     For i = 0 To MainMenu1.MenuItems.Count - 1 Step 1
@@ -320,9 +320,9 @@ Partial Public Class Form1
                     ' MenuItem13_Click.
                     Me.WindowState = Windows.Forms.FormWindowState.Normal
                     Me.WindowState = Windows.Forms.FormWindowState.Maximized
-                ElseIf r = 1 Then
+                ElseIf FullScreen = 1 Then
                     FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "0", False)
-                    r = 0
+                    FullScreen = 0
                     Me.Focus()
                     Dim i As Integer
                     For i = 0 To MainMenu1.MenuItems.Count - 1 Step 1
@@ -340,10 +340,10 @@ Partial Public Class Form1
         End If
         If e.command = "lo20sk55" Then
             If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable Then
-                ' uoz is a one-shot guard shared with the "Shoot" capture. While it is 1, later
+                ' ShotTaken is a one-shot guard shared with the "Shoot" capture. While it is 1, later
                 ' capture commands do nothing.
-                If uoz = 0 Then
-                    uoz = 1
+                If ShotTaken = 0 Then
+                    ShotTaken = 1
                     Dim RTB As New RichTextBox
                     RTB.Text = e.args
                     ' Each field is read up to the next comma and then deleted along with that
@@ -396,10 +396,10 @@ Partial Public Class Form1
             End If
         End If
         If e.command = "lo20sk493" Then
-            If IsSQ = True Then
-                ' cvvv lets this advance run only while it is 0. Setting it to 1 blocks repeats.
-                If cvvv = 0 Then
-                    cvvv = 1
+            If PlayAsSequence = True Then
+                ' This advance runs only while Advanced is 0. Setting it to 1 blocks repeats.
+                If Advanced = 0 Then
+                    Advanced = 1
                     Try
                         ' Moves the selection to the next playlist item and wraps to the first one
                         ' after the last. With no selection, SelectedItems(0) throws and the empty
@@ -420,8 +420,8 @@ Partial Public Class Form1
         If e.command = "lo20sk497" Then
             If e.args = "Shoot" Then
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
-                    If uoz = 0 Then
-                        uoz = 1
+                    If ShotTaken = 0 Then
+                        ShotTaken = 1
                         Dim TLX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
                         Dim TLY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight
                         Dim LU As New Bitmap(FLASHOCX.Width, FLASHOCX.Height)
@@ -468,12 +468,12 @@ Partial Public Class Form1
 
     Private Sub PlaylistsButton_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles PlaylistsButton.DropDownItemClicked
         ' The empty entry and the two command entries are not playlists. Any other caption is a
-        ' playlist name, which NPA keeps for building the file path. A missing file leaves the
+        ' playlist name, which PlaylistName keeps for building the file path. A missing file leaves the
         ' list empty.
         If e.ClickedItem.Text <> "" And e.ClickedItem.Text <> "Create a new playlist..." And e.ClickedItem.Text <> "Delete a playlist..." Then
             ListView1.Items.Clear()
-            NPA = e.ClickedItem.Text
-            PlaylistsButton.Text = NPA
+            PlaylistName = e.ClickedItem.Text
+            PlaylistsButton.Text = PlaylistName
             If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & e.ClickedItem.Text & ".PLXD") = True Then
                 Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & e.ClickedItem.Text & ".PLXD")
                 Dim i As Double

@@ -7,18 +7,18 @@ Imports System.Drawing.Imaging
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private k As Boolean
+    Private Seeking As Boolean
     Public ScreenshotCount As Integer
     Private AP As String = My.Application.Info.DirectoryPath
-    Private NPA As String
+    Private PlaylistName As String
     Private IsFLV As Boolean
-    Private OPx As String
-    Private Ic As Integer
-    Private r As Integer
+    Private LoadedPath As String
+    Private PlayedIndex As Integer
+    Private FullScreen As Integer
     Private pa As Integer
-    Private uoz As Integer
-    Private AM As Integer = -1
-    Private SM As String = "-1"
+    Private ShotTaken As Integer
+    Private ChosenAlign As Integer = -1
+    Private ChosenScale As String = "-1"
 
     Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem29 As System.Windows.Forms.MenuItem
@@ -58,17 +58,17 @@ Partial Public Class Form1
                 Next
                 ' Deleting the file first and then opening it for Append rebuilds the playlist
                 ' from scratch instead of adding to the old contents.
-                If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD") Then
-                    Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD")
+                If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD") Then
+                    Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD")
                 End If
                 ' File number 1 is used for every playlist write, so each FileOpen must be closed
                 ' before the next one opens.
-                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
                 ' The playlist file format is the item count on the first line, then one "Text \
                 ' Tag" line per item, in list order.
                 PrintLine(1, ListView1.Items.Count.ToString)
                 FileClose(1)
-                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+                FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
                 Dim x As Integer
                 For x = 0 To ListView1.Items.Count - 1
                     PrintLine(1, ListView1.Items(x).Text & " \ " & ListView1.Items(x).Tag)
@@ -92,17 +92,17 @@ Partial Public Class Form1
                 End If
             Next
         Next
-        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD") Then
-            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD")
+        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD") Then
+            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD")
         End If
-        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
         PrintLine(1, ListView1.Items.Count.ToString)
         FileClose(1)
         Dim x As Integer
         For x = 0 To ListView1.Items.Count - 1
             ' Opening and closing once per item gives the same file as writing every line in one
             ' open.
-            FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+            FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
             PrintLine(1, ListView1.Items(x).Text & " \ " & ListView1.Items(x).Tag)
             FileClose(1)
         Next
@@ -132,13 +132,13 @@ Partial Public Class Form1
 
         ' The playlist is rewritten even when the dialog was cancelled, which leaves the file
         ' matching the current list.
-        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD") Then
-            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD")
+        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD") Then
+            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD")
         End If
-        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
         PrintLine(1, ListView1.Items.Count.ToString)
         FileClose(1)
-        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
         Dim x As Integer
         For x = 0 To ListView1.Items.Count - 1
             PrintLine(1, ListView1.Items(x).Text & " \ " & ListView1.Items(x).Tag)
@@ -147,13 +147,13 @@ Partial Public Class Form1
     End Sub
 
     Public Sub SavePlaylist()
-        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD") Then
-            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + NPA + ".PLXD")
+        If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD") Then
+            Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + PlaylistName + ".PLXD")
         End If
-        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
         PrintLine(1, ListView1.Items.Count.ToString)
         FileClose(1)
-        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPA & ".PLXD", OpenMode.Append)
+        FileOpen(1, FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD", OpenMode.Append)
         Dim x As Integer
         For x = 0 To ListView1.Items.Count - 1
             PrintLine(1, ListView1.Items(x).Text & " \ " & ListView1.Items(x).Tag)
@@ -197,7 +197,7 @@ Partial Public Class Form1
             ' For video files F2 only writes "1" to SCH3.PXD when borderless, and no screenshot is
             ' taken.
             If IsFLV Then
-                uoz = 0
+                ShotTaken = 0
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                     FileIO.FileSystem.WriteAllText(AP + "\SCH3.PXD", "1", False)
                 End If
@@ -242,7 +242,7 @@ Partial Public Class Form1
         If e.KeyCode = Keys.Escape Then
             If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                 FileIO.FileSystem.WriteAllText(AP + "\SCH2.PXD", "0", False)
-                r = 0
+                FullScreen = 0
                 Me.Focus()
                 For g = 0 To MainMenu1.MenuItems.Count - 1
                     MainMenu1.MenuItems.Item(g).Visible = True
@@ -293,11 +293,11 @@ Partial Public Class Form1
     Private Sub ListView1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseUp
         Try
             If ListView1.SelectedIndices.Count = 0 Then
-                ' A click on empty space clears the selection, so the last played index Ic is
+                ' A click on empty space clears the selection, so the last played index PlayedIndex is
                 ' selected again; -1 means there is none.
-                If Ic <> -1 Then
+                If PlayedIndex <> -1 Then
                     ListView1.SelectedIndices.Clear()
-                    ListView1.SelectedIndices.Add(Ic)
+                    ListView1.SelectedIndices.Add(PlayedIndex)
                 End If
             End If
         Catch ex As Exception
@@ -309,12 +309,12 @@ Partial Public Class Form1
         If ListView1.SelectedIndices.Count <> 0 Then
 
             Try
-                ' A file is reloaded only when its path differs from OPx, so selecting the same
+                ' A file is reloaded only when its path differs from LoadedPath, so selecting the same
                 ' item again just calls Play below.
-                If OPx <> ListView1.SelectedItems(0).Tag Then
+                If LoadedPath <> ListView1.SelectedItems(0).Tag Then
                     pa = 0
 
-                    OPx = ListView1.SelectedItems(0).Tag
+                    LoadedPath = ListView1.SelectedItems(0).Tag
                     ' An item with empty text is skipped, and a missing file shows a message after
                     ' the control is reset.
                     If ListView1.SelectedItems(0).Text <> "" Then
@@ -354,14 +354,14 @@ Partial Public Class Form1
 
                                 FLASHOCX.Movie = ListView1.SelectedItems(0).Tag
 
-                                ' An AM of -1 and an SM of "-1" keep the alignment and scale that
+                                ' A ChosenAlign of -1 and a ChosenScale of "-1" keep the alignment and scale that
                                 ' were set just above.
-                                If AM <> -1 Then
-                                    FLASHOCX.AlignMode = AM
+                                If ChosenAlign <> -1 Then
+                                    FLASHOCX.AlignMode = ChosenAlign
                                 End If
-                                If SM = "-1" Then
+                                If ChosenScale = "-1" Then
                                 Else
-                                    FLASHOCX.CtlScale = SM
+                                    FLASHOCX.CtlScale = ChosenScale
                                 End If
 
                                 ' The track bar range follows the frame count, so seeking by track
@@ -380,7 +380,7 @@ Partial Public Class Form1
                 End If
 
                 Try
-                    Ic = ListView1.SelectedItems(0).Index
+                    PlayedIndex = ListView1.SelectedItems(0).Index
                     FLASHOCX.Play()
                 Catch ee As Exception
 
@@ -399,9 +399,9 @@ Partial Public Class Form1
 #Region "Timer1_Tick, ToolBar1_ButtonClick, TrackBar1_GotFocus, TrackBar1_MouseDown, ToolBar2_ButtonClick "
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            ' While k is True the tick leaves the track bar and label alone, so a drag is not
+            ' While Seeking is True the tick leaves the track bar and label alone, so a drag is not
             ' overwritten by the playing position.
-            If FLASHOCX.Movie <> "" And Not k = True Then
+            If FLASHOCX.Movie <> "" And Not Seeking = True Then
                 ' A CurrentFrame of -1 is never assigned to TrackBar1.Value, but the maximum and
                 ' label are still updated.
                 If FLASHOCX.CurrentFrame <> -1 Then
@@ -451,8 +451,8 @@ Partial Public Class Form1
 
     Private Sub TrackBar1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar1.MouseDown
         Try
-            ' Setting k stops Timer1 from moving the track bar while the user is seeking.
-            k = True
+            ' Setting Seeking stops Timer1 from moving the track bar while the user is seeking.
+            Seeking = True
             If FLASHOCX.Movie <> "" Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     FLASHOCX.GotoFrame(TrackBar1.Value)
@@ -467,7 +467,7 @@ Partial Public Class Form1
 
     Private Sub ToolBar2_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs)
         ' Both placeholder captions mean that no playlist has been chosen, and adding or removing
-        ' needs one for the file name in NPA.
+        ' needs one for the file name in PlaylistName.
         If PlaylistsButton.Text = "Select A Playlist" Or PlaylistsButton.Text = "Delete a playlist..." Then
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")
         Else

@@ -98,7 +98,7 @@ Public Class MenuTests
         Check(f1.FLASHOCX.CtlScale = "NoScale" AndAlso f1.FLASHOCX.AlignMode = 6, "and for the next movie")
         f1.MenuItem48.Checked = False
         f1.MenuItem16.PerformClick()
-        Check(f1.MenuItem48.Checked, "Align Mode checks follow AM")
+        Check(f1.MenuItem48.Checked, "Align Mode checks follow ChosenAlign")
         f1.M0.PerformClick()
         f1.MenuItem56.PerformClick()
         Check(f1.FLASHOCX.CtlScale = "ShowAll" AndAlso f1.FLASHOCX.AlignMode = 0 AndAlso f1.M0.Checked AndAlso f1.MenuItem56.Checked, "Auto now")
@@ -230,7 +230,7 @@ Public Class MenuTests
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
         Check(Selected() = 0, "wraps to the first item")
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
-        Check(Selected() = 0, "cvvv: a second command before Timer4's tick does nothing")
+        Check(Selected() = 0, "Advanced: a second command before Timer4's tick does nothing")
         Check(WaitFor(Function() Not F.Timer4.Enabled, 3), "Timer4 ticks once")
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
         Check(Selected() = 1, "then the next command moves on")
@@ -245,7 +245,7 @@ Public Class MenuTests
         Dim n As Integer = F.ScreenshotCount
         F.FLASHOCX.RaiseFSCommand("lo20sk55", "0,0,16,8")
         F.FLASHOCX.RaiseFSCommand("lo20sk55", "0,0,16,8")
-        Check(F.ScreenshotCount = n + 1 AndAlso Shots().Contains(n + 1 & ".jpeg"), "uoz: one capture until F2 again")
+        Check(F.ScreenshotCount = n + 1 AndAlso Shots().Contains(n + 1 & ".jpeg"), "ShotTaken: one capture until F2 again")
         F.MenuItem13.PerformClick()
         Key(F.ListView1, Keys.F2)
         Check(IO.File.ReadAllText(Data & "/SCH3.PXD") = "1", "F2 on a full-screen video asks the movie to shoot")
