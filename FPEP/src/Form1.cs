@@ -1036,7 +1036,7 @@ namespace WindowsApplication1
                             ListViewItem item = (ListViewItem)itemEnumerator.Current;
                             if (WindowsApplication1.My.MyProject.Computer.FileSystem.DirectoryExists(dialog.SelectedPath + @"\" + item.Text))
                             {
-                                if (!Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(Interaction.IIf(Interaction.MsgBox("Another directory with the name ' " + item.Text + " ' already exists.\r\nDo you want to replace it with this one ?", MsgBoxStyle.YesNo | MsgBoxStyle.Critical | MsgBoxStyle.Question, null) == MsgBoxResult.Yes, true, false)))
+                                if (Interaction.MsgBox("Another directory with the name ' " + item.Text + " ' already exists.\r\nDo you want to replace it with this one ?", MsgBoxStyle.YesNo | MsgBoxStyle.Critical | MsgBoxStyle.Question, null) != MsgBoxResult.Yes)
                                 {
                                     continue;
                                 }
