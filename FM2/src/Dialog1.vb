@@ -68,7 +68,6 @@ Public Class Dialog1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim w As Integer
         ' Results from one drive are sorted by file name. The all-drives list keeps the order the
         ' helper wrote.
         If ComboBox1.SelectedIndex <> 0 Then
@@ -147,7 +146,7 @@ Public Class Dialog1
 
             ' The quotes keep a path with spaces as one argument; a trailing backslash is doubled
             ' so that it does not escape the closing quote, as in "C:\\".
-            searcher.StartInfo.Arguments = Chr(34) & TextBox1.Text & If(TextBox1.Text.EndsWith("\"), "\", "") & Chr(34)
+            searcher.StartInfo.Arguments = ControlChars.Quote & TextBox1.Text & If(TextBox1.Text.EndsWith("\"), "\", "") & ControlChars.Quote
 
             searcher.Start()
             Timer1.Enabled = True
@@ -157,13 +156,11 @@ Public Class Dialog1
         GoTo last
 
 notReady:
-        w = 3
         Button10.Enabled = True
         Label9.Visible = False
 
 
 last:
-        w = 4
     End Sub
 
     Private Sub MenuItem1_Click() Handles MenuItem1.Click
@@ -547,7 +544,6 @@ last:
 
 
                     ' Files of 1073741824 bytes or more are shown in MB too.
-                    Dim w2 As Integer = 2
 
                     Dim details(3) As String
 
@@ -568,7 +564,6 @@ last:
             Loop
 
 listRead:
-            Dim w3 As Integer = 55
             ' The reader is closed first, so the result file can be deleted.
             results.Close()
 
