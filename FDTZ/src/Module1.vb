@@ -175,7 +175,7 @@ Finish:
 
 
                     Next
-                    Do While 4 > 3
+                    Do
                         link.SelectionStart = 0
                         link.SelectionLength = 1
 
@@ -315,7 +315,7 @@ Finish:
                         Loop
 
                     Next
-                    Do While 4 > 3
+                    Do
                         link.SelectionStart = 0
                         link.SelectionLength = 1
 
@@ -444,7 +444,7 @@ Finish:
                         Loop
 
                     Next
-                    Do While 4 > 3
+                    Do
                         link.SelectionStart = 0
                         link.SelectionLength = 1
 
