@@ -1,4 +1,4 @@
-' FDTZ (001) started as FM2's downloader starts it, on a page served from this machine.
+' FDTZ started as FM2's downloader starts it, on a page served from this machine.
 Public Class FDTZTests
     Private Const Page As String = "<html><body>" & vbLf &
         "<embed src=/top/z.swf?a=1>" & vbLf &
