@@ -27,7 +27,7 @@ namespace WindowsApplication1
             this.Label1 = new Label();
             this.SuspendLayout();
             this.Label1.AutoSize = true;
-            this.Label1.Font = new Font("Arial", 12f, FontStyle.Regular, GraphicsUnit.Point, (byte)0);
+            this.Label1.Font = new Font("Arial", 12f, FontStyle.Regular, GraphicsUnit.Point, 0);
             this.Label1.Location = new Point(12, 9);
             this.Label1.Name = "Label1";
             this.Label1.Size = new Size(300, 90);
@@ -36,7 +36,7 @@ namespace WindowsApplication1
             this.AutoScaleDimensions = new SizeF(6f, 13f);
             this.AutoScaleMode = AutoScaleMode.Font;
             this.ClientSize = new Size(320, 110);
-            this.Controls.Add((Control)this.Label1);
+            this.Controls.Add(this.Label1);
             this.FormBorderStyle = FormBorderStyle.FixedDialog;
             this.MaximizeBox = false;
             this.MinimizeBox = false;
