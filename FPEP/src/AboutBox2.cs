@@ -38,19 +38,17 @@ namespace WindowsApplication1
         [DebuggerNonUserCode()]
         private static void __ENCAddToList(object value)
         {
-            List<WeakReference> __ENCList1 = __ENCList;
             checked
             {
-                lock (__ENCList1)
+                lock (__ENCList)
                 {
                     // Dead entries are purged only when the list is full, so the scan happens once
                     // per capacity doubling, not on every form created.
                     if (__ENCList.Count == __ENCList.Capacity)
                     {
                         int index1 = 0;
-                        int index2 = 0;
                         int num = __ENCList.Count - 1;
-                        int index3 = index2;
+                        int index3 = 0;
                         // Compacts live references to the front in place, keeping their order;
                         // index1 counts the survivors.
                         while (index3 <= num)
