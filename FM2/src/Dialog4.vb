@@ -2,8 +2,8 @@ Public Class Dialog4
     Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Long) As Integer
     Public Ch As Integer = 0
     Private o As New ListBox
-    Private r As Integer = 0
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private fullScreen As Integer = 0
+    Private Sub Dialog4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Form1.Icon
         ListView1.ContextMenu = Me.ContextMenu1
         ListView1.ContextMenu = Me.ContextMenu1
@@ -27,101 +27,99 @@ Public Class Dialog4
         o.Items.Clear()
 
 
-        ' This local r hides the field r, so inside this method r is a folder list, not the
-        ' full-screen flag.
-        Dim r As New ListBox
-        Dim m As New ListBox
-        Dim mb As New ListBox
+        Dim oddLevel As New ListBox
+        Dim evenLevel As New ListBox
+        Dim folders As New ListBox
 
-        ' The trailing backslash makes the root entry in mb a directory path, not a file name.
-        Dim p2 As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\"
+        ' The trailing backslash makes the root entry in folders a directory path, not a file name.
+        Dim cacheRoot As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\"
         ' Mono has no Temporary Internet Files folder (it gives ""), which would search from the
         ' drive root; the user's cache folder ($XDG_CACHE_HOME, else ~/.cache) stands for it.
-        If p2 = "\" Then p2 = If(Environment.GetEnvironmentVariable("XDG_CACHE_HOME"), Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\.cache") & "\"
+        If cacheRoot = "\" Then cacheRoot = If(Environment.GetEnvironmentVariable("XDG_CACHE_HOME"), Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\.cache") & "\"
 
-        mb.Items.Add(p2)
-        For Each path In IO.Directory.GetDirectories(p2)
-            r.Items.Add(path)
-            mb.Items.Add(path)
+        folders.Items.Add(cacheRoot)
+        For Each path In IO.Directory.GetDirectories(cacheRoot)
+            oddLevel.Items.Add(path)
+            folders.Items.Add(path)
         Next
 
-        ' Breadth-first walk of the cache tree: r and m take turns holding one depth level, the
+        ' Breadth-first walk of the cache tree: oddLevel and evenLevel take turns holding one depth level, the
         ' children of each level go into the other list, and the loop ends at the first level with
-        ' no subfolders. mb gathers every folder found, root included.
+        ' no subfolders. folders gathers every folder found, root included.
         While True
-7:          For Each path As String In r.Items
+7:          For Each path As String In oddLevel.Items
                 Try
-                    For Each pat In IO.Directory.GetDirectories(path)
-                        m.Items.Add(pat)
-                        mb.Items.Add(pat)
+                    For Each child In IO.Directory.GetDirectories(path)
+                        evenLevel.Items.Add(child)
+                        folders.Items.Add(child)
                     Next
                 Catch ex As Exception
-                    ' A folder that cannot be listed is dropped from mb, so no files are read from
+                    ' A folder that cannot be listed is dropped from folders, so no files are read from
                     ' it later.
-                    mb.Items.Remove(path)
+                    folders.Items.Remove(path)
                 End Try
             Next
-            If m.Items.Count = 0 Then Exit While
-            r.Items.Clear()
-            For Each path As String In m.Items
+            If evenLevel.Items.Count = 0 Then Exit While
+            oddLevel.Items.Clear()
+            For Each path As String In evenLevel.Items
                 Try
-                    For Each pat In IO.Directory.GetDirectories(path)
-                        r.Items.Add(pat)
-                        mb.Items.Add(pat)
+                    For Each child In IO.Directory.GetDirectories(path)
+                        oddLevel.Items.Add(child)
+                        folders.Items.Add(child)
                     Next
                 Catch ex As Exception
-                    mb.Items.Remove(path)
+                    folders.Items.Remove(path)
                 End Try
             Next
-            If r.Items.Count = 0 Then Exit While
-            m.Items.Clear()
+            If oddLevel.Items.Count = 0 Then Exit While
+            evenLevel.Items.Clear()
 
         End While
         ' Each match becomes a row of Name, Type, Size, Date created, Location. The handlers below
         ' read SubItems(4) as the full file path.
         Dim size As String
-        Dim sb As String
-        Dim Q As String
-8:      For Each pat As String In mb.Items
-            For Each file In IO.Directory.GetFiles(pat, "*.*", IO.SearchOption.TopDirectoryOnly)
+        Dim sizeText As String
+        Dim extension As String
+8:      For Each folder As String In folders.Items
+            For Each file In IO.Directory.GetFiles(folder, "*.*", IO.SearchOption.TopDirectoryOnly)
                 ' The last four characters of the full path, lowercased, so ".SWF" also matches.
-                Q = file.Substring(file.Length - 4).ToLower
-                If Q = ".swf" Or Q = ".flv" Or Q = ".f4v" Then
+                extension = file.Substring(file.Length - 4).ToLower
+                If extension = ".swf" Or extension = ".flv" Or extension = ".f4v" Then
 
-                    Dim n As Long = FileLen(file)
-                    size = n.ToString
-                    sb = ""
+                    Dim length As Long = FileLen(file)
+                    size = length.ToString
+                    sizeText = ""
                     ' Files of 1,073,741,824 bytes or more are shown in MB too.
-                    If n < 1024 Then
-                        sb = n.ToString & " Bytes"
-                    ElseIf n >= 1024 And n < 1048576 Then
+                    If length < 1024 Then
+                        sizeText = length.ToString & " Bytes"
+                    ElseIf length >= 1024 And length < 1048576 Then
                         ' Cut to two decimals, not rounded, by deleting everything after the dot
                         ' plus two digits. For example, 2500 bytes gives 2500 / 1024 = 2.44140625,
                         ' shown as "2.44 KB".
                         size = Val(size) / 1024
-                        Dim rt As New RichTextBox
-                        rt.Text = size
-                        If rt.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                            rt.SelectionStart += 3
-                            rt.SelectionLength = rt.TextLength
-                            rt.SelectedText = ""
+                        Dim kilobytes As New RichTextBox
+                        kilobytes.Text = size
+                        If kilobytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            kilobytes.SelectionStart += 3
+                            kilobytes.SelectionLength = kilobytes.TextLength
+                            kilobytes.SelectedText = ""
                         End If
-                        sb = rt.Text & " KB"
-                        rt.Dispose()
-                    ElseIf n >= 1048576 Then
+                        sizeText = kilobytes.Text & " KB"
+                        kilobytes.Dispose()
+                    ElseIf length >= 1048576 Then
                         size = Val(size) / 1048576
-                        Dim rt As New RichTextBox
-                        rt.Text = size
-                        If rt.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                            rt.SelectionStart += 3
-                            rt.SelectionLength = rt.TextLength
-                            rt.SelectedText = ""
+                        Dim megabytes As New RichTextBox
+                        megabytes.Text = size
+                        If megabytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            megabytes.SelectionStart += 3
+                            megabytes.SelectionLength = megabytes.TextLength
+                            megabytes.SelectedText = ""
                         End If
-                        sb = rt.Text & " MB"
-                        rt.Dispose()
+                        sizeText = megabytes.Text & " MB"
+                        megabytes.Dispose()
 
                     End If
-5:                  ListView1.Items.Add(My.Computer.FileSystem.GetName(file)).SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file).Extension, sb, My.Computer.FileSystem.GetFileInfo(file).CreationTime, file})
+5:                  ListView1.Items.Add(My.Computer.FileSystem.GetName(file)).SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file).Extension, sizeText, My.Computer.FileSystem.GetFileInfo(file).CreationTime, file})
 
                 End If
             Next
@@ -148,19 +146,19 @@ Public Class Dialog4
                 AxShockwaveFlash1.ScaleMode = 0
                 AxShockwaveFlash1.AlignMode = 0
 
-                Dim spe As New RichTextBox
-                spe.Text = ListView1.FocusedItem.SubItems(4).Text
+                Dim urlPath As New RichTextBox
+                urlPath.Text = ListView1.FocusedItem.SubItems(4).Text
 
-                While spe.Text.Contains(":")
-                    spe.Find(":")
-                    spe.SelectedText = "%3A"
+                While urlPath.Text.Contains(":")
+                    urlPath.Find(":")
+                    urlPath.SelectedText = "%3A"
                 End While
-                While spe.Text.Contains("\")
-                    spe.Find("\")
-                    spe.SelectedText = "/"
+                While urlPath.Text.Contains("\")
+                    urlPath.Find("\")
+                    urlPath.SelectedText = "/"
                 End While
                 AxShockwaveFlash1.BGColor = -1
-                AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE2\EXLPA.swf?VURL=" & spe.Text
+                AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE2\EXLPA.swf?VURL=" & urlPath.Text
             Else
                 AxShockwaveFlash1.Movie = "X"
                 AxShockwaveFlash1.ScaleMode = 0
@@ -206,23 +204,23 @@ Public Class Dialog4
     Private Sub MenuItem6_Click() Handles MenuItem6.Click
         If ListView1.SelectedIndices.Count <> 0 Then
 
-            Dim FBD As New FolderBrowserDialog
-            Dim n As Integer
-            FBD.ShowNewFolderButton = True
-            n = 0
-            ' n counts files copied so far. A failed FileCopy ends the loop; its error is shown,
+            Dim folderBrowser As New FolderBrowserDialog
+            Dim copied As Integer
+            folderBrowser.ShowNewFolderButton = True
+            copied = 0
+            ' copied counts files copied so far. A failed FileCopy ends the loop; its error is shown,
             ' then the summary message.
-            If FBD.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If folderBrowser.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Try
                     For Each p In ListView1.SelectedIndices
-                        Dim wl As String = ListView1.Items.Item(p).subitems(4).text
-                        FileCopy(wl, FBD.SelectedPath & "\" & My.Computer.FileSystem.GetName(wl))
-                        n += 1
+                        Dim source As String = ListView1.Items.Item(p).subitems(4).text
+                        FileCopy(source, folderBrowser.SelectedPath & "\" & My.Computer.FileSystem.GetName(source))
+                        copied += 1
                     Next
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Flash Manager")
                 End Try
-                MsgBox(n.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
+                MsgBox(copied.ToString & " File(s) is copied.", MsgBoxStyle.Information, "Flash Manager")
             End If
         Else
             MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
@@ -265,19 +263,19 @@ Public Class Dialog4
                     AxShockwaveFlash1.ScaleMode = 0
                     AxShockwaveFlash1.AlignMode = 0
 
-                    Dim spe As New RichTextBox
-                    spe.Text = ListView1.FocusedItem.SubItems(4).Text
+                    Dim urlPath As New RichTextBox
+                    urlPath.Text = ListView1.FocusedItem.SubItems(4).Text
 
-                    While spe.Text.Contains(":")
-                        spe.Find(":")
-                        spe.SelectedText = "%3A"
+                    While urlPath.Text.Contains(":")
+                        urlPath.Find(":")
+                        urlPath.SelectedText = "%3A"
                     End While
-                    While spe.Text.Contains("\")
-                        spe.Find("\")
-                        spe.SelectedText = "/"
+                    While urlPath.Text.Contains("\")
+                        urlPath.Find("\")
+                        urlPath.SelectedText = "/"
                     End While
                     AxShockwaveFlash1.BGColor = -1
-                    AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE2\EXLPA.swf?VURL=" & spe.Text
+                    AxShockwaveFlash1.Movie = My.Application.Info.DirectoryPath & "\VFILE2\EXLPA.swf?VURL=" & urlPath.Text
                     AxShockwaveFlash1.Menu = False
                 Else
                     AxShockwaveFlash1.Movie = "X"
@@ -299,15 +297,15 @@ Public Class Dialog4
     End Sub
 
     ''' <summary>
-    ''' The player movie sends this command to toggle full screen. r holds the state: 0 for
+    ''' The player movie sends this command to toggle full screen. fullScreen holds the state: 0 for
     ''' windowed, 1 for full screen. SCH2.PXD is rewritten to match on each switch.
     ''' </summary>
     Private Sub AxShockwaveFlash1_FSCommand(ByVal sender As Object, ByVal e As AxShockwaveFlashObjects._IShockwaveFlashEvents_FSCommandEvent) Handles AxShockwaveFlash1.FSCommand
         If e.command = "lo20sk49" Then
             If e.args = "fullScreen" Then
-                If r = 0 Then
+                If fullScreen = 0 Then
                     FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE2\SCH2.PXD", "1", False)
-                    r = 1
+                    fullScreen = 1
                     Me.Focus()
                     Button5.Visible = False
                     Panel1.Dock = DockStyle.Fill
@@ -319,9 +317,9 @@ Public Class Dialog4
                     WindowState = Windows.Forms.FormWindowState.Normal
                     WindowState = Windows.Forms.FormWindowState.Maximized
 
-                ElseIf r = 1 Then
+                ElseIf fullScreen = 1 Then
                     FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE2\SCH2.PXD", "0", False)
-                    r = 0
+                    fullScreen = 0
                     Me.Focus()
                     Button5.Visible = True
                     Panel1.Dock = DockStyle.None
@@ -379,14 +377,14 @@ Public Class Dialog4
     End Sub
 
     ''' <summary>
-    ''' Escape always leaves full screen, whatever r holds. Resetting r to 0 makes the next
+    ''' Escape always leaves full screen, whatever fullScreen holds. Resetting it to 0 makes the next
     ''' fullScreen command enter full screen again.
     ''' </summary>
     Private Sub AxShockwaveFlash1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles AxShockwaveFlash1.PreviewKeyDown
         If e.KeyCode = Keys.Escape Then
 
             FileIO.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\VFILE2\SCH2.PXD", "0", False)
-            r = 0
+            fullScreen = 0
             Me.Focus()
             Button5.Visible = True
             Panel1.Dock = DockStyle.None
