@@ -46,23 +46,23 @@ namespace WindowsApplication1
                     // per capacity doubling, not on every form created.
                     if (__ENCList.Count == __ENCList.Capacity)
                     {
-                        int index1 = 0;
-                        int num = __ENCList.Count - 1;
-                        int index3 = 0;
+                        int kept = 0;
+                        int last = __ENCList.Count - 1;
+                        int index = 0;
                         // Compacts live references to the front in place, keeping their order;
-                        // index1 counts the survivors.
-                        while (index3 <= num)
+                        // kept counts the survivors.
+                        while (index <= last)
                         {
-                            WeakReference weakReference = __ENCList[index3];
+                            WeakReference weakReference = __ENCList[index];
                             if (weakReference.IsAlive)
                             {
-                                if (index3 != index1)
-                                    __ENCList[index1] = __ENCList[index3];
-                                ++index1;
+                                if (index != kept)
+                                    __ENCList[kept] = __ENCList[index];
+                                ++kept;
                             }
-                            ++index3;
+                            ++index;
                         }
-                        __ENCList.RemoveRange(index1, __ENCList.Count - index1);
+                        __ENCList.RemoveRange(kept, __ENCList.Count - kept);
                         // Shrinking capacity to the live count makes the next Add regrow the list,
                         // so the next purge is deferred until it fills again.
                         __ENCList.Capacity = __ENCList.Count;
