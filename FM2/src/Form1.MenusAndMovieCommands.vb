@@ -64,7 +64,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
         If PlaylistsButton.Text <> "Select A Playlist" Then
-            KL()
+            AddFiles()
         Else
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")
         End If
@@ -458,7 +458,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripDropDownButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Button2_Click()
+        Button5_Click()
     End Sub
 
     Private Sub CreatePlaylistItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreatePlaylistItem.Click
@@ -502,11 +502,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Public Sub ReloadPlaylist(ByVal NPN As String)
-        ' Reloads only when NPN is the playlist currently shown.
-        If PlaylistsButton.Text = NPN Then
+    Public Sub ReloadPlaylist(ByVal changedPlaylist As String)
+        ' Reloads only when changedPlaylist is the playlist currently shown.
+        If PlaylistsButton.Text = changedPlaylist Then
             ListView1.Items.Clear()
-            Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & NPN & ".PLXD")
+            Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & changedPlaylist & ".PLXD")
             Dim i As Double
             For i = 0 To Val(SR.ReadLine()) - 1 Step 1
                 Dim RTB As New RichTextBox
@@ -528,7 +528,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Public Sub OCAS()
+    Public Sub AppendOpenPlaylist()
         ' This does not clear the list first, so items are added after any already present. The
         ' file for PlaylistsButton.Text must exist, or the StreamReader throws.
         Dim SR As New StreamReader(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistsButton.Text & ".PLXD")

@@ -38,10 +38,10 @@ Partial Public Class Form1
     Friend WithEvents MenuItem35 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem37 As System.Windows.Forms.MenuItem
 
-#Region "Button2_Click, ListView1_KeyDown, ListBox1_SelectedIndexChanged, SavePlaylist, TRYW, KL"
+#Region "Button5_Click, ListView1_KeyDown, ListView1_SelectedIndexChanged, SavePlaylist, RemoveSelectedItems, AddFiles"
 
 
-    Private Sub Button2_Click() Handles Button5.Click
+    Private Sub Button5_Click() Handles Button5.Click
         If ListView1.SelectedIndices.Count <> 0 Then
             If MsgBox("Are you sure you want to delete the selected item(s) ?", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "Flash Manager") = MsgBoxResult.Ok Then
                 Dim i As Integer
@@ -81,7 +81,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Public Sub TRYW()
+    Public Sub RemoveSelectedItems()
 
         Dim i As Integer
         For i = (ListView1.Items.Count - 1) To 0 Step -1
@@ -110,7 +110,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Public Sub KL() 'ADD BUTTON
+    Public Sub AddFiles() 'ADD BUTTON
         Dim ofd As New OpenFileDialog()
         ofd.Filter = "Flash Files (*.swf;*.flv;*.f4v) | *.swf;*.flv;*.f4v" + "|ShockWave Flash file (*.swf)|*.swf" + "|Flash Video (*.flv;*.f4v)|*.flv;*.f4v"
         ofd.Multiselect = True
@@ -267,7 +267,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
         Me.ListView1.Focus()
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' Remove-type menu items need a selection, while MenuItem37 only needs the list to be
@@ -305,7 +305,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged() Handles ListView1.SelectedIndexChanged
+    Private Sub ListView1_SelectedIndexChanged() Handles ListView1.SelectedIndexChanged
         If ListView1.SelectedIndices.Count <> 0 Then
 
             Try
@@ -471,8 +471,8 @@ Partial Public Class Form1
         If PlaylistsButton.Text = "Select A Playlist" Or PlaylistsButton.Text = "Delete a playlist..." Then
             MsgBox("Please select a playlist.", MsgBoxStyle.Information, "Flash Manager")
         Else
-            If e.Button.Name = "ToolBarButton4" Then Button2_Click() 'REMOVE
-            If e.Button.Name = "ToolBarButton7" Then KL() '  ADD
+            If e.Button.Name = "ToolBarButton4" Then Button5_Click() 'REMOVE
+            If e.Button.Name = "ToolBarButton7" Then AddFiles() '  ADD
         End If
     End Sub
 
