@@ -1,4 +1,4 @@
-// Jobs of the gallery player (FPEP.exe), run through Form1 in a gallery made beside this exe.
+// The gallery player (FPEP.exe), run through Form1 in a gallery made beside this exe.
 using System;
 using System.IO;
 using System.Linq;
