@@ -47,7 +47,7 @@ Public Class Dialog4
         ' children of each level go into the other list, and the loop ends at the first level with
         ' no subfolders. folders gathers every folder found, root included.
         While True
-7:          For Each path As String In oddLevel.Items
+            For Each path As String In oddLevel.Items
                 Try
                     For Each child In IO.Directory.GetDirectories(path)
                         evenLevel.Items.Add(child)
@@ -80,7 +80,7 @@ Public Class Dialog4
         Dim size As String
         Dim sizeText As String
         Dim extension As String
-8:      For Each folder As String In folders.Items
+        For Each folder As String In folders.Items
             For Each file In IO.Directory.GetFiles(folder, "*.*", IO.SearchOption.TopDirectoryOnly)
                 ' The last four characters of the full path, lowercased, so ".SWF" also matches.
                 extension = file.Substring(file.Length - 4).ToLower
@@ -119,7 +119,7 @@ Public Class Dialog4
                         megabytes.Dispose()
 
                     End If
-5:                  ListView1.Items.Add(My.Computer.FileSystem.GetName(file)).SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file).Extension, sizeText, My.Computer.FileSystem.GetFileInfo(file).CreationTime, file})
+                    ListView1.Items.Add(My.Computer.FileSystem.GetName(file)).SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file).Extension, sizeText, My.Computer.FileSystem.GetFileInfo(file).CreationTime, file})
 
                 End If
             Next
