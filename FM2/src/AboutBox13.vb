@@ -59,14 +59,14 @@ Public NotInheritable Class AboutBox13
                     selectedfilesubitems = New String() {My.Computer.FileSystem.GetFileInfo(p).Extension, SizeParsed, My.Computer.FileSystem.GetFileInfo(p).CreationTime, p}
                     selectedfileitem.SubItems.AddRange(selectedfilesubitems)
                     Dim Vlc As New ListBox
-                    ' Znams is read before it is incremented, so each hidden list gets a distinct
+                    ' ExtraListCount is read before it is incremented, so each hidden list gets a distinct
                     ' name. The item's Tag keeps that name so Dialog6 can find its list.
-                    Vlc.Name = "list" & Dialog6.Znams.ToString
+                    Vlc.Name = "list" & Dialog6.ExtraListCount.ToString
                     selectedfileitem.Tag = Vlc.Name
                     Vlc.Visible = False
                     Dialog6.Controls.Add(Vlc)
                     Dialog6.ListView1.Items.Add(selectedfileitem)
-                    Dialog6.Znams += 1
+                    Dialog6.ExtraListCount += 1
                 Next
             Else
                 MsgBox("No file(s) selected in the playlist.", MsgBoxStyle.Information)

@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class Dialog3
 
-    Dim f As New Process()
+    Dim packer As New Process()
 
     Private Sub Dialog3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Form1.Icon
@@ -37,14 +37,14 @@ Public Class Dialog3
         End Try
         Button3.Enabled = False
         ' FGE reads "file>extras|...|target"; the one file here has no extras.
-        f.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
-        f.StartInfo.Arguments = Chr(34) & TextBox1.Text & ">|" & TextBox2.Text & Chr(34)
-        f.Start()
+        packer.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
+        packer.StartInfo.Arguments = Chr(34) & TextBox1.Text & ">|" & TextBox2.Text & Chr(34)
+        packer.Start()
         Timer1.Enabled = True
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If f.HasExited = True Then
+        If packer.HasExited = True Then
             Timer1.Enabled = False
             Button3.Enabled = True
             If FileIO.FileSystem.FileExists(TextBox2.Text) Then

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Dialog5
 
-    Dim f As New Process()
+    Dim packer As New Process()
 
     Private Sub Dialog5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Form1.Icon
@@ -37,19 +37,19 @@ Public Class Dialog5
         Catch ex As Exception
         End Try
         ' FGE reads "file>|file>|...|target"; SubItems(4) holds each file's path.
-        Dim a As String = ""
+        Dim files As String = ""
         For Each it As ListViewItem In ListView1.Items
-            a &= it.SubItems(4).Text & ">|"
+            files &= it.SubItems(4).Text & ">|"
         Next
         Button3.Enabled = False
-        f.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
-        f.StartInfo.Arguments = Chr(34) & a & TextBox1.Text & Chr(34)
-        f.Start()
+        packer.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
+        packer.StartInfo.Arguments = Chr(34) & files & TextBox1.Text & Chr(34)
+        packer.Start()
         Timer1.Enabled = True
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If f.HasExited = True Then
+        If packer.HasExited = True Then
             Timer1.Enabled = False
             Button3.Enabled = True
             If FileIO.FileSystem.FileExists(TextBox1.Text) Then

@@ -8,8 +8,8 @@ Public Class Dialog6
     ''' Numbers the hidden lists that AboutBox13 adds: each item's Tag is the name of the
     ''' ListBox in Controls that holds its extra files.
     ''' </summary>
-    Public Znams As Integer = 0
-    Dim f As New Process()
+    Public ExtraListCount As Integer = 0
+    Dim packer As New Process()
 
     Private Sub Dialog6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Form1.Icon
@@ -29,8 +29,8 @@ Public Class Dialog6
         ofd.Multiselect = True
         ofd.Filter = "All Files (*.*)|*.*"
         If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            For Each s As String In ofd.FileNames
-                CType(Me.Controls(ListView1.SelectedItems(0).Tag), ListBox).Items.Add(s)
+            For Each extraFile As String In ofd.FileNames
+                CType(Me.Controls(ListView1.SelectedItems(0).Tag), ListBox).Items.Add(extraFile)
             Next
         End If
     End Sub
@@ -57,23 +57,23 @@ Public Class Dialog6
         Catch ex As Exception
         End Try
         ' FGE reads "file>extra?extra?|...|target"; SubItems(4) holds each file's path.
-        Dim a As String = ""
+        Dim files As String = ""
         For Each it As ListViewItem In ListView1.Items
-            a &= it.SubItems(4).Text & ">"
-            For Each x As String In CType(Me.Controls(it.Tag), ListBox).Items
-                a &= x & "?"
+            files &= it.SubItems(4).Text & ">"
+            For Each extra As String In CType(Me.Controls(it.Tag), ListBox).Items
+                files &= extra & "?"
             Next
-            a &= "|"
+            files &= "|"
         Next
         Button3.Enabled = False
-        f.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
-        f.StartInfo.Arguments = Chr(34) & a & TextBox1.Text & Chr(34)
-        f.Start()
+        packer.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
+        packer.StartInfo.Arguments = Chr(34) & files & TextBox1.Text & Chr(34)
+        packer.Start()
         Timer1.Enabled = True
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If f.HasExited = True Then
+        If packer.HasExited = True Then
             Timer1.Enabled = False
             Button3.Enabled = True
             If FileIO.FileSystem.FileExists(TextBox1.Text) Then
