@@ -52,11 +52,11 @@ Partial Class Form1
         Me.MenuItem33 = New System.Windows.Forms.MenuItem
         Me.MenuItem31 = New System.Windows.Forms.MenuItem
         Me.MenuItem14 = New System.Windows.Forms.MenuItem
-        Me.M0 = New System.Windows.Forms.MenuItem
-        Me.M1 = New System.Windows.Forms.MenuItem
-        Me.M2 = New System.Windows.Forms.MenuItem
-        Me.M3 = New System.Windows.Forms.MenuItem
-        Me.M4 = New System.Windows.Forms.MenuItem
+        Me.ScaleAuto = New System.Windows.Forms.MenuItem
+        Me.ScaleShowAll = New System.Windows.Forms.MenuItem
+        Me.ScaleExactFit = New System.Windows.Forms.MenuItem
+        Me.ScaleNoBorder = New System.Windows.Forms.MenuItem
+        Me.ScaleNoScale = New System.Windows.Forms.MenuItem
         Me.MenuItem16 = New System.Windows.Forms.MenuItem
         Me.MenuItem56 = New System.Windows.Forms.MenuItem
         Me.MenuItem51 = New System.Windows.Forms.MenuItem
@@ -271,38 +271,38 @@ Partial Class Form1
         'MenuItem14
         '
         Me.MenuItem14.Index = 8
-        Me.MenuItem14.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.M0, Me.M1, Me.M2, Me.M3, Me.M4})
+        Me.MenuItem14.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ScaleAuto, Me.ScaleShowAll, Me.ScaleExactFit, Me.ScaleNoBorder, Me.ScaleNoScale})
         Me.MenuItem14.Text = "Scale Mode"
         '
-        'M0
+        'ScaleAuto
         '
-        Me.M0.Checked = True
-        Me.M0.Index = 0
-        Me.M0.Text = "Auto"
+        Me.ScaleAuto.Checked = True
+        Me.ScaleAuto.Index = 0
+        Me.ScaleAuto.Text = "Auto"
         '
-        'M1
+        'ScaleShowAll
         '
-        Me.M1.Index = 1
-        Me.M1.RadioCheck = True
-        Me.M1.Text = "Show All"
+        Me.ScaleShowAll.Index = 1
+        Me.ScaleShowAll.RadioCheck = True
+        Me.ScaleShowAll.Text = "Show All"
         '
-        'M2
+        'ScaleExactFit
         '
-        Me.M2.Index = 2
-        Me.M2.RadioCheck = True
-        Me.M2.Text = "Exact Fit"
+        Me.ScaleExactFit.Index = 2
+        Me.ScaleExactFit.RadioCheck = True
+        Me.ScaleExactFit.Text = "Exact Fit"
         '
-        'M3
+        'ScaleNoBorder
         '
-        Me.M3.Index = 3
-        Me.M3.RadioCheck = True
-        Me.M3.Text = "No Border"
+        Me.ScaleNoBorder.Index = 3
+        Me.ScaleNoBorder.RadioCheck = True
+        Me.ScaleNoBorder.Text = "No Border"
         '
-        'M4
+        'ScaleNoScale
         '
-        Me.M4.Index = 4
-        Me.M4.RadioCheck = True
-        Me.M4.Text = "No Scale"
+        Me.ScaleNoScale.Index = 4
+        Me.ScaleNoScale.RadioCheck = True
+        Me.ScaleNoScale.Text = "No Scale"
         '
         'MenuItem16
         '
@@ -947,10 +947,10 @@ Partial Class Form1
     Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem20 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem31 As System.Windows.Forms.MenuItem
-    Friend WithEvents M1 As System.Windows.Forms.MenuItem
-    Friend WithEvents M2 As System.Windows.Forms.MenuItem
-    Friend WithEvents M3 As System.Windows.Forms.MenuItem
-    Friend WithEvents M4 As System.Windows.Forms.MenuItem
+    Friend WithEvents ScaleShowAll As System.Windows.Forms.MenuItem
+    Friend WithEvents ScaleExactFit As System.Windows.Forms.MenuItem
+    Friend WithEvents ScaleNoBorder As System.Windows.Forms.MenuItem
+    Friend WithEvents ScaleNoScale As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem

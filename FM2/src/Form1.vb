@@ -27,7 +27,7 @@ Partial Public Class Form1
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents MenuItem54 As System.Windows.Forms.MenuItem
-    Friend WithEvents M0 As System.Windows.Forms.MenuItem
+    Friend WithEvents ScaleAuto As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem56 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem55 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem57 As System.Windows.Forms.MenuItem
