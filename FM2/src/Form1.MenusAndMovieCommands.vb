@@ -17,22 +17,22 @@ Partial Public Class Form1
         ' "Select A Playlist" is the button's text while no playlist is chosen.
         If PlaylistsButton.Text <> "Select A Playlist" Then
             Try
-                Dim px As New ListViewItem
+                Dim item As New ListViewItem
                 If IsFLV = False Then
                     ' The name drops the extension. For example, "intro.swf" becomes "intro",
                     ' and ".swf" goes in the second column.
-                    px.Text = IO.Path.GetFileNameWithoutExtension(FLASHOCX.Movie)
-                    px.Tag = FLASHOCX.Movie
-                    px.SubItems.Add(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension)
+                    item.Text = IO.Path.GetFileNameWithoutExtension(FLASHOCX.Movie)
+                    item.Tag = FLASHOCX.Movie
+                    item.SubItems.Add(FileIO.FileSystem.GetFileInfo(FLASHOCX.Movie).Extension)
                 Else
                     ' For videos, FLASHOCX.Movie is the ef3.swf wrapper, so the real file path is
                     ' read from PCH.PXD, which was written when the video was opened.
                     Dim p As String = FileIO.FileSystem.ReadAllText(AP & "\PCH.PXD")
-                    px.Text = IO.Path.GetFileNameWithoutExtension(p)
-                    px.Tag = p
-                    px.SubItems.Add(FileIO.FileSystem.GetFileInfo(p).Extension)
+                    item.Text = IO.Path.GetFileNameWithoutExtension(p)
+                    item.Tag = p
+                    item.SubItems.Add(FileIO.FileSystem.GetFileInfo(p).Extension)
                 End If
-                ListView1.Items.Add(px)
+                ListView1.Items.Add(item)
                 If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD") = True Then
                     Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists\" & PlaylistName & ".PLXD")
                 End If
@@ -72,14 +72,14 @@ Partial Public Class Form1
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         Try
-            Dim PO As New OpenFileDialog()
-            PO.Filter = "Flash Files (*.swf;*.flv;*.f4v) | *.swf;*.flv;*.f4v|ShockWave Flash file (*.swf)|*.swf|Flash Video (*.flv;*.f4v)|*.flv;*.f4v"
-            PO.Multiselect = False
-            If PO.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            Dim openDialog As New OpenFileDialog()
+            openDialog.Filter = "Flash Files (*.swf;*.flv;*.f4v) | *.swf;*.flv;*.f4v|ShockWave Flash file (*.swf)|*.swf|Flash Video (*.flv;*.f4v)|*.flv;*.f4v"
+            openDialog.Multiselect = False
+            If openDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ListView1.SelectedIndices.Clear()
                 ' The comparison ignores case. ".flv" and ".f4v" take the video branch, and any
                 ' other file is loaded directly as a movie.
-                If FileIO.FileSystem.GetFileInfo(PO.FileName).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(PO.FileName).Extension.ToLower() = ".f4v" Then
+                If FileIO.FileSystem.GetFileInfo(openDialog.FileName).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(openDialog.FileName).Extension.ToLower() = ".f4v" Then
                     FLASHOCX.AllowFullScreen = "true"
                     IsFLV = True
                     ' The wrapper is loaded only if it is not already the current movie. The
@@ -93,7 +93,7 @@ Partial Public Class Form1
                     MenuItem16.Enabled = False
                     If FLASHOCX.Menu = True Then FLASHOCX.Menu = False
                     Downp.Visible = False
-                    FileIO.FileSystem.WriteAllText(AP & "\PCH.PXD", PO.FileName, False)
+                    FileIO.FileSystem.WriteAllText(AP & "\PCH.PXD", openDialog.FileName, False)
                 Else
                     FLASHOCX.Movie = "X"
                     IsFLV = False
@@ -109,7 +109,7 @@ Partial Public Class Form1
                     Else
                         Downp.Visible = True
                     End If
-                    FLASHOCX.Movie = PO.FileName
+                    FLASHOCX.Movie = openDialog.FileName
                     ' The slider range matches the frame count because its value is passed
                     ' straight to GotoFrame.
                     TrackBar1.Maximum = FLASHOCX.TotalFrames
@@ -357,40 +357,40 @@ Partial Public Class Form1
                     ' The args carry four comma-separated numbers: x, y, width and height. The
                     ' frame border is added to x. For y, the caption and menu heights are also
                     ' added. For example, with args "10,20,320,240", Left 100 and a 4-pixel
-                    ' border, TLX is 114.
-                    Dim TLX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width + Val(RTB.SelectedText)
+                    ' border, shotX is 114.
+                    Dim shotX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width + Val(RTB.SelectedText)
                     RTB.SelectionLength += 1
                     RTB.SelectedText = ""
                     RTB.Find(",")
                     x = RTB.SelectionStart()
                     RTB.SelectionStart = 0
                     RTB.SelectionLength = x
-                    Dim TLY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight + Val(RTB.SelectedText)
+                    Dim shotY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight + Val(RTB.SelectedText)
                     RTB.SelectionLength += 1
                     RTB.SelectedText = ""
                     RTB.Find(",")
                     x = RTB.SelectionStart()
                     RTB.SelectionStart = 0
                     RTB.SelectionLength = x
-                    Dim TRX As Integer = Val(RTB.SelectedText)
+                    Dim shotWidth As Integer = Val(RTB.SelectedText)
                     RTB.SelectionLength += 1
                     RTB.SelectedText = ""
                     ' Once three fields are removed, the rest of the text is the height, so all of
                     ' it is selected.
                     RTB.SelectionLength = RTB.TextLength + 1
-                    Dim [TRY] As Integer = Val(RTB.SelectedText)
+                    Dim shotHeight As Integer = Val(RTB.SelectedText)
                     ' A width or height of 0 makes the Bitmap constructor throw, and nothing here
                     ' catches it.
-                    Dim LU As New Bitmap(TRX, [TRY])
-                    Dim GU As Graphics = Graphics.FromImage(LU)
-                    GU.CopyFromScreen(TLX, TLY, 0, 0, LU.Size)
+                    Dim shot As New Bitmap(shotWidth, shotHeight)
+                    Dim shotGraphics As Graphics = Graphics.FromImage(shot)
+                    shotGraphics.CopyFromScreen(shotX, shotY, 0, 0, shot.Size)
                     ' ScreenshotCount numbers the files, so each capture is saved as "<count>.jpeg" in the
                     ' Screenshots folder under the parent of the application folder. The new count
                     ' is then written to SCH4.PXD.
                     ScreenshotCount = ScreenshotCount + 1
-                    LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
-                    GU.Dispose()
-                    LU.Dispose()
+                    shot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                    shotGraphics.Dispose()
+                    shot.Dispose()
                     FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", ScreenshotCount.ToString(), False)
                 End If
             End If
@@ -422,17 +422,17 @@ Partial Public Class Form1
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                     If ShotTaken = 0 Then
                         ShotTaken = 1
-                        Dim TLX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
-                        Dim TLY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight
-                        Dim LU As New Bitmap(FLASHOCX.Width, FLASHOCX.Height)
-                        Dim GU As Graphics = Graphics.FromImage(LU)
+                        Dim shotX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
+                        Dim shotY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight
+                        Dim shot As New Bitmap(FLASHOCX.Width, FLASHOCX.Height)
+                        Dim shotGraphics As Graphics = Graphics.FromImage(shot)
                         ' Copies from the screen origin, sized to the Flash control. This command
                         ' is handled only while the form is borderless.
-                        GU.CopyFromScreen(0, 0, 0, 0, FLASHOCX.Size)
+                        shotGraphics.CopyFromScreen(0, 0, 0, 0, FLASHOCX.Size)
                         ScreenshotCount = ScreenshotCount + 1
-                        LU.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
-                        GU.Dispose()
-                        LU.Dispose()
+                        shot.Save(IO.Path.Combine(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath), "Screenshots", ScreenshotCount.ToString & ".jpeg"), Imaging.ImageFormat.Jpeg)
+                        shotGraphics.Dispose()
+                        shot.Dispose()
                         FileIO.FileSystem.WriteAllText(AP & "\SCH4.PXD", ScreenshotCount.ToString(), False)
                         Timer3.Enabled = True
                     End If
@@ -489,13 +489,13 @@ Partial Public Class Form1
                     x = RTB.SelectionStart()
                     RTB.SelectionStart = 0
                     RTB.SelectionLength = x
-                    Dim px As New ListViewItem
-                    px.Text = RTB.SelectedText
+                    Dim item As New ListViewItem
+                    item.Text = RTB.SelectedText
                     RTB.SelectionStart = x + 3
                     RTB.SelectionLength = RTB.TextLength
-                    px.Tag = RTB.SelectedText
-                    px.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
-                    ListView1.Items.Add(px)
+                    item.Tag = RTB.SelectedText
+                    item.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
+                    ListView1.Items.Add(item)
                 Next
                 SR.Close()
             End If
@@ -516,13 +516,13 @@ Partial Public Class Form1
                 x = RTB.SelectionStart()
                 RTB.SelectionStart = 0
                 RTB.SelectionLength = x
-                Dim px As New ListViewItem
-                px.Text = RTB.SelectedText
+                Dim item As New ListViewItem
+                item.Text = RTB.SelectedText
                 RTB.SelectionStart = x + 3
                 RTB.SelectionLength = RTB.TextLength
-                px.Tag = RTB.SelectedText
-                px.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
-                ListView1.Items.Add(px)
+                item.Tag = RTB.SelectedText
+                item.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
+                ListView1.Items.Add(item)
             Next
             SR.Close()
         End If
@@ -541,13 +541,13 @@ Partial Public Class Form1
             x = RTB.SelectionStart()
             RTB.SelectionStart = 0
             RTB.SelectionLength = x
-            Dim px As New ListViewItem
-            px.Text = RTB.SelectedText
+            Dim item As New ListViewItem
+            item.Text = RTB.SelectedText
             RTB.SelectionStart = x + 3
             RTB.SelectionLength = RTB.TextLength
-            px.Tag = RTB.SelectedText
-            px.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
-            ListView1.Items.Add(px)
+            item.Tag = RTB.SelectedText
+            item.SubItems.Add(FileIO.FileSystem.GetFileInfo(RTB.SelectedText).Extension)
+            ListView1.Items.Add(item)
         Next
         SR.Close()
     End Sub

@@ -119,12 +119,12 @@ Partial Public Class Form1
             Dim i As System.String
 
             For Each i In ofd.FileNames
-                Dim sss As New ListViewItem()
+                Dim item As New ListViewItem()
 
-                sss.Text = IO.Path.GetFileNameWithoutExtension(i)
-                sss.SubItems.Add(FileIO.FileSystem.GetFileInfo(i).Extension)
-                sss.Tag = i
-                ListView1.Items.Add(sss)
+                item.Text = IO.Path.GetFileNameWithoutExtension(i)
+                item.SubItems.Add(FileIO.FileSystem.GetFileInfo(i).Extension)
+                item.Tag = i
+                ListView1.Items.Add(item)
 
 
             Next
@@ -205,8 +205,8 @@ Partial Public Class Form1
 
                 ' The capture origin skips the frame, caption and menu bar, so with Left at 100
                 ' and a frame border width of 4 the copy starts at x = 104.
-                Dim screenWidthPB As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
-                Dim screenHeightPB As Integer = Me.Top + SystemInformation.CaptionHeight + _
+                Dim shotX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
+                Dim shotY As Integer = Me.Top + SystemInformation.CaptionHeight + _
                                    SystemInformation.FrameBorderSize.Height + _
                                    SystemInformation.MenuHeight
 
@@ -215,7 +215,7 @@ Partial Public Class Form1
                 Dim gr1 As Graphics = Graphics.FromImage(screenshot)
 
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable Then
-                    gr1.CopyFromScreen(screenWidthPB, screenHeightPB, 0, 0, screenshot.Size)
+                    gr1.CopyFromScreen(shotX, shotY, 0, 0, screenshot.Size)
                 End If
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                     ' Borderless mode copies from the screen origin, where the Flash control is

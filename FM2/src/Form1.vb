@@ -94,34 +94,34 @@ Partial Public Class Form1
         FileIO.FileSystem.WriteAllText(AP & "\SCH2.PXD", "0", False)
         Me.Focus()
         'File opening
-        Dim A3 As String = ""
+        Dim argument As String = ""
         ' If several arguments contain "|z", the last one wins; the marker may appear anywhere in
         ' the argument.
-        For Each selitem As String In My.Application.CommandLineArgs
-            If selitem.Contains("|z") = True Then
-                A3 = selitem
+        For Each arg As String In My.Application.CommandLineArgs
+            If arg.Contains("|z") = True Then
+                argument = arg
             End If
         Next
         ' With no "|z" argument the program ends here, before the playlist menu is built or Timer5
         ' starts.
-        If A3 = "" Then
+        If argument = "" Then
             End
         End If
         ' An argument that is exactly "|z" opens nothing, but the playlist menu is still built.
-        OpenArg(A3)
-        Dim PL1 As String
+        OpenArg(argument)
+        Dim playlistFile As String
         ' The Playlists folder sits in the parent of the application folder; GetFiles raises an
         ' error if it does not exist.
         For Each foundFile As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
-            PL1 = foundFile
+            playlistFile = foundFile
             ' Only files ending exactly in ".PLXD" are listed; ".plxd" files are skipped.
-            If FileIO.FileSystem.GetFileInfo(PL1).Extension = ".PLXD" Then
-                Dim SA3 As New ToolStripMenuItem
+            If FileIO.FileSystem.GetFileInfo(playlistFile).Extension = ".PLXD" Then
+                Dim playlistEntry As New ToolStripMenuItem
                 ' Only the last extension is removed, e.g. "My.PLXDlist.PLXD" is shown as
                 ' "My.PLXDlist".
-                SA3.Text = IO.Path.GetFileNameWithoutExtension(PL1)
-                SA3.Font = Me.Font
-                PlaylistsButton.DropDownItems.Add(SA3)
+                playlistEntry.Text = IO.Path.GetFileNameWithoutExtension(playlistFile)
+                playlistEntry.Font = Me.Font
+                PlaylistsButton.DropDownItems.Add(playlistEntry)
             End If
         Next
         ' The fixed entries always come after the playlists: separator, CreatePlaylistItem, separator, DeletePlaylistItem.
@@ -146,14 +146,14 @@ Partial Public Class Form1
         Me.TopMost = False
     End Sub
 
-    Private Sub OpenArg(ByVal A3 As String)
-        If A3.Length = 2 Then
+    Private Sub OpenArg(ByVal argument As String)
+        If argument.Length = 2 Then
         Else
-            Dim A5 As String
+            Dim filePath As String
             ' Drops the first two characters, e.g. "|zC:\clip.flv" gives "C:\clip.flv".
-            A5 = A3.Substring(2, A3.Length - 2)
+            filePath = argument.Substring(2, argument.Length - 2)
             ' The extension test ignores case, so ".FLV" or ".F4V" files are videos too.
-            If FileIO.FileSystem.GetFileInfo(A5).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(A5).Extension.ToLower() = ".f4v" Then
+            If FileIO.FileSystem.GetFileInfo(filePath).Extension.ToLower() = ".flv" Or FileIO.FileSystem.GetFileInfo(filePath).Extension.ToLower() = ".f4v" Then
                 IsFLV = True
                 FLASHOCX.AllowFullScreen = "true"
                 ' The video player movie is only reloaded when a different movie is currently
@@ -173,7 +173,7 @@ Partial Public Class Form1
 
                 Downp.Visible = False
                 ' Overwrites any earlier path, so only the latest video is kept in PCH.PXD.
-                FileIO.FileSystem.WriteAllText(AP & "\PCH.PXD", A5, False)
+                FileIO.FileSystem.WriteAllText(AP & "\PCH.PXD", filePath, False)
             Else
                 FLASHOCX.Movie = "X"
                 IsFLV = False
@@ -188,7 +188,7 @@ Partial Public Class Form1
                 Else
                     Downp.Visible = True
                 End If
-                FLASHOCX.Movie = A5
+                FLASHOCX.Movie = filePath
                 ' Reads TotalFrames right after Movie is set, so the slider and label match the
                 ' new movie.
                 TrackBar1.Maximum = FLASHOCX.TotalFrames
