@@ -1,5 +1,5 @@
 ''' <summary>
-''' Lists the .PLXD playlists and hands the chosen name to Dialog2.Heehaa.
+''' Lists the .PLXD playlists and hands the chosen name to Dialog2.AddDownloadsToPlaylist.
 ''' </summary>
 Public NotInheritable Class AboutBox9
 
@@ -25,6 +25,6 @@ Public NotInheritable Class AboutBox9
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
         ' Nothing is passed when no playlist is selected.
-        Dialog2.Heehaa(ListBox1.SelectedItem)
+        Dialog2.AddDownloadsToPlaylist(ListBox1.SelectedItem)
     End Sub
 End Class

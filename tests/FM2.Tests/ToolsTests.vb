@@ -1,5 +1,5 @@
 ' The tool dialogs of FM2 as Form1 opens them: the downloader (FDTZ.exe, served by a local
-' HttpListener), the packagers (FGE.exe) and the playlist rule of Dialog2.Heehaa.
+' HttpListener), the packagers (FGE.exe) and the playlist rule of Dialog2.AddDownloadsToPlaylist.
 Public Class ToolsTests
 
     Private Shared ReadOnly Root As String = Environment.GetEnvironmentVariable("FM_INSTALL")
@@ -75,7 +75,7 @@ Public Class ToolsTests
         End Try
     End Sub
 
-    Public Sub TestHeehaaWithNothingChosenChangesNothing()
+    Public Sub TestAddDownloadsToPlaylistWithNothingChosenChangesNothing()
         Dim f = WindowsApplication1.My.MyProject.Forms
         Dim pl As String = Playlist("tools-none", "old \ /x/old.swf")
         f.AboutBox9.Close()
