@@ -422,8 +422,6 @@ Partial Public Class Form1
                 If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
                     If ShotTaken = 0 Then
                         ShotTaken = 1
-                        Dim shotX As Integer = Me.Left + SystemInformation.FrameBorderSize.Width
-                        Dim shotY As Integer = Me.Top + SystemInformation.CaptionHeight + SystemInformation.FrameBorderSize.Height + SystemInformation.MenuHeight
                         Dim shot As New Bitmap(FLASHOCX.Width, FLASHOCX.Height)
                         Dim shotGraphics As Graphics = Graphics.FromImage(shot)
                         ' Copies from the screen origin, sized to the Flash control. This command

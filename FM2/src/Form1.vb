@@ -41,7 +41,6 @@ Partial Public Class Form1
     Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
 #End Region
     Dim ComboBox1
-    Dim j As AxShockwaveFlashObjects.AxShockwaveFlash
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each player file is copied only when missing, so existing copies are never overwritten;
@@ -136,7 +135,6 @@ Partial Public Class Form1
 
         ListView1.ContextMenu = ContextMenu2
         'END loading
-        j = FLASHOCX
         ' Timer5 starts only after the movie and menus are set up.
         Timer5.Enabled = True
         ' Setting TopMost on and off brings the window to the front without keeping it above other
