@@ -1,4 +1,4 @@
-' Form1's menu items, playlist buttons and timers (issue 4), through Form1 as FM2's start shows it.
+' Form1's menu items, playlist buttons and timers, through Form1 as FM2's start shows it.
 Public Class MenuTests
 
     Private Shared ReadOnly Root As String = Environment.GetEnvironmentVariable("FM_INSTALL")
