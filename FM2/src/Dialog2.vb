@@ -37,9 +37,9 @@ Public Class Dialog2
         ' writes the links, one a line, to FDTZ2.PXD beside itself.
         detector.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FDTZ.exe"
         If RadioButton1.Checked = True Then
-            detector.StartInfo.Arguments = Chr(34) & TextBox1.Text & "|0" & Chr(34)
+            detector.StartInfo.Arguments = ControlChars.Quote & TextBox1.Text & "|0" & ControlChars.Quote
         Else
-            detector.StartInfo.Arguments = Chr(34) & TextBox1.Text & "|1" & Chr(34)
+            detector.StartInfo.Arguments = ControlChars.Quote & TextBox1.Text & "|1" & ControlChars.Quote
         End If
         detector.StartInfo.CreateNoWindow = True
         detector.StartInfo.WindowStyle = ProcessWindowStyle.Hidden

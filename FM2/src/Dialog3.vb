@@ -38,7 +38,7 @@ Public Class Dialog3
         Button3.Enabled = False
         ' FGE reads "file>extras|...|target"; the one file here has no extras.
         packer.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
-        packer.StartInfo.Arguments = Chr(34) & TextBox1.Text & ">|" & TextBox2.Text & Chr(34)
+        packer.StartInfo.Arguments = ControlChars.Quote & TextBox1.Text & ">|" & TextBox2.Text & ControlChars.Quote
         packer.Start()
         Timer1.Enabled = True
     End Sub

@@ -67,7 +67,7 @@ Public Class Dialog6
         Next
         Button3.Enabled = False
         packer.StartInfo.FileName = My.Application.Info.DirectoryPath & "\FGE.exe"
-        packer.StartInfo.Arguments = Chr(34) & files & TextBox1.Text & Chr(34)
+        packer.StartInfo.Arguments = ControlChars.Quote & files & TextBox1.Text & ControlChars.Quote
         packer.Start()
         Timer1.Enabled = True
     End Sub
