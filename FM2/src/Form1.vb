@@ -108,22 +108,20 @@ Partial Public Class Form1
         End If
         ' An argument that is exactly "|z" opens nothing, but the playlist menu is still built.
         OpenArg(argument)
-        Dim playlistFile As String
         ' The Playlists folder sits in the parent of the application folder; GetFiles raises an
         ' error if it does not exist.
         For Each foundFile As String In System.IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
-            playlistFile = foundFile
             ' Only files ending exactly in ".PLXD" are listed; ".plxd" files are skipped.
-            If FileIO.FileSystem.GetFileInfo(playlistFile).Extension = ".PLXD" Then
+            If FileIO.FileSystem.GetFileInfo(foundFile).Extension = ".PLXD" Then
                 Dim playlistEntry As New ToolStripMenuItem
                 ' Only the last extension is removed, e.g. "My.PLXDlist.PLXD" is shown as
                 ' "My.PLXDlist".
-                playlistEntry.Text = IO.Path.GetFileNameWithoutExtension(playlistFile)
+                playlistEntry.Text = IO.Path.GetFileNameWithoutExtension(foundFile)
                 playlistEntry.Font = Me.Font
                 PlaylistsButton.DropDownItems.Add(playlistEntry)
             End If
         Next
-        ' The fixed entries always come after the playlists: separator, CreatePlaylistItem, separator, DeletePlaylistItem.
+        ' The fixed entries come after the playlists: separator, CreatePlaylistItem, separator, DeletePlaylistItem.
         ' They leave the designer's menu first: Mono's Add, unlike .NET's, leaves them there too.
         ToolStripDropDownButton1.DropDownItems.Clear()
         Dim SEPT1 As New ToolStripSeparator
