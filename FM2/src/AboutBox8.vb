@@ -1,21 +1,21 @@
 Public NotInheritable Class AboutBox8
     ''' <summary>
-    ''' HH picks the source list: 1 reads Dialog1.ListView1, 2 reads Dialog4.ListView1; any other
+    ''' Source picks the source list: 1 reads Dialog1.ListView1, 2 reads Dialog4.ListView1; any other
     ''' value adds nothing new.
     ''' </summary>
-    Public HH As Integer = 0
+    Public Source As Integer = 0
     ''' <summary>
-    ''' RI holds names and RI2 full paths; entries at the same index belong together, so both are
+    ''' names holds names and paths their full paths; entries at the same index belong together, so both are
     ''' always added in step.
     ''' </summary>
-    Dim RI As New ListBox
-    Dim RI2 As New ListBox
-    Dim r As Integer = 0
+    Dim names As New ListBox
+    Dim paths As New ListBox
+    Dim added As Integer = 0
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 
-    Private Sub AboutBox4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         For Each f In IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
@@ -32,51 +32,51 @@ Public NotInheritable Class AboutBox8
             Exit Sub
         End If
 
-        If HH = 1 Then
+        If Source = 1 Then
             ' SubItems(4) holds the file path; the name drops the extension, e.g. "C:\x\game.swf"
             ' gives "game".
-            For Each f As ListViewItem In Dialog1.ListView1.SelectedItems
-                r += 1
-                RI2.Items.Add(f.SubItems(4).Text)
-                RI.Items.Add(IO.Path.GetFileNameWithoutExtension(f.SubItems(4).Text))
+            For Each item As ListViewItem In Dialog1.ListView1.SelectedItems
+                added += 1
+                paths.Items.Add(item.SubItems(4).Text)
+                names.Items.Add(IO.Path.GetFileNameWithoutExtension(item.SubItems(4).Text))
             Next
         End If
 
-        If HH = 2 Then
-            For Each f As ListViewItem In Dialog4.ListView1.SelectedItems
-                r += 1
-                RI2.Items.Add(f.SubItems(4).Text)
-                RI.Items.Add(IO.Path.GetFileNameWithoutExtension(f.SubItems(4).Text))
+        If Source = 2 Then
+            For Each item As ListViewItem In Dialog4.ListView1.SelectedItems
+                added += 1
+                paths.Items.Add(item.SubItems(4).Text)
+                names.Items.Add(IO.Path.GetFileNameWithoutExtension(item.SubItems(4).Text))
             Next
         End If
 
         ' Playlist format: the first line is the item count, then one "name \ path" line per item.
         ' New items go before the existing ones.
-        Dim SR As String = (FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD"
-        Dim m As New System.IO.StreamReader(SR)
+        Dim playlistPath As String = (FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD"
+        Dim reader As New System.IO.StreamReader(playlistPath)
 
-        Dim div2 As Integer = Val(m.ReadLine)
-        If div2.ToString <> "" Then
-            For d As Integer = 1 To div2
+        Dim count As Integer = Val(reader.ReadLine)
+        If count.ToString <> "" Then
+            For d As Integer = 1 To count
 
-                Dim j As New RichTextBox
-                j.Text = m.ReadLine
-                Dim val1 As Integer
+                Dim entry As New RichTextBox
+                entry.Text = reader.ReadLine
+                Dim separatorAt As Integer
                 ' For "game \ C:\g.swf" the separator starts at 4, so the name is "game" and the
                 ' path starts at 7, after the three-character " \ ".
-                j.Find(" \")
-                val1 = j.SelectionStart
+                entry.Find(" \")
+                separatorAt = entry.SelectionStart
 
 
-                j.SelectionStart = 0
-                j.SelectionLength = val1
-                RI.Items.Add(j.SelectedText)
+                entry.SelectionStart = 0
+                entry.SelectionLength = separatorAt
+                names.Items.Add(entry.SelectedText)
 
-                j.SelectionStart = val1 + 3
-                j.SelectionLength = j.TextLength
+                entry.SelectionStart = separatorAt + 3
+                entry.SelectionLength = entry.TextLength
 
-                RI2.Items.Add(j.SelectedText)
-                j.Dispose()
+                paths.Items.Add(entry.SelectedText)
+                entry.Dispose()
 
 
 
@@ -84,7 +84,7 @@ Public NotInheritable Class AboutBox8
             Next
         End If
         ' The reader is closed before the file is deleted and rewritten.
-        m.Close()
+        reader.Close()
 
         Try
             Kill((FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD")
@@ -97,28 +97,28 @@ Public NotInheritable Class AboutBox8
 
         FileOpen(1, (FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD", OpenMode.Append)
         ' The count line must come before the entries for the read loop above.
-        PrintLine(1, RI.Items.Count.ToString)
+        PrintLine(1, names.Items.Count.ToString)
         FileClose(1)
 
         FileOpen(1, (FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\") + ListBox1.SelectedItem + ".PLXD", OpenMode.Append)
 
-        For k = 0 To RI.Items.Count - 1
-            PrintLine(1, RI.Items(k) + " \ " + RI2.Items(k))
+        For k = 0 To names.Items.Count - 1
+            PrintLine(1, names.Items(k) + " \ " + paths.Items(k))
         Next
         FileClose(1)
         Form1.ReloadPlaylist(ListBox1.SelectedItem)
 
-        RI.Items.Clear()
-        RI2.Items.Clear()
+        names.Items.Clear()
+        paths.Items.Clear()
 
         ' Only new items are counted; nothing is shown when none were added.
-        If r = 1 Then
-            MsgBox(r.ToString + " Item is added.", MsgBoxStyle.Information, "Flash Manager")
+        If added = 1 Then
+            MsgBox(added.ToString + " Item is added.", MsgBoxStyle.Information, "Flash Manager")
         End If
 
-        If r > 1 Then
+        If added > 1 Then
 
-            MsgBox(r.ToString + " Items are added.", MsgBoxStyle.Information, "Flash Manager")
+            MsgBox(added.ToString + " Items are added.", MsgBoxStyle.Information, "Flash Manager")
 
         End If
         Me.Close()

@@ -271,10 +271,10 @@ last:
     Private Sub MenuItem7_Click() Handles MenuItem7.Click
         If ListView1.SelectedIndices.Count <> 0 Then
 
-            ' Closing the default instance first means Show opens a new one that sees HH set
+            ' Closing the default instance first means Show opens a new one that sees Source set
             ' before it loads.
             AboutBox8.Close()
-            AboutBox8.HH = 1
+            AboutBox8.Source = 1
             AboutBox8.Show()
 
         Else

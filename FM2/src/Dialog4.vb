@@ -229,9 +229,9 @@ Public Class Dialog4
 
     Private Sub MenuItem7_Click() Handles MenuItem7.Click
         If ListView1.SelectedIndices.Count <> 0 Then
-            ' Closing first means Show starts a fresh form that sees HH already set.
+            ' Closing first means Show starts a fresh form that sees Source already set.
             AboutBox8.Close()
-            AboutBox8.HH = 2
+            AboutBox8.Source = 2
             AboutBox8.Show()
         Else
             MsgBox("No file(s) is selected.", MsgBoxStyle.Information, "Flash Manager")
