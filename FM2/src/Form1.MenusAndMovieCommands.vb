@@ -245,9 +245,9 @@ Partial Public Class Form1
 
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         If ListView1.SelectedItems.Count <> 0 Then
-            For Each val As Object In ListView1.SelectedIndices()
+            For Each index As Object In ListView1.SelectedIndices()
                 ' Opens the folder containing each selected item's file.
-                Process.Start(My.Computer.FileSystem.GetParentPath(ListView1.Items(val).tag))
+                Process.Start(My.Computer.FileSystem.GetParentPath(ListView1.Items(index).tag))
             Next
         Else
             MsgBox("Please select an item.", MsgBoxStyle.Information, "Flash Manager")

@@ -116,14 +116,14 @@ Partial Public Class Form1
         ofd.Multiselect = True
 
         If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim i As System.String
+            Dim fileName As System.String
 
-            For Each i In ofd.FileNames
+            For Each fileName In ofd.FileNames
                 Dim item As New ListViewItem()
 
-                item.Text = IO.Path.GetFileNameWithoutExtension(i)
-                item.SubItems.Add(FileIO.FileSystem.GetFileInfo(i).Extension)
-                item.Tag = i
+                item.Text = IO.Path.GetFileNameWithoutExtension(fileName)
+                item.SubItems.Add(FileIO.FileSystem.GetFileInfo(fileName).Extension)
+                item.Tag = fileName
                 ListView1.Items.Add(item)
 
 
