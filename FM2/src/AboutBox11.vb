@@ -6,7 +6,7 @@ Public NotInheritable Class AboutBox11
 
     End Sub
 
-    Private Sub AboutBox10_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox11_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim Path As String
 

@@ -6,7 +6,7 @@ Public NotInheritable Class AboutBox13
         Me.Close()
     End Sub
 
-    Private Sub AboutBox10_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox13_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim filez As String
         ' Playlists live in the parent of the program's folder.
         For Each filez In Directory.GetFiles(GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")

@@ -45,7 +45,7 @@ Public NotInheritable Class AboutBox15
         End If
     End Sub
 
-    Private Sub AboutBox3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox15_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim File As String
         For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
             If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then

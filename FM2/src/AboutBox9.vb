@@ -8,7 +8,7 @@ Public NotInheritable Class AboutBox9
         Me.Close()
     End Sub
 
-    Private Sub AboutBox4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox9_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' Only files whose extension is exactly ".PLXD" are listed, without the extension.
