@@ -58,17 +58,17 @@ namespace WindowsApplication1
         /// </summary>
         private ListBox Dlist;
         /// <summary>
-        /// An AlignOverride of -1 and a ScaleOverride of "-1" mean "leave the default". Only other values are pushed to
+        /// A ChosenAlign of -1 and a ChosenScale of "-1" mean "leave the default". Only other values are pushed to
         /// AlignMode and CtlScale when a movie is loaded.
         /// </summary>
-        public int AlignOverride;
-        public string ScaleOverride;
-        public bool IsSequential;
+        public int ChosenAlign;
+        public string ChosenScale;
+        public bool PlayAsSequence;
         /// <summary>
         /// Fullscreen state as the movie command sees it: 0 is windowed and 1 is fullscreen. The
         /// key handlers write it too, so both paths stay in step.
         /// </summary>
-        private int FullScreenState;
+        private int FullScreen;
         private string LoadedPath;
         /// <summary>
         /// Index of the last item that was played. A mouse-up that leaves nothing selected restores
@@ -95,10 +95,10 @@ namespace WindowsApplication1
             this.OPath = "";
             this.IsFLV = false;
             this.Dlist = new ListBox();
-            this.AlignOverride = -1;
-            this.ScaleOverride = "-1";
-            this.IsSequential = true;
-            this.FullScreenState = 0;
+            this.ChosenAlign = -1;
+            this.ChosenScale = "-1";
+            this.PlayAsSequence = true;
+            this.FullScreen = 0;
             this.LoadedPath = "";
             this.PlayedIndex = -1;
             this.AdvancePending = 0;
@@ -622,10 +622,10 @@ namespace WindowsApplication1
             {
                 if (Operators.CompareString(e.args, "fullScreen", false) == 0)
                 {
-                    if (this.FullScreenState == 0)
+                    if (this.FullScreen == 0)
                     {
                         Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                        this.FullScreenState = 1;
+                        this.FullScreen = 1;
                         base.Focus();
                         base.FormBorderStyle = FormBorderStyle.None;
                         // The state passes through Normal before Maximized, so a window that is
@@ -635,10 +635,10 @@ namespace WindowsApplication1
                         base.WindowState = FormWindowState.Maximized;
                         this.RightP.Visible = false;
                     }
-                    else if (this.FullScreenState == 1)
+                    else if (this.FullScreen == 1)
                     {
                         Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                        this.FullScreenState = 0;
+                        this.FullScreen = 0;
                         base.Focus();
                         base.FormBorderStyle = FormBorderStyle.Sizable;
                         base.WindowState = FormWindowState.Normal;
@@ -653,10 +653,10 @@ namespace WindowsApplication1
             }
             // This movie command advances to the next item and wraps to the first one. For
             // example, with 5 items, index 4 gives next = 5, which is not less than 5, so index 0
-            // is selected. It runs only when IsSequential is set and no advance is already pending.
+            // is selected. It runs only when PlayAsSequence is set and no advance is already pending.
             if (Operators.CompareString(e.command, "lo20sk493", false) == 0)
             {
-                if (this.IsSequential && (this.AdvancePending == 0))
+                if (this.PlayAsSequence && (this.AdvancePending == 0))
                 {
                     this.AdvancePending = 1;
                     try
@@ -708,12 +708,12 @@ namespace WindowsApplication1
             }
             if (e.KeyCode == Keys.F1)
             {
-                // The check is on the border style, not on FullScreenState. Pressing F1 again while already
+                // The check is on the border style, not on FullScreen. Pressing F1 again while already
                 // borderless does nothing.
                 if (base.FormBorderStyle == FormBorderStyle.Sizable)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                    this.FullScreenState = 1;
+                    this.FullScreen = 1;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.None;
                     base.WindowState = FormWindowState.Normal;
@@ -726,7 +726,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                    this.FullScreenState = 0;
+                    this.FullScreen = 0;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.Sizable;
                     base.WindowState = FormWindowState.Normal;
@@ -822,7 +822,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.Sizable)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "1", false);
-                    this.FullScreenState = 1;
+                    this.FullScreen = 1;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.None;
                     base.WindowState = FormWindowState.Normal;
@@ -835,7 +835,7 @@ namespace WindowsApplication1
                 if (base.FormBorderStyle == FormBorderStyle.None)
                 {
                     Microsoft.VisualBasic.FileIO.FileSystem.WriteAllText(WindowsApplication1.My.MyProject.Application.Info.DirectoryPath + @"\SCH2.PXD", "0", false);
-                    this.FullScreenState = 0;
+                    this.FullScreen = 0;
                     base.Focus();
                     base.FormBorderStyle = FormBorderStyle.Sizable;
                     base.WindowState = FormWindowState.Normal;
@@ -930,13 +930,13 @@ namespace WindowsApplication1
                                     // The non-default align and scale overrides are applied after
                                     // Movie is set, so they are not overwritten when the new movie
                                     // loads.
-                                    if (this.AlignOverride != -1)
+                                    if (this.ChosenAlign != -1)
                                     {
-                                        this.AxShockwaveFlash1.AlignMode = this.AlignOverride;
+                                        this.AxShockwaveFlash1.AlignMode = this.ChosenAlign;
                                     }
-                                    if (Operators.CompareString(this.ScaleOverride, "-1", false) != 0)
+                                    if (Operators.CompareString(this.ChosenScale, "-1", false) != 0)
                                     {
-                                        this.AxShockwaveFlash1.CtlScale = this.ScaleOverride;
+                                        this.AxShockwaveFlash1.CtlScale = this.ChosenScale;
                                     }
                                 }
                             }
