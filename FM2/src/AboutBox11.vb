@@ -10,9 +10,9 @@ Public NotInheritable Class AboutBox11
 
         Dim Path As String
 
-        Dim Ar() As String = IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
+        Dim playlistFiles() As String = IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
 
-        For Each st In Ar
+        For Each st In playlistFiles
             Path = st
 
             ' The comparison is case-sensitive, so only files ending in upper-case ".PLXD" are
@@ -29,10 +29,10 @@ Public NotInheritable Class AboutBox11
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Dim o As Object
-        Dim MFile As String
-        Dim g() As String
-        Dim ContentSize As String
+        Dim index As Object
+        Dim filePath As String
+        Dim details() As String
+        Dim size As String
         Dim FileBytes As Long
 
         Try
@@ -43,62 +43,62 @@ Public NotInheritable Class AboutBox11
                 Exit Sub
             End If
 
-            For Each o In ListView1.SelectedIndices
-                MFile = ListView1.Items.Item(o).tag
-                FileBytes = FileSystem.FileLen(MFile)
-                ContentSize = CStr(FileBytes)
-                Dim ContUnit As String = ""
+            For Each index In ListView1.SelectedIndices
+                filePath = ListView1.Items.Item(index).tag
+                FileBytes = FileSystem.FileLen(filePath)
+                size = CStr(FileBytes)
+                Dim sizeText As String = ""
 
                 If FileBytes < 1024 Then
-                    ContUnit = CStr(FileBytes) & " Bytes"
+                    sizeText = CStr(FileBytes) & " Bytes"
 
                 Else
                     If FileBytes >= 1024 And FileBytes < 1048576 Then ' 1 Mb
-                        ContentSize = CDbl(Val(ContentSize) / 1024)
+                        size = CDbl(Val(size) / 1024)
 
-                        Dim b1 As New RichTextBox
+                        Dim kilobytes As New RichTextBox
 
-                        b1.Text = ContentSize
+                        kilobytes.Text = size
                         ' Cuts the text two characters after the decimal point, without rounding:
                         ' 1500 bytes gives 1.46484375, shown as "1.46 KB".
-                        If b1.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                            b1.SelectionStart += 3
-                            b1.SelectionLength = b1.TextLength
-                            b1.SelectedText = ""
+                        If kilobytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                            kilobytes.SelectionStart += 3
+                            kilobytes.SelectionLength = kilobytes.TextLength
+                            kilobytes.SelectedText = ""
                         End If
-                        ContUnit = b1.Text & " KB"
-                        b1.Dispose()
+                        sizeText = kilobytes.Text & " KB"
+                        kilobytes.Dispose()
 
                     Else
                         ' Files of 1 GB or more are shown in MB too.
                         If FileBytes >= 1048576 Then  ' 1 MB and more
 
-                            ContentSize = CDbl(Val(ContentSize) / 1048576)
+                            size = CDbl(Val(size) / 1048576)
 
-                            Dim b2 As New RichTextBox
+                            Dim megabytes As New RichTextBox
 
-                            b2.Text = ContentSize
-                            If b2.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
-                                b2.SelectionStart += 3
-                                b2.SelectionLength = b2.TextLength
-                                b2.SelectedText = ""
+                            megabytes.Text = size
+                            If megabytes.Find(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) >= 0 Then
+                                megabytes.SelectionStart += 3
+                                megabytes.SelectionLength = megabytes.TextLength
+                                megabytes.SelectedText = ""
                             End If
-                            ContUnit = b2.Text & " MB"
-                            b2.Dispose()
+                            sizeText = megabytes.Text & " MB"
+                            megabytes.Dispose()
 
                         End If
                     End If
 
                 End If
                 ' Four sub-items follow the name: extension, size, creation time and full path.
-                ReDim g(3)
+                ReDim details(3)
 
-                g(0) = My.Computer.FileSystem.GetFileInfo(MFile).Extension
-                g(1) = ContUnit
-                g(2) = CStr(My.Computer.FileSystem.GetFileInfo(MFile).CreationTime)
-                g(3) = MFile
+                details(0) = My.Computer.FileSystem.GetFileInfo(filePath).Extension
+                details(1) = sizeText
+                details(2) = CStr(My.Computer.FileSystem.GetFileInfo(filePath).CreationTime)
+                details(3) = filePath
 
-                Dialog5.ListView1.Items.Add(My.Computer.FileSystem.GetName(MFile)).SubItems.AddRange(g)
+                Dialog5.ListView1.Items.Add(My.Computer.FileSystem.GetName(filePath)).SubItems.AddRange(details)
             Next
 
 
@@ -112,10 +112,10 @@ Public NotInheritable Class AboutBox11
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
         Dim SR As IO.StreamReader
-        Dim TmpInt As Integer
+        Dim separatorAt As Integer
 
-        Dim Tmplvw As ListViewItem
-        Dim Tmprtb As RichTextBox
+        Dim item As ListViewItem
+        Dim entry As RichTextBox
         Dim cnt As Double
 
 
@@ -133,22 +133,22 @@ Public NotInheritable Class AboutBox11
             ' The playlist's first line holds the entry count; each following line is "name \ full
             ' path". A count that Val cannot read gives 0, so nothing is listed.
             For cnt = CDbl(0) To Val(SR.ReadLine) - 1
-                Tmprtb = New RichTextBox
-                Tmprtb.Text = SR.ReadLine
-                TmpInt = 0
+                entry = New RichTextBox
+                entry.Text = SR.ReadLine
+                separatorAt = 0
                 ' Text before " \ " becomes the shown name; the text after it, skipping the three
                 ' separator characters, is the path kept in Tag.
-                Tmprtb.Find(" \ ")
-                TmpInt = Tmprtb.SelectionStart
-                Tmprtb.SelectionStart = 0
-                Tmprtb.SelectionLength = TmpInt
-                Tmplvw = New ListViewItem
-                Tmplvw.Text = Tmprtb.SelectedText
-                Tmprtb.SelectionStart = TmpInt + 3
-                Tmprtb.SelectionLength = Tmprtb.TextLength
-                Tmplvw.Tag = Tmprtb.SelectedText
-                Tmplvw.SubItems.Add(FileIO.FileSystem.GetFileInfo(Tmprtb.SelectedText).Extension)
-                ListView1.Items.Add(Tmplvw)
+                entry.Find(" \ ")
+                separatorAt = entry.SelectionStart
+                entry.SelectionStart = 0
+                entry.SelectionLength = separatorAt
+                item = New ListViewItem
+                item.Text = entry.SelectedText
+                entry.SelectionStart = separatorAt + 3
+                entry.SelectionLength = entry.TextLength
+                item.Tag = entry.SelectedText
+                item.SubItems.Add(FileIO.FileSystem.GetFileInfo(entry.SelectedText).Extension)
+                ListView1.Items.Add(item)
 
             Next
 
