@@ -4,7 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim PlayAsSequence As Boolean = True
-    Dim Advanced As Integer
+    Dim AdvancePending As Integer
 
     Friend WithEvents MenuItem28 As System.Windows.Forms.MenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
@@ -397,9 +397,9 @@ Partial Public Class Form1
         End If
         If e.command = "lo20sk493" Then
             If PlayAsSequence = True Then
-                ' This advance runs only while Advanced is 0. Setting it to 1 blocks repeats.
-                If Advanced = 0 Then
-                    Advanced = 1
+                ' This advance runs only while AdvancePending is 0. Setting it to 1 blocks repeats.
+                If AdvancePending = 0 Then
+                    AdvancePending = 1
                     Try
                         ' Moves the selection to the next playlist item and wraps to the first one
                         ' after the last. With no selection, SelectedItems(0) throws and the empty

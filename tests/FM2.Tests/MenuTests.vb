@@ -230,7 +230,7 @@ Public Class MenuTests
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
         Check(Selected() = 0, "wraps to the first item")
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
-        Check(Selected() = 0, "Advanced: a second command before Timer4's tick does nothing")
+        Check(Selected() = 0, "AdvancePending: a second command before Timer4's tick does nothing")
         Check(WaitFor(Function() Not F.Timer4.Enabled, 3), "Timer4 ticks once")
         F.FLASHOCX.RaiseFSCommand("lo20sk493", "")
         Check(Selected() = 1, "then the next command moves on")
