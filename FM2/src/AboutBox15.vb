@@ -20,17 +20,17 @@ Public NotInheritable Class AboutBox15
                     Form1.ListView1.Items.Clear()
                 End If
                 ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
-                ' The menu is rebuilt from disk: one entry per playlist, then a separator, cced,
-                ' another separator and asd.
+                ' The menu is rebuilt from disk: one entry per playlist, then a separator,
+                ' CreatePlaylistItem, another separator and DeletePlaylistItem.
                 Form1.PlaylistsButton.DropDownItems.Clear()
                 Dim File As String
                 For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
                     ' The comparison is case-sensitive, so files ending ".plxd" are not listed.
                     If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
-                        Dim ddb As New ToolStripMenuItem()
-                        ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
-                        ddb.Font = Me.Font
-                        Form1.PlaylistsButton.DropDownItems.Add(ddb)
+                        Dim playlistItem As New ToolStripMenuItem()
+                        playlistItem.Text = IO.Path.GetFileNameWithoutExtension(File)
+                        playlistItem.Font = Me.Font
+                        Form1.PlaylistsButton.DropDownItems.Add(playlistItem)
                     End If
                 Next
                 Dim playlistssep As New ToolStripSeparator()

@@ -30,15 +30,15 @@ Public NotInheritable Class AboutBox2
                 FileIO.FileSystem.WriteAllText(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + TextBox1.Text + ".PLXD", "", False)
             End If
             ' This is the same rebuild as in the delete dialog: playlists from disk, then a
-            ' separator, cced, a separator and asd.
+            ' separator, CreatePlaylistItem, a separator and DeletePlaylistItem.
             Form1.PlaylistsButton.DropDownItems.Clear()
             Dim File As String
             For Each File In Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists")
                 If FileIO.FileSystem.GetFileInfo(File).Extension = ".PLXD" Then
-                    Dim ddb As New ToolStripMenuItem()
-                    ddb.Text = IO.Path.GetFileNameWithoutExtension(File)
-                    ddb.Font = Me.Font
-                    Form1.PlaylistsButton.DropDownItems.Add(ddb)
+                    Dim playlistItem As New ToolStripMenuItem()
+                    playlistItem.Text = IO.Path.GetFileNameWithoutExtension(File)
+                    playlistItem.Font = Me.Font
+                    Form1.PlaylistsButton.DropDownItems.Add(playlistItem)
                 End If
             Next
             Dim playlistssep As New ToolStripSeparator()

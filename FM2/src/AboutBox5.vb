@@ -9,8 +9,8 @@ Public NotInheritable Class AboutBox5
     End Sub
 
     Private Sub AboutBox5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        For Each px As ListViewItem In Form1.ListView1.Items
-            ListBox1.Items.Add(px)
+        For Each item As ListViewItem In Form1.ListView1.Items
+            ListBox1.Items.Add(item)
         Next
     End Sub
 
@@ -19,18 +19,18 @@ Public NotInheritable Class AboutBox5
         Dim i As Integer = ListBox1.SelectedIndex
         Dim n As Integer = i + If(sender Is Button3, -1, 1)
         If i <> -1 And n >= 0 And n < ListBox1.Items.Count Then
-            Dim px As Object = ListBox1.Items(i)
+            Dim item As Object = ListBox1.Items(i)
             ListBox1.Items.RemoveAt(i)
-            ListBox1.Items.Insert(n, px)
+            ListBox1.Items.Insert(n, item)
             ListBox1.SelectedIndex = n
         End If
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim pxs(ListBox1.Items.Count - 1) As ListViewItem
-        ListBox1.Items.CopyTo(pxs, 0)
+        Dim items(ListBox1.Items.Count - 1) As ListViewItem
+        ListBox1.Items.CopyTo(items, 0)
         Form1.ListView1.Items.Clear()
-        Form1.ListView1.Items.AddRange(pxs)
+        Form1.ListView1.Items.AddRange(items)
         Form1.SavePlaylist()
         Me.Close()
     End Sub
