@@ -8,18 +8,15 @@ Public NotInheritable Class AboutBox11
 
     Private Sub AboutBox11_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Path As String
-
         Dim playlistFiles() As String = IO.Directory.GetFiles(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) & "\Playlists")
 
-        For Each st In playlistFiles
-            Path = st
+        For Each playlistFile In playlistFiles
 
             ' The comparison is case-sensitive, so only files ending in upper-case ".PLXD" are
             ' listed.
-            If FileIO.FileSystem.GetFileInfo(Path).Extension = ".PLXD" Then
+            If FileIO.FileSystem.GetFileInfo(playlistFile).Extension = ".PLXD" Then
 
-                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(Path))
+                ListBox1.Items.Add(IO.Path.GetFileNameWithoutExtension(playlistFile))
 
             End If
 
@@ -54,7 +51,7 @@ Public NotInheritable Class AboutBox11
 
                 Else
                     If FileBytes >= 1024 And FileBytes < 1048576 Then ' 1 Mb
-                        size = CDbl(Val(size) / 1024)
+                        size = Val(size) / 1024
 
                         Dim kilobytes As New RichTextBox
 
@@ -73,7 +70,7 @@ Public NotInheritable Class AboutBox11
                         ' Files of 1 GB or more are shown in MB too.
                         If FileBytes >= 1048576 Then  ' 1 MB and more
 
-                            size = CDbl(Val(size) / 1048576)
+                            size = Val(size) / 1048576
 
                             Dim megabytes As New RichTextBox
 
@@ -132,7 +129,7 @@ Public NotInheritable Class AboutBox11
 
             ' The playlist's first line holds the entry count; each following line is "name \ full
             ' path". A count that Val cannot read gives 0, so nothing is listed.
-            For cnt = CDbl(0) To Val(SR.ReadLine) - 1
+            For cnt = 0 To Val(SR.ReadLine) - 1
                 entry = New RichTextBox
                 entry.Text = SR.ReadLine
                 separatorAt = 0

@@ -18,7 +18,7 @@ Public NotInheritable Class AboutBox2
         ' Empty names and the menu's fixed captions are refused. "Select A Playlist" is the
         ' placeholder caption, so a playlist with that name could not be told apart from no
         ' selection.
-        If TextBox1.Text <> "" And TextBox1.Text <> "Create a new playlist..." And TextBox1.Text <> "Select A Playlist" And TextBox1.Text <> "Delete a playlist..." = True Then
+        If TextBox1.Text <> "" And TextBox1.Text <> "Create a new playlist..." And TextBox1.Text <> "Select A Playlist" And TextBox1.Text <> "Delete a playlist..." Then
             If FileIO.FileSystem.FileExists(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + TextBox1.Text + ".PLXD") Then
                 Dim reply As MsgBoxResult = MsgBox("This playlist already exists , do you want to overwrites it ?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Flash Manager")
                 ' Overwriting empties the existing file. Answering No writes nothing, but the menu

@@ -57,7 +57,7 @@ Public NotInheritable Class AboutBox4
         Try
             Kill(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + ListBox1.SelectedItem + ".PLXD")
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Flash Manager")
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Flash Manager")
             ' The old file is kept as it was; nothing is copied.
             Close()
             Exit Sub

@@ -22,7 +22,7 @@ Public NotInheritable Class aboutbox3
                     If FileIO.FileSystem.FileExists(folderBrowser.SelectedPath + "\" + playlist + ".PLXD") = False Then
                         FileCopy(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + playlist + ".PLXD", folderBrowser.SelectedPath + "\" + playlist + ".PLXD")
                     Else
-                        If MsgBox("Another playlist with the name ' " + playlist + ".PLXD" + " ' already exists." & vbNewLine & "Do you want to replace it with this one ? ", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Flash Manager") = MsgBoxResult.Yes Then
+                        If MsgBox("Another playlist with the name ' " + playlist + ".PLXD" + " ' already exists." & vbNewLine & "Do you want to replace it with this one ? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Flash Manager") = MsgBoxResult.Yes Then
                             FileCopy(FileIO.FileSystem.GetParentPath(My.Application.Info.DirectoryPath) + "\Playlists\" + playlist + ".PLXD", folderBrowser.SelectedPath + "\" + playlist + ".PLXD")
                         Else
                             exported -= 1
