@@ -59,14 +59,14 @@ Public NotInheritable Class AboutBox13
                     selectedfilesubitems = New String() {My.Computer.FileSystem.GetFileInfo(filePath).Extension, sizeText, My.Computer.FileSystem.GetFileInfo(filePath).CreationTime, filePath}
                     selectedfileitem.SubItems.AddRange(selectedfilesubitems)
                     Dim extraList As New ListBox
-                    ' ExtraListCount is read before it is incremented, so each hidden list gets a distinct
+                    ' ListNumber is read before it is incremented, so each hidden list gets a distinct
                     ' name. The item's Tag keeps that name so Dialog6 can find its list.
-                    extraList.Name = "list" & Dialog6.ExtraListCount.ToString
+                    extraList.Name = "list" & Dialog6.ListNumber.ToString
                     selectedfileitem.Tag = extraList.Name
                     extraList.Visible = False
                     Dialog6.Controls.Add(extraList)
                     Dialog6.ListView1.Items.Add(selectedfileitem)
-                    Dialog6.ExtraListCount += 1
+                    Dialog6.ListNumber += 1
                 Next
             Else
                 MsgBox("No file(s) selected in the playlist.", MsgBoxStyle.Information)

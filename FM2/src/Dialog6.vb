@@ -8,7 +8,7 @@ Public Class Dialog6
     ''' Numbers the hidden lists that AboutBox13 adds: each item's Tag is the name of the
     ''' ListBox in Controls that holds its extra files.
     ''' </summary>
-    Public ExtraListCount As Integer = 0
+    Public ListNumber As Integer = 0
     Dim packer As New Process()
 
     Private Sub Dialog6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -135,7 +135,7 @@ Public Class ToolsTests
         f.AboutBox13.ListBox1.SelectedItem = "tools-gal"
         f.AboutBox13.ListView1.Items(0).Selected = True
         f.AboutBox13.Button2.PerformClick()
-        Check(d.ListView1.Items.Count = 1 AndAlso d.ListView1.Items(0).Tag.ToString() = "list0" AndAlso d.ExtraListCount = 1, "the file and its hidden list")
+        Check(d.ListView1.Items.Count = 1 AndAlso d.ListView1.Items(0).Tag.ToString() = "list0" AndAlso d.ListNumber = 1, "the file and its hidden list")
         d.ListView1.Items(0).Selected = True
         Pick(dir & "/x.txt")
         d.Button6.PerformClick()
